@@ -1,0 +1,132 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.OK_Button = New System.Windows.Forms.Button()
+        Me.Cancel_Button = New System.Windows.Forms.Button()
+        Me.rbOn = New System.Windows.Forms.RadioButton()
+        Me.rbOff = New System.Windows.Forms.RadioButton()
+        Me.Sound = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.Sound.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TableLayoutPanel1.ColumnCount = 2
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Cancel_Button, 1, 0)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(246, 141)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 1
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(146, 29)
+        Me.TableLayoutPanel1.TabIndex = 0
+        '
+        'OK_Button
+        '
+        Me.OK_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.OK_Button.Location = New System.Drawing.Point(3, 3)
+        Me.OK_Button.Name = "OK_Button"
+        Me.OK_Button.Size = New System.Drawing.Size(67, 23)
+        Me.OK_Button.TabIndex = 0
+        Me.OK_Button.Text = "OK"
+        '
+        'Cancel_Button
+        '
+        Me.Cancel_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Cancel_Button.Location = New System.Drawing.Point(76, 3)
+        Me.Cancel_Button.Name = "Cancel_Button"
+        Me.Cancel_Button.Size = New System.Drawing.Size(67, 23)
+        Me.Cancel_Button.TabIndex = 1
+        Me.Cancel_Button.Text = "Cancel"
+        '
+        'rbOn
+        '
+        Me.rbOn.AutoSize = True
+        Me.rbOn.Location = New System.Drawing.Point(17, 19)
+        Me.rbOn.Name = "rbOn"
+        Me.rbOn.Size = New System.Drawing.Size(39, 17)
+        Me.rbOn.TabIndex = 2
+        Me.rbOn.TabStop = True
+        Me.rbOn.Text = "On"
+        Me.rbOn.UseVisualStyleBackColor = True
+        '
+        'rbOff
+        '
+        Me.rbOff.AutoSize = True
+        Me.rbOff.Checked = True
+        Me.rbOff.Location = New System.Drawing.Point(17, 42)
+        Me.rbOff.Name = "rbOff"
+        Me.rbOff.Size = New System.Drawing.Size(39, 17)
+        Me.rbOff.TabIndex = 1
+        Me.rbOff.TabStop = True
+        Me.rbOff.Text = "Off"
+        Me.rbOff.UseVisualStyleBackColor = True
+        '
+        'Sound
+        '
+        Me.Sound.Controls.Add(Me.rbOff)
+        Me.Sound.Controls.Add(Me.rbOn)
+        Me.Sound.Location = New System.Drawing.Point(44, 12)
+        Me.Sound.Name = "Sound"
+        Me.Sound.Size = New System.Drawing.Size(75, 79)
+        Me.Sound.TabIndex = 3
+        Me.Sound.TabStop = False
+        Me.Sound.Text = "Sound"
+        '
+        'frmOptions
+        '
+        Me.AcceptButton = Me.OK_Button
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.Cancel_Button
+        Me.ClientSize = New System.Drawing.Size(404, 182)
+        Me.Controls.Add(Me.Sound)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmOptions"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Options"
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.Sound.ResumeLayout(False)
+        Me.Sound.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents OK_Button As System.Windows.Forms.Button
+    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents rbOn As System.Windows.Forms.RadioButton
+    Friend WithEvents rbOff As System.Windows.Forms.RadioButton
+    Friend WithEvents Sound As System.Windows.Forms.GroupBox
+
+End Class
