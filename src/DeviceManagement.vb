@@ -203,7 +203,7 @@ Friend NotInheritable Class DeviceManagement
                         , IntPtr.Zero)
 
                     ' Skip over cbsize (4 bytes) to get the address of the devicePathName.
-                    Dim pDevicePathName As IntPtr = New IntPtr(SPDeviceInterfaceDetailData.ToInt32 + 4)
+                    Dim pDevicePathName As IntPtr = New IntPtr(SPDeviceInterfaceDetailData.ToInt64 + 4)
 
                     ' Get the String containing the devicePathName.
                     devicePathName = Marshal.PtrToStringAuto(pDevicePathName)
