@@ -534,5 +534,118 @@ Partial Public Class frmPanel
                 NumCh8PI.Enabled = False
         End Select
     End Sub
+    Private Sub CbCh8Wave_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbCh8Wave.SelectedIndexChanged
+        Dim pos As Integer = CbCh8Wave.Tag
+        RemoveHandler CbCh8Wave.SelectedIndexChanged, AddressOf CbCh8Wave_SelectedIndexChanged
+        If ckCh8Stat.Checked = True Then
+            comm.Sendbyte(ckCh8Stat.Tag, 0)
+        End If
+        ' Combo index and device code differ: 0→0, 1→2, 2→4, 3→5. Any other index, including 6
+        ' handled in CbCh8Wave_Change, is sent as 0.
+        Select Case CByte(CbCh8Wave.SelectedIndex)
+            Case 0
+                BYTEData(pos) = 0
+            Case 1
+                BYTEData(pos) = 2
+            Case 2
+                BYTEData(pos) = 4
+            Case 3
+                BYTEData(pos) = 5
+            Case Else
+                BYTEData(pos) = 0
+        End Select
+        comm.Sendbyte(pos, BYTEData(pos))
+        ' Display and time checks run after the code is sent, still inside the off/on bracket.
+        CbCh8Wave_Change()
+        Ch8CheckTimes()
+        If ckCh8Stat.Checked = True Then
+            comm.Sendbyte(ckCh8Stat.Tag, 1)
+        End If
+        AddHandler CbCh8Wave.SelectedIndexChanged, AddressOf CbCh8Wave_SelectedIndexChanged
+    End Sub
+    ''' <summary>
+    ''' Shared by the trigger, sync and gate combos; each combo's Tag is its slot, and the list
+    ''' index is sent unchanged as the device value.
+    ''' </summary>
+    Private Sub Ch8Combo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CbCh8Trig.SelectedIndexChanged, CbCh8Sync.SelectedIndexChanged, CbCh8Gate.SelectedIndexChanged
+        Dim s As ComboBox = CType(sender, ComboBox)
+        RemoveHandler s.SelectedIndexChanged, AddressOf Ch8Combo_SelectedIndexChanged
+        If ckCh8Stat.Checked = True Then
+            comm.Sendbyte(ckCh8Stat.Tag, 0)
+        End If
+        Dim pos As Integer = s.Tag
+        BYTEData(pos) = s.SelectedIndex
+        comm.Sendbyte(pos, BYTEData(pos))
+        ' The manual trigger button is visible only in trigger mode 1.
+        Ch8ManTrigCheck()
+        If ckCh8Stat.Checked = True Then
+            comm.Sendbyte(ckCh8Stat.Tag, 1)
+        End If
+        AddHandler s.SelectedIndexChanged, AddressOf Ch8Combo_SelectedIndexChanged
+    End Sub
+    Friend Sub Ch8ManTrigCheck()
+        If CbCh8Trig.SelectedIndex = 1 Then
+            btnCh8Mtrig.Visible = True
+        Else
+            btnCh8Mtrig.Visible = False
+        End If
+    End Sub
+    Private Sub NumCh8TrNum_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumCh8TrNum.ValueChanged
+        Dim pos As Integer = NumCh8TrNum.Tag
+        RemoveHandler NumCh8TrNum.ValueChanged, AddressOf NumCh8TrNum_ValueChanged
+        ' The Decimal is converted to Byte, so the control's range must stay within 0..255.
+        BYTEData(pos) = NumCh8TrNum.Value
+        comm.Sendbyte(pos, BYTEData(pos))
+        AddHandler NumCh8TrNum.ValueChanged, AddressOf NumCh8TrNum_ValueChanged
+    End Sub
+    Private Function Ch8CheckTimes() As String
+        Dim bCheck As Boolean = False
+        Dim Terr, Serr As String
+        Serr = "" : Terr = ""
+        If CbCh8Wave.SelectedIndex = 0 Then 'square wave
+
+            If NumCh8PP.Value < 2 * NumCh8PW.Value + NumCh8PI.Value + NumCh8PD.Value Then
+                bCheck = True
+                Serr = Serr & "Pulse Period must be > 2 * Pulse Width + Pulse Interphase + Pulse Delay. " & vbCrLf
+                Terr = Terr & "PP>=2*PW+PI+PD "
+            End If
+        Else
+
+            If NumCh8PP.Value <= NumCh8PW.Value + NumCh8PD.Value Then
+                bCheck = True
+                Serr = Serr & "Pulse Period must be >  Pulse Width + Pulse Delay. " & vbCrLf
+                Terr = Terr & "PP>=PW+PD "
+            End If
+        End If
+        If NumCh8PW.Value = 0 Then
+            Serr = Serr & "Pulse Width must be greater than 0. " & vbCrLf
+            bCheck = True
+            Terr = Terr & "PW=0 "
+        End If
+        If NumCh8TW.Value < NumCh8PP.Value Then
+            Serr = Serr & "Train Width must be > or = Pulse Period " & vbCrLf
+            bCheck = True
+            Terr = Terr & "TW>=PP "
+        End If
+        If NumCh8TP.Value < NumCh8TW.Value + NumCh8TD.Value Then
+            Serr = Serr & "Train Period must be > or =  Train Width + Train Delay  " & vbCrLf
+            bCheck = True
+            Terr = Terr & "TP>=TW+TD "
+        End If
+        ' On any timing error the channel is switched off on the instrument while ckCh8Stat stays
+        ' checked.
+        If bCheck Then
+            Me.imgCh8Status.Image = My.Resources.warning_30
+            If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 0)
+        Else
+            If ckCh8Stat.Checked And Me.imgCh8Status.Image Is My.Resources.warning_30 Then comm.Sendbyte(ckCh8Stat.Tag, 1)
+
+            Me.imgCh8Status.Image = My.Resources.check_30
+        End If
+        ' Terr is empty when every check passes, which clears the status text.
+        frmMain.StatTime.Text = Terr
+
+        Return Serr
+    End Function
 
 End Class

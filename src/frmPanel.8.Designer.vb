@@ -44,5 +44,28 @@ Partial Class frmPanel
     Friend WithEvents PasteAll As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents imgCh1Status As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCh2Status As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCh3Status As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCh4Status As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCh5Status As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCh6Status As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCh7Status As System.Windows.Forms.PictureBox
+    Friend WithEvents imgCh8Status As System.Windows.Forms.PictureBox
+    Friend WithEvents ckCh1SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh2SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh3SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh4SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh5SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh6SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh7SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh8SquarePW As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh1SquareAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh2SquareAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh3SquareAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh4SquareAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh5SquareAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh6SquareAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh7SquareAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ckCh8SquareAll As System.Windows.Forms.CheckBox
 #End Region
 End Class

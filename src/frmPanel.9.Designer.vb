@@ -1,6 +1,40 @@
 Partial Class frmPanel
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape9 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape8 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape79 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape78 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape77 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape76 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape75 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape74 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape73 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape7 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape17 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape16 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape15 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape14 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape13 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape12 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape11 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape10 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents ShapeContainer4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape25 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape24 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape23 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape22 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape21 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape20 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents LineShape19 As PowerPacks.LineShape
     Friend WithEvents LineShape18 As PowerPacks.LineShape
     Friend WithEvents ShapeContainer5 As PowerPacks.ShapeContainer
@@ -39,6 +73,14 @@ Partial Class frmPanel
     Friend WithEvents LineShape52 As PowerPacks.LineShape
     Friend WithEvents LineShape51 As PowerPacks.LineShape
     Friend WithEvents LineShape50 As PowerPacks.LineShape
+    Friend WithEvents Ch1O8 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1O7 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1O6 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1O5 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1O4 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1O3 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1O2 As System.Windows.Forms.CheckBox
+    Friend WithEvents Ch1O1 As System.Windows.Forms.CheckBox
     Friend WithEvents Ch2O8 As System.Windows.Forms.CheckBox
     Friend WithEvents Ch2O7 As System.Windows.Forms.CheckBox
     Friend WithEvents Ch2O6 As System.Windows.Forms.CheckBox
