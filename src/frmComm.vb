@@ -208,18 +208,21 @@ Public Class frmComm
         frmCommButton = True ' make sure we know the button was pressed
         ' SendAllData numbers from 1 (bytes, words, strings = 1, 2, 3), unlike the 0-based codes
         ' of GetFirmData.
+        endLoad = False
         SendAllData(1)
         frmCommButton = False
     End Sub
 
     Private Sub SallWords_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SallWords.Click
         frmCommButton = True ' make sure we know the button was pressed
+        endLoad = False
         SendAllData(2)
         frmCommButton = False
     End Sub
 
     Private Sub SallStrings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SallStrings.Click
         frmCommButton = True ' make sure we know the button was pressed
+        endLoad = False
         SendAllData(3)
         frmCommButton = False
     End Sub

@@ -316,6 +316,7 @@ Partial Public Class frmMain
             Disable.Visible = False
             Enable.Visible = True
             Sendbyte(199, 0)  'go to flash
+            endLoad = False
             SendAllData(0)
 
         Else
