@@ -11,6 +11,11 @@ Friend Module App
     Friend Sub Start(Optional ByVal attached As Boolean = True)
         Ui.Run(Sub()
                    If Forms.frmMain.Visible Then Forms.frmMain.Close()
+                   ' What a new process starts with; closing told the instrument to go back to its
+                   ' front panel, and its user sets it to computer control again.
+                   CaldaRen.myDeviceDetected = False
+                   CaldaRen.Connected = False
+                   Device.SetByte(197, 1)
                    Environment.SetEnvironmentVariable("MODEL3800_NO_DEVICE", If(attached, Nothing, "1"))
                    Ui.Clear()
                    Forms.frmMain.Show()
