@@ -648,4 +648,317 @@ Partial Public Class frmPanel
         Return Serr
     End Function
 
+    Private Sub Ch8Times_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumCh8TD.Leave, NumCh8TW.Leave, NumCh8TP.Leave, NumCh8PW.Leave, NumCh8PP.Leave, NumCh8PD.Leave, NumCh8PI.Leave, NumCh8ScS.Leave, NumCh8ScC.Leave
+        Dim pos As Integer
+        Dim UpDownBoxBase As System.Windows.Forms.NumericUpDown
+        Dim data As Decimal
+        Dim entry As String
+
+        ' The handlers are detached while this runs, so Leave events raised by the linked boxes
+        ' being rewritten or disabled do not re-enter it.
+        RemoveHandler NumCh8TD.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8TW.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8TP.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8PW.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8PP.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8PD.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8PI.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8ScS.Leave, AddressOf Ch8Times_Leave
+        RemoveHandler NumCh8ScC.Leave, AddressOf Ch8Times_Leave
+
+        UpDownBoxBase = CType(sender, System.Windows.Forms.NumericUpDown)
+        pos = UpDownBoxBase.Tag
+        ' If Text does not parse, data stays 0.
+        Decimal.TryParse(UpDownBoxBase.Text, data)
+
+        ' The box shows the value in the chosen unit, and dividing by the unit factor gives the
+        ' stored form. For example, 5 with a factor of 1000 is stored as "0.005". Only a changed
+        ' string is sent.
+        entry = (data / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)).ToString()
+        If STRINGData(pos) <> entry Then Ch8TimeChange(pos, entry, sender)
+
+        AddHandler NumCh8TD.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8TW.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8TP.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8PW.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8PP.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8PD.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8PI.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8ScS.Leave, AddressOf Ch8Times_Leave
+        AddHandler NumCh8ScC.Leave, AddressOf Ch8Times_Leave
+    End Sub
+    Private Sub Ch8TimeChange(ByVal pos As Integer, ByVal time As String, ByVal sender As Object)
+        ' The channel is held off on the instrument while the linked values are sent. It is
+        ' switched back on at the end when its box is checked.
+        If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 0)
+        STRINGData(pos) = time
+
+        comm.SendString(pos, STRINGData(pos))
+        If ckCh8SquareAll.Checked And ckCh8SquarePW.Checked Then
+            ' Each range is one 8-slot block. Every branch maps pos into &H8C–&H93, the slot
+            ' Ch8PWchange writes as pulse period and from which Ch8Allchange derives pos-24 and
+            ' pos-32. For example, &H85 + 8 = &H8D and &H7D + 16 = &H8D.
+            If pos > &H83 And pos < &H8C Then
+                ' Ch8PWchange runs first because Ch8Allchange reads NumCh8PP, which Ch8PWchange
+                ' has just rewritten.
+                Ch8PWchange(pos + 8)
+                Ch8Allchange(pos + 8)
+            ElseIf pos > &H7B And pos < &H84 Then
+                Ch8PWchange(pos + 16)
+                Ch8Allchange(pos + 16)
+            ElseIf pos > &H93 And pos < &H9C Then
+                Ch8PWchange(pos - 8)
+                Ch8Allchange(pos - 8)
+            ElseIf pos > &H63 And pos < &H6C Then
+                ' A change in this block only feeds the train values, so only Ch8Allchange is
+                ' called.
+                Ch8Allchange(pos + 40)
+            End If
+        ElseIf ckCh8SquareAll.Checked Then
+            If pos > &H8B And pos < &H94 Then
+                Ch8Allchange(pos)
+            ElseIf pos > &H63 And pos < &H6C Then
+                Ch8Allchange(pos + 40)
+            End If
+
+        ElseIf ckCh8SquarePW.Checked Then
+            If pos > &H83 And pos < &H8C Then
+                Ch8PWchange(pos + 8)
+            ElseIf pos > &H7B And pos < &H84 Then
+                Ch8PWchange(pos + 16)
+            ElseIf pos > &H93 And pos < &H9C Then
+                Ch8PWchange(pos - 8)
+            End If
+        End If
+        If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 1)
+        Update_TimeCalc(sender)
+        Ch8CheckTimes()
+
+    End Sub
+
+    Private Sub Ch8Volts_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumCh8AO.MouseUp, NumCh8AN.MouseUp, NumCh8AC.MouseUp, NumCh8AP.MouseUp, NumCh8AS.MouseUp
+        Dim UpDownBoxBase As System.Windows.Forms.NumericUpDown
+        UpDownBoxBase = CType(sender, System.Windows.Forms.NumericUpDown)
+        ' The handler detaches itself during the update and reattaches afterwards.
+        RemoveHandler UpDownBoxBase.MouseUp, AddressOf Ch8Volts_MouseUp
+        Ch8VoltsChanged(sender)
+        AddHandler UpDownBoxBase.MouseUp, AddressOf Ch8Volts_MouseUp
+    End Sub
+    Private Sub Ch8Volts_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NumCh8AO.KeyUp, NumCh8AN.KeyUp, NumCh8AC.KeyUp, NumCh8AP.KeyUp, NumCh8AS.KeyUp
+        Dim UpDownBoxBase As System.Windows.Forms.NumericUpDown
+        UpDownBoxBase = CType(sender, System.Windows.Forms.NumericUpDown)
+        RemoveHandler UpDownBoxBase.KeyUp, AddressOf Ch8Volts_KeyUp
+        ' Only Return, Up and Down commit a value from the keyboard. Other keys wait for MouseUp
+        ' or Leave.
+        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then Ch8VoltsChanged(sender)
+        AddHandler UpDownBoxBase.KeyUp, AddressOf Ch8Volts_KeyUp
+    End Sub
+
+    Private Sub Ch8Volts_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumCh8AO.Leave, NumCh8AN.Leave, NumCh8AC.Leave, NumCh8AP.Leave, NumCh8AS.Leave
+        Dim UpDownBoxBase As System.Windows.Forms.NumericUpDown
+        UpDownBoxBase = CType(sender, System.Windows.Forms.NumericUpDown)
+        RemoveHandler UpDownBoxBase.Leave, AddressOf Ch8Volts_Leave
+        Ch8VoltsChanged(sender)
+        AddHandler UpDownBoxBase.Leave, AddressOf Ch8Volts_Leave
+    End Sub
+
+    Private Sub ckCh8BiPulse_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckCh8BiPulse.CheckedChanged
+        Dim chkBoxBase As System.Windows.Forms.CheckBox
+        chkBoxBase = CType(sender, System.Windows.Forms.CheckBox)
+        Dim pos As Integer = chkBoxBase.Tag
+        If ckCh8BiPulse.Checked Then
+
+            ' Amplitudes are offset words with 32768 as zero, so the negative phase mirrors the
+            ' positive about 32768. For example, 40000 gives 25536.
+            WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
+            NumCh8AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh8.SelectedIndex)
+            comm.SendWord(pos + 8, WORDData(pos + 8))
+            NumCh8AN.Enabled = False
+        Else
+            NumCh8AN.Enabled = True
+        End If
+    End Sub
+    Private Sub Ch8VoltsChanged(ByVal sender As Object)
+        Dim pos As Integer
+        Dim UpDownBoxBase As System.Windows.Forms.NumericUpDown
+        Dim data As Integer
+
+        UpDownBoxBase = CType(sender, System.Windows.Forms.NumericUpDown)
+        pos = UpDownBoxBase.Tag
+
+        ' Converts the shown value to an offset word. For example, 2.5 with a vf of 1000 gives
+        ' 35268. With Option Strict Off the Decimal is rounded to Integer here.
+        data = UpDownBoxBase.Value * vf(cbVUnitsCh8.SelectedIndex) + 32768
+        If WORDData(pos) <> data Then
+            WORDData(pos) = UpDownBoxBase.Value * vf(cbVUnitsCh8.SelectedIndex) + 32768  'setting the usbudint value in the datafile
+            comm.SendWord(pos, WORDData(pos))
+            If ckCh8BiPulse.Checked Then
+                WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
+                ' The mirrored value must fall within NumCh8AN's Minimum and Maximum, or the
+                ' assignment throws.
+                NumCh8AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh8.SelectedIndex)
+                comm.SendWord(pos + 8, WORDData(pos + 8))
+                NumCh8AN.Enabled = False
+            Else
+                NumCh8AN.Enabled = True
+            End If
+
+        End If
+    End Sub
+
+    Private Sub imgCh8Status_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgCh8Status.Click
+        Dim strError As String = Ch8CheckTimes()
+        ' Serr is empty when every check passes, so the box appears only with at least one
+        ' message.
+        If strError.Length > 2 Then MsgBox(strError, MsgBoxStyle.OkOnly, "Timing Error")
+    End Sub
+
+
+    Private Sub ckCh8SquarePW_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckCh8SquarePW.CheckedChanged
+        Dim chkBoxBase As System.Windows.Forms.CheckBox
+        chkBoxBase = CType(sender, System.Windows.Forms.CheckBox)
+        Dim pos As Integer = chkBoxBase.Tag
+        Ch8PWchange(pos)
+    End Sub
+    Private Sub Ch8PWchange(ByVal pos As Integer)
+        Dim pwidth, pinterph, pdelay As Decimal    'variables
+
+        If ckCh8SquarePW.Checked Then 'square wave
+            If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 0)
+
+            Decimal.TryParse(Me.NumCh8PW.Text, pwidth)
+            Decimal.TryParse(Me.NumCh8PD.Text, pdelay)
+
+            If CbCh8Wave.SelectedIndex = 0 Then
+                Decimal.TryParse(Me.NumCh8PI.Text, pinterph)
+            Else : pinterph = 0
+            End If
+            ' Pulse period is 2 × width + interphase + delay, rounded to 3 places. For example, PW
+            ' 0.1, PI 0.05 and PD 0.2 give 0.45. Interphase counts only when CbCh8Wave index is 0.
+            STRINGData(pos) = Math.Round(pwidth * 2 + pinterph + pdelay, 3).ToString()
+            comm.SendString(pos, STRINGData(pos))
+            ' VB passes the property ByRef through a temporary and writes the parsed number back
+            ' into Value afterwards. A failed parse writes 0.
+            Decimal.TryParse(STRINGData(pos), Me.NumCh8PP.Value)
+            Me.NumCh8PP.Enabled = False
+
+            Ch8CheckTimes()
+            If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 1)
+        Else
+            Me.NumCh8PP.Enabled = True
+        End If
+    End Sub
+    Private Sub ckCh8SquareAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckCh8SquareAll.CheckedChanged
+        Dim chkBoxBase As System.Windows.Forms.CheckBox
+        chkBoxBase = CType(sender, System.Windows.Forms.CheckBox)
+        Dim pos As Integer = chkBoxBase.Tag
+        Ch8Allchange(pos)
+    End Sub
+    Private Sub Ch8Allchange(ByVal pos As Integer)
+        Dim period, delay As Decimal    'variables
+
+        If ckCh8SquareAll.Checked Then 'square wave
+            If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 0)
+
+            Decimal.TryParse(Me.NumCh8PP.Text, period)
+            Decimal.TryParse(Me.NumCh8TD.Text, delay)
+
+            ' Train period becomes pulse period + train delay, and train width becomes the pulse
+            ' period. For example, PP 0.45 and TD 1 give TP 1.45 and TW 0.45, which meet both
+            ' train checks in Ch8CheckTimes exactly.
+            STRINGData(pos - 24) = Math.Round(period + delay, 3).ToString()
+            STRINGData(pos - 32) = Math.Round(period, 3).ToString()
+
+            comm.SendString(pos - 24, STRINGData(pos - 24))
+            Decimal.TryParse(STRINGData(pos - 24), Me.NumCh8TP.Value)
+            Me.NumCh8TP.Enabled = False
+            comm.SendString(pos - 32, STRINGData(pos - 32))
+            Decimal.TryParse(STRINGData(pos - 32), Me.NumCh8TW.Value)
+            Me.NumCh8TW.Enabled = False
+            Ch8CheckTimes()
+            If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 1)
+        Else
+            Me.NumCh8TP.Enabled = True
+            Me.NumCh8TW.Enabled = True
+        End If
+    End Sub
+    Private Sub rbCh8Sdec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbCh8Sdec.CheckedChanged
+        Dim pos As Integer = rbCh8Sdec.Tag
+        RemoveHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh8Sdec_CheckedChanged
+        ' Also runs on uncheck, so the byte always mirrors the button state.
+        If rbCh8Sdec.Checked Then
+            BYTEData(pos) = 1
+        Else
+            BYTEData(pos) = 0
+        End If
+        comm.Sendbyte(pos, BYTEData(pos))
+        AddHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh8Sdec_CheckedChanged
+    End Sub
+    ''' <summary>
+    ''' Commits on mouse release rather than on ValueChanged.
+    ''' </summary>
+    Private Sub Ch8Time_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumCh8TD.MouseUp, NumCh8TW.MouseUp, NumCh8TP.MouseUp, NumCh8PW.MouseUp, NumCh8PP.MouseUp, NumCh8PI.MouseUp, NumCh8PD.MouseUp, NumCh8ScS.MouseUp, NumCh8ScC.MouseUp
+        RemoveHandler NumCh8TD.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8TW.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8TP.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8PW.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8PP.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8PD.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8PI.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8ScS.MouseUp, AddressOf Ch8Time_MouseUp
+        RemoveHandler NumCh8ScC.MouseUp, AddressOf Ch8Time_MouseUp
+        Dim d As Decimal
+        Dim s As NumericUpDown = CType(sender, NumericUpDown)
+        Dim pos As Integer = s.Tag
+        Decimal.TryParse(s.Text, d)
+        ' Converts back to the stored base using frmUnitsRes.cbUnitsCh8; this index must match the
+        ' ResUnits value used when loading.
+        Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)).ToString
+        ' Compared as text, so the same value with different trailing zeros, such as 1.5 and 1.50,
+        ' counts as a change and is resent.
+        If STRINGData(pos) <> str Then
+            Ch8TimeChange(pos, str, sender)
+        End If
+        AddHandler NumCh8TD.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8TW.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8TP.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8PW.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8PP.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8PD.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8PI.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8ScS.MouseUp, AddressOf Ch8Time_MouseUp
+        AddHandler NumCh8ScC.MouseUp, AddressOf Ch8Time_MouseUp
+    End Sub
+    Private Sub Ch8Times_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NumCh8TD.KeyUp, NumCh8TW.KeyUp, NumCh8TP.KeyUp, NumCh8PW.KeyUp, NumCh8PP.KeyUp, NumCh8PI.KeyUp, NumCh8PD.KeyUp, NumCh8ScS.KeyUp, NumCh8ScC.KeyUp
+        RemoveHandler NumCh8TD.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8TW.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8TP.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8PW.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8PP.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8PD.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8PI.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8ScS.KeyUp, AddressOf Ch8Times_KeyUp
+        RemoveHandler NumCh8ScC.KeyUp, AddressOf Ch8Times_KeyUp
+        ' Only Enter and the arrow keys commit; typing digits alone sends nothing.
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
+            Dim d As Decimal
+            Dim s As NumericUpDown = CType(sender, NumericUpDown)
+            Dim pos As Integer = s.Tag
+            Decimal.TryParse(s.Text, d)
+            Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)).ToString
+            If STRINGData(pos) <> str Then
+                Ch8TimeChange(pos, str, sender)
+            End If
+        End If
+        AddHandler NumCh8TD.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8TW.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8TP.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8PW.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8PP.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8PD.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8PI.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8ScS.KeyUp, AddressOf Ch8Times_KeyUp
+        AddHandler NumCh8ScC.KeyUp, AddressOf Ch8Times_KeyUp
+    End Sub
+
 End Class

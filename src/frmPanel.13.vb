@@ -332,7 +332,7 @@ Partial Public Class frmPanel
         RemoveHandler rbCh5Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         RemoveHandler rbCh6Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         RemoveHandler rbCh7Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
-        RemoveHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
+        RemoveHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh8Sdec_CheckedChanged
 
         ' Known defaults (units 1, multiplier 0) for the first Units_Changed pass, which runs
         ' before any channel value is loaded.
@@ -511,7 +511,7 @@ Partial Public Class frmPanel
         AddHandler rbCh5Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         AddHandler rbCh6Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         AddHandler rbCh7Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
-        AddHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
+        AddHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh8Sdec_CheckedChanged
 
         NoComms = False
     End Sub
@@ -535,6 +535,18 @@ Partial Public Class frmPanel
         Me.Visible = False
         ' Keeps the main form's menu check mark in step with the panel's visibility.
         frmMain.InstrumentControlsToolStripMenuItem.Checked = False
+    End Sub
+
+    ''' <summary>
+    ''' The View menu's channel items belong to the panel: they are shown when it loads and hidden
+    ''' when it is disposed.
+    ''' </summary>
+    Private Sub frmPanel_Load(sender As Object, e As EventArgs) Handles Me.Load
+        frmMain.DispChChecks()
+    End Sub
+
+    Private Sub frmPanel_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        frmMain.HideChChecks()
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click

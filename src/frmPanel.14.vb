@@ -629,5 +629,41 @@ Partial Public Class frmPanel
         Update_TimeCalc(sender)
     End Sub
 
+    ''' <summary>
+    ''' A tick on any output box sets or clears that box's own bit in its channel's output byte
+    ''' and sends the byte.
+    ''' </summary>
+    Private Sub Output_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles Ch1O1.CheckedChanged, Ch1O2.CheckedChanged, Ch1O3.CheckedChanged, Ch1O4.CheckedChanged, _
+        Ch1O5.CheckedChanged, Ch1O6.CheckedChanged, Ch1O7.CheckedChanged, Ch1O8.CheckedChanged, _
+        Ch2O1.CheckedChanged, Ch2O2.CheckedChanged, Ch2O3.CheckedChanged, Ch2O4.CheckedChanged, _
+        Ch2O5.CheckedChanged, Ch2O6.CheckedChanged, Ch2O7.CheckedChanged, Ch2O8.CheckedChanged, _
+        Ch3O1.CheckedChanged, Ch3O2.CheckedChanged, Ch3O3.CheckedChanged, Ch3O4.CheckedChanged, _
+        Ch3O5.CheckedChanged, Ch3O6.CheckedChanged, Ch3O7.CheckedChanged, Ch3O8.CheckedChanged, _
+        Ch4O1.CheckedChanged, Ch4O2.CheckedChanged, Ch4O3.CheckedChanged, Ch4O4.CheckedChanged, _
+        Ch4O5.CheckedChanged, Ch4O6.CheckedChanged, Ch4O7.CheckedChanged, Ch4O8.CheckedChanged, _
+        Ch5O1.CheckedChanged, Ch5O2.CheckedChanged, Ch5O3.CheckedChanged, Ch5O4.CheckedChanged, _
+        Ch5O5.CheckedChanged, Ch5O6.CheckedChanged, Ch5O7.CheckedChanged, Ch5O8.CheckedChanged, _
+        Ch6O1.CheckedChanged, Ch6O2.CheckedChanged, Ch6O3.CheckedChanged, Ch6O4.CheckedChanged, _
+        Ch6O5.CheckedChanged, Ch6O6.CheckedChanged, Ch6O7.CheckedChanged, Ch6O8.CheckedChanged, _
+        Ch7O1.CheckedChanged, Ch7O2.CheckedChanged, Ch7O3.CheckedChanged, Ch7O4.CheckedChanged, _
+        Ch7O5.CheckedChanged, Ch7O6.CheckedChanged, Ch7O7.CheckedChanged, Ch7O8.CheckedChanged, _
+        Ch8O1.CheckedChanged, Ch8O2.CheckedChanged, Ch8O3.CheckedChanged, Ch8O4.CheckedChanged, _
+        Ch8O5.CheckedChanged, Ch8O6.CheckedChanged, Ch8O7.CheckedChanged, Ch8O8.CheckedChanged
+        Dim ctrl As CheckBox = DirectCast(sender, CheckBox)
+        ' The box is named "Ch<n>O<I>": channel n (1 to 8) keeps its output byte at BYTEData(55 +
+        ' n), and I is the bit as ExamineBit numbers it (1 = least significant), so Ch3O2 is bit
+        ' value 2 of BYTEData(58). Only this box's bit changes, so LoadForm setting the boxes one
+        ' by one from the byte leaves the byte as it was.
+        Dim pos As Integer = 55 + Convert.ToInt32(Strings.Mid(ctrl.Name, 3, 1))
+        Dim mask As Integer = Convert.ToInt32(Math.Pow(2, Convert.ToInt32(Strings.Right(ctrl.Name, 1)) - 1))
+        If ctrl.Checked Then
+            BYTEData(pos) = CByte(BYTEData(pos) Or mask)
+        Else
+            BYTEData(pos) = CByte(BYTEData(pos) And Not mask)
+        End If
+        comm.Sendbyte(pos, BYTEData(pos))
+    End Sub
+
 
 End Class
