@@ -332,7 +332,7 @@ Partial Public Class frmPanel
         RemoveHandler rbCh5Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         RemoveHandler rbCh6Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         RemoveHandler rbCh7Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
-        RemoveHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh8Sdec_CheckedChanged
+        RemoveHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
 
         ' Known defaults (units 1, multiplier 0) for the first Units_Changed pass, which runs
         ' before any channel value is loaded.
@@ -511,7 +511,7 @@ Partial Public Class frmPanel
         AddHandler rbCh5Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         AddHandler rbCh6Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         AddHandler rbCh7Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
-        AddHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh8Sdec_CheckedChanged
+        AddHandler rbCh8Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
 
         NoComms = False
     End Sub
