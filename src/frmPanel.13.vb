@@ -537,6 +537,18 @@ Partial Public Class frmPanel
         frmMain.InstrumentControlsToolStripMenuItem.Checked = False
     End Sub
 
+    ''' <summary>
+    ''' The View menu's channel items belong to the panel: they are shown when it loads and hidden
+    ''' when it is disposed.
+    ''' </summary>
+    Private Sub frmPanel_Load(sender As Object, e As EventArgs) Handles Me.Load
+        frmMain.DispChChecks()
+    End Sub
+
+    Private Sub frmPanel_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        frmMain.HideChChecks()
+    End Sub
+
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
 
         ' sender is the menu item; its owner strip's SourceControl is the control the menu was
