@@ -26,6 +26,8 @@ Public Class MainWindowTests
         App.Connected()
         Ui.Run(Sub()
                    Dim units = Forms.frmUnitsRes, panel = Forms.frmPanel
+                   ' A load leaves the window shown; its user closes it first.
+                   If units.Visible Then units.Close()
                    Forms.frmMain.UnitsAndResolutionToolStripMenuItem.PerformClick()
                    Assert.True(units.Visible)
                    Dim ms As Decimal = Decimal.Parse(CaldaRen.STRINGData(108), Globalization.CultureInfo.InvariantCulture)
