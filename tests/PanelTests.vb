@@ -172,6 +172,7 @@ Public Class PanelTests
                    Dim p = Forms.frmPanel
                    For ch = 1 To 8
                        Dim units = Find(Of ComboBox)("cbUnitsCh" & ch, Forms.frmUnitsRes), volts = Find(Of ComboBox)("cbVUnitsCh" & ch)
+                       Find(Of ComboBox)("CbCh" & ch & "Res", Forms.frmUnitsRes).SelectedIndex = 0
                        units.SelectedIndex = 0
                        volts.SelectedIndex = 1
                        RightClick(Num(ch, "TW"))
