@@ -350,6 +350,7 @@ lSkip:
         Next
 
         InstrumentControlsToolStripMenuItem.Checked = False
+        UnitsAndResolutionToolStripMenuItem.Checked = False
         MonitorCommsToolStripMenuItem.Checked = False
     End Sub
 
