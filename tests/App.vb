@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports Model3800.My.MyProject
 
 ''' <summary>
@@ -6,15 +7,19 @@ Imports Model3800.My.MyProject
 ''' </summary>
 Friend Module App
     ''' <summary>
-    ''' Closes the running program, if any, and starts it again, with the instrument attached or not.
+    ''' Starts the program anew, as a new process of it would start: none of its forms yet and its
+    ''' module state as declared; then its main form is shown, with the instrument attached or not.
     ''' </summary>
     Friend Sub Start(Optional ByVal attached As Boolean = True)
         Ui.Run(Sub()
-                   If Forms.frmMain.Visible Then Forms.frmMain.Close()
-                   ' What a new process starts with; closing told the instrument to go back to its
-                   ' front panel, and its user sets it to computer control again.
-                   CaldaRen.myDeviceDetected = False
-                   CaldaRen.Connected = False
+                   ' The main form goes last: its children and dialogs still reach it as they go.
+                   For Each field In Forms.GetType().GetFields().Where(Function(f) GetType(Form).IsAssignableFrom(f.FieldType)).OrderBy(Function(f) f.Name = "m_frmMain")
+                       Dim form = CType(field.GetValue(Forms), Form)
+                       If form IsNot Nothing Then form.Dispose()
+                       field.SetValue(Forms, Nothing)
+                   Next
+                   GetType(CaldaRen).TypeInitializer.Invoke(Nothing, Nothing)
+                   ' Its user has set the instrument to computer control.
                    Device.SetByte(197, 1)
                    Environment.SetEnvironmentVariable("MODEL3800_NO_DEVICE", If(attached, Nothing, "1"))
                    Ui.Clear()
@@ -23,11 +28,12 @@ Friend Module App
                End Sub)
     End Sub
 
-    ''' <summary>Starts the program unless it is running connected to the instrument.</summary>
+    ''' <summary>
+    ''' Starts the program anew against the instrument as it is when switched on.
+    ''' </summary>
     Friend Sub Connected()
-        Dim running As Boolean
-        Ui.Run(Sub() running = Forms.frmMain.Visible AndAlso CaldaRen.Connected AndAlso Forms.frmMain.btConnected.Visible)
-        If Not running Then Start()
+        Device.Reset()
+        Start()
         Ui.Clear()
     End Sub
 End Module

@@ -47,6 +47,19 @@ Friend Module Device
         Ask(Frame(&HD6, pos, value.ToString("X4")), 8)
     End Sub
 
+    ''' <summary>The instrument's memory as when it is switched on; its flash slots stay.</summary>
+    Friend Sub Reset()
+        For pos = 0 To 199
+            SetByte(pos, If(pos = 197, 1, 0))
+        Next
+        For pos = 0 To 39
+            SetWord(pos, 32768)
+        Next
+        For pos = 100 To 189
+            SetString(pos, "")
+        Next
+    End Sub
+
     Friend Sub SetString(ByVal pos As Integer, ByVal value As String)
         Ask(Frame(&HD7, pos, value), CUInt(value.Length + 5))
     End Sub
