@@ -3,6 +3,7 @@ Public Class UsbTests
 
     <Fact>
     Public Sub TheInstrumentIsFoundOpenedAndAnswersAGetByte()
+        Device.Reset()
         Dim path As String = ""
         Assert.True(New DeviceManagement().FindDeviceFromGuid(InstrumentGuid, path))
         Dim usb As New WinUsbDevice()
