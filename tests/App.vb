@@ -28,6 +28,11 @@ Friend Module App
                End Sub)
     End Sub
 
+    ''' <summary>A control of the panel, or of the given form, by name.</summary>
+    Friend Function Find(Of T As Control)(ByVal name As String, Optional ByVal form As Form = Nothing) As T
+        Return DirectCast(If(form, Forms.frmPanel).Controls.Find(name, True)(0), T)
+    End Function
+
     ''' <summary>
     ''' Starts the program anew against the instrument as it is when switched on.
     ''' </summary>

@@ -139,10 +139,6 @@ Public Class Channel8Tests
                End Sub)
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal name As String) As T
-        Return DirectCast(Forms.frmPanel.Controls.Find(name, True)(0), T)
-    End Function
-
     ' The panel hears a committed value through the box's own events; these are raised as the
     ' control raises them.
     Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)

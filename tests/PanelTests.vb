@@ -242,10 +242,6 @@ Public Class PanelTests
                End Sub)
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal name As String, Optional ByVal form As Form = Nothing) As T
-        Return DirectCast(If(form, Forms.frmPanel).Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Function Num(ByVal ch As Integer, ByVal field As String) As NumericUpDown
         Return Find(Of NumericUpDown)("NumCh" & ch & field)
     End Function

@@ -33,10 +33,6 @@ Public Class ToolsAndWindowTests
         Return Forms.frmPanel
     End Function
 
-    Private Shared Function Field(Of T As Control)(ByVal name As String) As T
-        Return CType(Forms.frmPanel.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Sub Click(ByVal c As Control)
         GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
@@ -51,11 +47,11 @@ Public Class ToolsAndWindowTests
                    m.OptionsToolStripMenuItem.PerformClick()
                    If m.Enable.Visible Then m.Enable.PerformClick()
                    For n = 1 To 8
-                       Field(Of CheckBox)("ckCh" & n & "Stat").Checked = True
-                       Field(Of ComboBox)("CbCh" & n & "Trig").SelectedIndex = 1
+                       Find(Of CheckBox)("ckCh" & n & "Stat").Checked = True
+                       Find(Of ComboBox)("CbCh" & n & "Trig").SelectedIndex = 1
                        Device.SetByte(7 + n, 0)
                        Dim before = Played()
-                       Field(Of Button)("btnCh" & n & "Mtrig").PerformClick()
+                       Find(Of Button)("btnCh" & n & "Mtrig").PerformClick()
                        Assert.Equal(1, Device.GetByte(7 + n))
                        Assert.NotSame(before, Played())
                    Next
