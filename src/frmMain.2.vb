@@ -291,7 +291,11 @@ lSkip:
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
-
+        CopyToolStripMenuItem_Click(sender, e)
+        Dim croActive As Control = Me.ActiveMdiChild.ActiveControl
+        ' Mono's NumericUpDown writes its value back into any text it is given, so its edit box is emptied.
+        If TypeOf croActive Is UpDownBase Then croActive = croActive.Controls.OfType(Of TextBox)().Single()
+        croActive.Text = ""
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
@@ -306,7 +310,7 @@ lSkip:
         Dim iData As IDataObject = Clipboard.GetDataObject()
         Dim activeChild As Form = Me.ActiveMdiChild
         Dim croActive As Control = activeChild.ActiveControl
-        If iData.GetDataPresent(DataFormats.Text) Then
+        If iData IsNot Nothing AndAlso iData.GetDataPresent(DataFormats.Text) Then
             ' Replaces the whole text of the active control rather than inserting at the caret.
             croActive.Text = CType(iData.GetData(DataFormats.Text), String)
         Else

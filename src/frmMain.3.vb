@@ -215,7 +215,7 @@ Partial Public Class frmMain
         frmUnitsRes.Enabled = True
     End Sub
 
-    Private Sub frmMain_Close(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmMain_Close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosed
 
         Try
 
@@ -242,6 +242,9 @@ Partial Public Class frmMain
         ' Visibility follows the menu item's checked state, so the item and the form stay in step.
         ' LoadForm runs on every click, including when the form is hidden.
         frmUnitsRes.Visible = UnitsAndResolutionToolStripMenuItem.Checked
+        ' Mono leaves a re-shown MDI child under the others; SendToBack then BringToFront restacks it.
+        frmUnitsRes.SendToBack()
+        frmUnitsRes.BringToFront()
         frmUnitsRes.LoadForm()
     End Sub
 

@@ -555,7 +555,7 @@ Partial Public Class frmPanel
         ' opened on.
         Dim myItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         Dim myCms As ContextMenuStrip = CType(myItem.Owner, ContextMenuStrip)
-        Dim sourceControl As Control = myCms.SourceControl
+        Dim sourceControl As Control = FieldOf(myCms)
         If sourceControl.Text IsNot "" Then
             ' SetDataObject with a single argument places data that is not kept once the
             ' application exits.

@@ -15,9 +15,9 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
 
-        If the_clipboard.GetDataPresent(DataFormats.Text) Then
+        If the_clipboard IsNot Nothing AndAlso the_clipboard.GetDataPresent(DataFormats.Text) Then
             ' The whole clipboard text goes into the control the menu was opened on. Only text
             ' format is accepted, and anything else leaves the control unchanged.
             TheControl.Text = CStr(the_clipboard.GetData(DataFormats.Text))
@@ -25,6 +25,16 @@ Partial Public Class frmPanel
             MsgBox("Could not retrieve data off the clipboard.")
         End If
     End Sub
+
+    ''' <summary>
+    ''' The field a field menu was opened on. Mono opens it from the field's spinner, a part of
+    ''' the NumericUpDown, and the NumericUpDown is returned then.
+    ''' </summary>
+    Private Function FieldOf(ByVal menu As ContextMenuStrip) As Control
+        If TypeOf menu.SourceControl.Parent Is NumericUpDown Then Return menu.SourceControl.Parent
+        Return menu.SourceControl
+    End Function
+
     ''' <summary>
     ''' Returns the resolution index chosen on frmUnitsRes for the channel panel that holds
     ''' TheControl. It returns -1 if nothing is selected, and 999 when the parent is not Panel1 to
@@ -93,7 +103,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         ' ChangeTimeScaling sets the step on Me.ActiveControl, not on TheControl, so the source
         ' control must take focus first.
         TheControl.Focus()
@@ -109,7 +119,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeTimeScaling(10, TheControl)
     End Sub
@@ -121,7 +131,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeTimeScaling(100, TheControl)
 
@@ -135,7 +145,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeTimeScaling(1000, TheControl)
     End Sub
@@ -147,7 +157,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeTimeScaling(10000, TheControl)
     End Sub
@@ -196,7 +206,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeVoltScaling(1, TheControl)
     End Sub
@@ -209,7 +219,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeVoltScaling(10, TheControl)
     End Sub
@@ -221,7 +231,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeVoltScaling(100, TheControl)
 
@@ -235,7 +245,7 @@ Partial Public Class frmPanel
 
         menu = CType(menuitem.Owner, ContextMenuStrip)
 
-        TheControl = menu.SourceControl
+        TheControl = FieldOf(menu)
         TheControl.Focus()
         ChangeVoltScaling(1000, TheControl)
 
@@ -607,25 +617,25 @@ Partial Public Class frmPanel
     ''' A click on any time field of any channel recalculates the timing.
     ''' </summary>
     Private Sub Time_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
-        Handles NumCh1PI.MouseClick, NumCh2PI.MouseClick, NumCh3PI.MouseClick, _
-        NumCh4PI.MouseClick, NumCh5PI.MouseClick, NumCh6PI.MouseClick, NumCh7PI.MouseClick, _
-        NumCh8PI.MouseClick, NumCh1ScS.MouseClick, NumCh2ScS.MouseClick, NumCh3ScS.MouseClick, _
-        NumCh4ScS.MouseClick, NumCh5ScS.MouseClick, NumCh6ScS.MouseClick, NumCh7ScS.MouseClick, _
-        NumCh8ScS.MouseClick, NumCh1ScC.MouseClick, NumCh2ScC.MouseClick, NumCh3ScC.MouseClick, _
-        NumCh4ScC.MouseClick, NumCh5ScC.MouseClick, NumCh6ScC.MouseClick, NumCh7ScC.MouseClick, _
-        NumCh8ScC.MouseClick, NumCh1PP.MouseClick, NumCh2PP.MouseClick, NumCh3PP.MouseClick, _
-        NumCh4PP.MouseClick, NumCh5PP.MouseClick, NumCh6PP.MouseClick, NumCh7PP.MouseClick, _
-        NumCh8PP.MouseClick, NumCh1PW.MouseClick, NumCh2PW.MouseClick, NumCh3PW.MouseClick, _
-        NumCh4PW.MouseClick, NumCh5PW.MouseClick, NumCh6PW.MouseClick, NumCh7PW.MouseClick, _
-        NumCh8PW.MouseClick, NumCh1PD.MouseClick, NumCh2PD.MouseClick, NumCh3PD.MouseClick, _
-        NumCh4PD.MouseClick, NumCh5PD.MouseClick, NumCh6PD.MouseClick, NumCh7PD.MouseClick, _
-        NumCh8PD.MouseClick, NumCh1TP.MouseClick, NumCh2TP.MouseClick, NumCh3TP.MouseClick, _
-        NumCh4TP.MouseClick, NumCh5TP.MouseClick, NumCh6TP.MouseClick, NumCh7TP.MouseClick, _
-        NumCh8TP.MouseClick, NumCh1TW.MouseClick, NumCh2TW.MouseClick, NumCh3TW.MouseClick, _
-        NumCh4TW.MouseClick, NumCh5TW.MouseClick, NumCh6TW.MouseClick, NumCh7TW.MouseClick, _
-        NumCh8TW.MouseClick, NumCh1TD.MouseClick, NumCh2TD.MouseClick, NumCh3TD.MouseClick, _
-        NumCh4TD.MouseClick, NumCh5TD.MouseClick, NumCh6TD.MouseClick, NumCh7TD.MouseClick, _
-        NumCh8TD.MouseClick
+        Handles NumCh1PI.MouseUp, NumCh2PI.MouseUp, NumCh3PI.MouseUp, _
+        NumCh4PI.MouseUp, NumCh5PI.MouseUp, NumCh6PI.MouseUp, NumCh7PI.MouseUp, _
+        NumCh8PI.MouseUp, NumCh1ScS.MouseUp, NumCh2ScS.MouseUp, NumCh3ScS.MouseUp, _
+        NumCh4ScS.MouseUp, NumCh5ScS.MouseUp, NumCh6ScS.MouseUp, NumCh7ScS.MouseUp, _
+        NumCh8ScS.MouseUp, NumCh1ScC.MouseUp, NumCh2ScC.MouseUp, NumCh3ScC.MouseUp, _
+        NumCh4ScC.MouseUp, NumCh5ScC.MouseUp, NumCh6ScC.MouseUp, NumCh7ScC.MouseUp, _
+        NumCh8ScC.MouseUp, NumCh1PP.MouseUp, NumCh2PP.MouseUp, NumCh3PP.MouseUp, _
+        NumCh4PP.MouseUp, NumCh5PP.MouseUp, NumCh6PP.MouseUp, NumCh7PP.MouseUp, _
+        NumCh8PP.MouseUp, NumCh1PW.MouseUp, NumCh2PW.MouseUp, NumCh3PW.MouseUp, _
+        NumCh4PW.MouseUp, NumCh5PW.MouseUp, NumCh6PW.MouseUp, NumCh7PW.MouseUp, _
+        NumCh8PW.MouseUp, NumCh1PD.MouseUp, NumCh2PD.MouseUp, NumCh3PD.MouseUp, _
+        NumCh4PD.MouseUp, NumCh5PD.MouseUp, NumCh6PD.MouseUp, NumCh7PD.MouseUp, _
+        NumCh8PD.MouseUp, NumCh1TP.MouseUp, NumCh2TP.MouseUp, NumCh3TP.MouseUp, _
+        NumCh4TP.MouseUp, NumCh5TP.MouseUp, NumCh6TP.MouseUp, NumCh7TP.MouseUp, _
+        NumCh8TP.MouseUp, NumCh1TW.MouseUp, NumCh2TW.MouseUp, NumCh3TW.MouseUp, _
+        NumCh4TW.MouseUp, NumCh5TW.MouseUp, NumCh6TW.MouseUp, NumCh7TW.MouseUp, _
+        NumCh8TW.MouseUp, NumCh1TD.MouseUp, NumCh2TD.MouseUp, NumCh3TD.MouseUp, _
+        NumCh4TD.MouseUp, NumCh5TD.MouseUp, NumCh6TD.MouseUp, NumCh7TD.MouseUp, _
+        NumCh8TD.MouseUp
         Update_TimeCalc(sender)
     End Sub
 

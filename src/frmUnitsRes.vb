@@ -19,8 +19,10 @@ Public Class frmUnitsRes
             TempUM(Ch).SelectedIndex = ResUnits(Ch)
             TempMuM(Ch).SelectedIndex = ResMul(Ch)
             ' The resolution comes from the instrument's TimingResolution row, capped at the last
-            ' item as frmPanel.LoadForm caps its combos.
+            ' item as frmPanel.LoadForm caps its combos, and is stored into ResRes as CheckByte
+            ' stores it, so that the panel's load scales its times with it.
             TempM(Ch).SelectedIndex = Math.Min(BYTEData(72 + Ch), 3)
+            ResRes(Ch) = TempM(Ch).SelectedIndex
         Next
         loading = False
     End Sub

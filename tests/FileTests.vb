@@ -62,8 +62,12 @@ Public Class FileTests
                    CaldaRen.STRINGData(109) = "12.5"
                    ' As every finished load or send leaves it: closing the progress bar sets it.
                    CaldaRen.endLoad = True
+                   ' With a resolution changed in the Units window since the last load.
+                   Forms.frmUnitsRes.CbCh3Res.SelectedIndex = 1
+                   PanelTests.TypeInto(Forms.frmPanel.NumCh3TD, "3.5")
                    Forms.frmMain.NewToolStripMenuItem.PerformClick()
-                   Assert.True(Forms.frmPanel.Visible)
+                   Assert.Empty(Ui.Messages)
+                   Assert.True(Forms.frmPanel.Visible And Forms.frmMain.Enabled)
                    Assert.Equal(0D, Forms.frmPanel.NumCh2TrNum.Value)
                    Assert.Equal(1D, Forms.frmPanel.NumCh2TW.Value)
                End Sub)

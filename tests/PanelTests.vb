@@ -200,6 +200,10 @@ Public Class PanelTests
                    Assert.Equal(7.5D, Dec(p.NumCh3TD.Text))
                    p.ckCh1Stat.Focus()
                    Assert.Equal(7.5D, Dec(Device.GetString(102)))
+                   Clipboard.Clear()
+                   RightClick(p.NumCh3TD)
+                   p.PasteToolStripMenuItem.PerformClick()
+                   Assert.Equal({"Could not retrieve data off the clipboard."}, Ui.Messages)
                End Sub)
     End Sub
 
@@ -251,7 +255,7 @@ Public Class PanelTests
     End Function
 
     ''' <summary>Clears a field's edit box, types into it key by key and moves on, which raises its Leave.</summary>
-    Private Shared Sub TypeInto(ByVal field As NumericUpDown, ByVal text As String)
+    Friend Shared Sub TypeInto(ByVal field As NumericUpDown, ByVal text As String)
         field.Focus()
         Dim box = field.Controls.OfType(Of TextBox)().Single()
         For k = 0 To text.Length
@@ -260,9 +264,13 @@ Public Class PanelTests
         Forms.frmPanel.ckCh1Stat.Focus()
     End Sub
 
-    ''' <summary>A right click: focus, then the WM_CONTEXTMENU that opens the control's menu.</summary>
+    ''' <summary>
+    ''' A right click: focus, then the WM_CONTEXTMENU that opens the control's menu. On a field it goes,
+    ''' as here, to the field's spinner, which opens the field's menu as its source.
+    ''' </summary>
     Private Shared Sub RightClick(ByVal c As Control)
         c.Focus()
+        If TypeOf c Is NumericUpDown Then c = c.Controls.OfType(Of Control)().Single(Function(x) TypeOf x IsNot TextBox)
         WndProc(c, Message.Create(c.Handle, &H7B, c.Handle, New IntPtr(-1)))
     End Sub
 

@@ -33,8 +33,12 @@ Public Class ToolsAndWindowTests
         Return Forms.frmPanel
     End Function
 
-    Private Shared Sub Click(ByVal c As Control)
-        GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+    ''' <summary>A left click into a field's text, which here raises the field's MouseDown and MouseUp, never MouseClick.</summary>
+    Private Shared Sub Click(ByVal field As NumericUpDown)
+        Dim box = field.Controls.OfType(Of TextBox)().Single()
+        For Each msg In {&H201, &H202}
+            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {Message.Create(box.Handle, msg, IntPtr.Zero, New IntPtr(&H50005))})
+        Next
     End Sub
 
     <Fact>
@@ -185,7 +189,7 @@ Public Class ToolsAndWindowTests
     End Sub
 
     <Fact>
-    Public Sub EditCopyAndPasteCarryTheActiveFieldsText()
+    Public Sub EditCutCopyAndPasteCarryTheActiveFieldsText()
         App.Connected()
         Ui.Run(Sub()
                    Dim m = Forms.frmMain, p = Panel()
@@ -197,9 +201,15 @@ Public Class ToolsAndWindowTests
                    p.NumCh1TD.Focus()
                    m.PasteToolStripMenuItem.PerformClick()
                    Assert.Equal(p.NumCh1TW.Text, p.NumCh1TD.Text)
+                   Clipboard.Clear()
+                   p.NumCh1TW.Focus()
+                   m.CutToolStripMenuItem.PerformClick()
+                   Assert.Equal({"", "12.345"}, {p.NumCh1TW.Text, Clipboard.GetText()})
                    Clipboard.SetDataObject(New DataObject("Model3800.Other", "x"))
                    m.PasteToolStripMenuItem.PerformClick()
-                   Assert.Equal({"Could not retrieve data off the clipboard."}, Ui.Messages)
+                   Clipboard.Clear()
+                   m.PasteToolStripMenuItem.PerformClick()
+                   Assert.Equal({"Could not retrieve data off the clipboard.", "Could not retrieve data off the clipboard."}, Ui.Messages)
                    ' Leaves no time field focused, whose Leave handler fails while the program closes.
                    p.ckCh1Stat.Focus()
                End Sub)
@@ -233,7 +243,7 @@ Public Class ToolsAndWindowTests
         Ui.Run(Sub()
                    Dim m = Forms.frmMain
                    m.ExitToolStripMenuItem.PerformClick()
-                   Assert.True(m.IsDisposed)
+                   Assert.True(m.IsDisposed And m.myUSB.myDevInfo.deviceHandle.IsClosed)
                End Sub)
         Assert.Equal(0, Device.GetByte(197))
         Device.SetByte(197, 1)
