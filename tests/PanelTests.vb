@@ -274,7 +274,7 @@ Public Class PanelTests
         WndProc(c, Message.Create(c.Handle, &H7B, c.Handle, New IntPtr(-1)))
     End Sub
 
-    Private Shared Sub Click(ByVal c As Control)
+    Friend Shared Sub Click(ByVal c As Control)
         WndProc(c, Message.Create(c.Handle, &H201, IntPtr.Zero, New IntPtr(&H50005)))
         WndProc(c, Message.Create(c.Handle, &H202, IntPtr.Zero, New IntPtr(&H50005)))
     End Sub

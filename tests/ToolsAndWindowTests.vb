@@ -35,10 +35,7 @@ Public Class ToolsAndWindowTests
 
     ''' <summary>A left click into a field's text, which here raises the field's MouseDown and MouseUp, never MouseClick.</summary>
     Private Shared Sub Click(ByVal field As NumericUpDown)
-        Dim box = field.Controls.OfType(Of TextBox)().Single()
-        For Each msg In {&H201, &H202}
-            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {Message.Create(box.Handle, msg, IntPtr.Zero, New IntPtr(&H50005))})
-        Next
+        PanelTests.Click(field.Controls.OfType(Of TextBox)().Single())
     End Sub
 
     <Fact>
