@@ -41,6 +41,9 @@ Friend Module Ui
     End Sub
 
     Private Sub Start()
+        ' Mono's file dialogs open in the folder they last showed, kept in ~/.mono/mwf_config; one
+        ' since removed (another checkout's) stops them on a message. They start here instead.
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", Environment.CurrentDirectory})
         Dim ready As New ManualResetEventSlim()
         Dim t As New Thread(Sub()
                                 host = New Form()
