@@ -287,6 +287,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The panel's field is left first, so its edit is sent while the Units window still stands.
+        Me.ActiveControl = MenuStrip
         If connected Then
             ' The closing command is sent only when connected. The close is never cancelled.
             comm.Sendbyte(&HC5, 0)

@@ -154,6 +154,7 @@ Partial Public Class frmPanel
         Dim time As Decimal
         Dim dc As NumericUpDown = sender
         Dim pos As Integer = dc.Tag
+        If dc.Text <> "" Then time = dc.Value
         Decimal.TryParse(dc.Text, time)
         Dim tstring As String = (time / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)).ToString
         If STRINGData(pos) <> tstring Then

@@ -335,6 +335,7 @@ Partial Class frmPanel
 
         TextNum = CType(sender, NumericUpDown)
         pos = CInt(TextNum.Tag)
+        If TextNum.Text <> "" Then Tval = TextNum.Value
         Decimal.TryParse(TextNum.Text, Tval)
         frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
         If STRINGData(pos) <> frm Then

@@ -25,6 +25,7 @@ Partial Public Class frmPanel
 
         UpDownBoxBase = CType(sender, System.Windows.Forms.NumericUpDown)
         pos = UpDownBoxBase.Tag
+        If UpDownBoxBase.Text <> "" Then data = UpDownBoxBase.Value
         ' If Text does not parse, data stays 0.
         Decimal.TryParse(UpDownBoxBase.Text, data)
 
@@ -668,6 +669,7 @@ Partial Public Class frmPanel
 
         UpDownBoxBase = CType(sender, System.Windows.Forms.NumericUpDown)
         pos = UpDownBoxBase.Tag
+        If UpDownBoxBase.Text <> "" Then data = UpDownBoxBase.Value
         ' If Text does not parse, data stays 0.
         Decimal.TryParse(UpDownBoxBase.Text, data)
 

@@ -19,6 +19,8 @@ Partial Public Class frmPanel
         Dim thisnum As NumericUpDown = sender
         Dim pos As Integer = thisnum.Tag
         Dim mdt, unit As Decimal
+        ' Windows checks typed text against Minimum and Maximum before Leave; Mono does on reading Value.
+        If thisnum.Text <> "" Then mdt = thisnum.Value
         ' Unparsable text gives 0.
         Decimal.TryParse(thisnum.Text, mdt)
         ' The display value divided by the unit factor gives the stored base value. For example,

@@ -112,6 +112,7 @@ Partial Public Class frmPanel
         Dim newvalue As Decimal
         Dim zz As NumericUpDown = CType(sender, NumericUpDown)
         Dim pos As Integer = CInt(zz.Tag)
+        If zz.Text <> "" Then newvalue = zz.Value
         Decimal.TryParse(zz.Text, newvalue)
         Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
         If STRINGData(pos) = newstring Then

@@ -327,6 +327,7 @@ Partial Public Class frmPanel
         Dim nTextValue As Decimal
         Dim Temp As NumericUpDown = sender ' type cast
         Dim pos As Integer = Temp.Tag
+        If Temp.Text <> "" Then nTextValue = Temp.Value
         Decimal.TryParse(Temp.Text, nTextValue)
         Dim Time As String = (nTextValue / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)).ToString
         If STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)

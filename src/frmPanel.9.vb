@@ -21,6 +21,7 @@ Partial Public Class frmPanel
         upd = CType(sender, NumericUpDown)
         ' get control postion in arrays
         pos = CInt(upd.Tag)
+        If upd.Text <> "" Then curval = upd.Value
         ' The text is parsed rather than Value, so a half-typed entry counts too; text that does
         ' not parse gives 0.
         Decimal.TryParse(upd.Text, curval)

@@ -77,6 +77,21 @@ Public Class PanelTests
     End Sub
 
     <Fact>
+    Public Sub ATimeTypedPastItsFieldsLimitReachesTheInstrumentAsTheFieldShowsIt()
+        App.Connected()
+        Ui.Run(Sub()
+                   For ch = 1 To 8
+                       Dim period = Num(ch, "TP")
+                       TypeInto(period, (period.Maximum + 1).ToString())
+                       Assert.Equal(period.Maximum, Dec(Device.GetString(116 + ch - 1)))
+                       ' An emptied field gives 0.
+                       TypeInto(period, "")
+                       Assert.Equal(0D, Dec(Device.GetString(116 + ch - 1)))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnAmplitudeInEitherVoltageUnitReachesTheInstrumentAndBiPulseMirrorsIt()
         App.Connected()
         Ui.Run(Sub()

@@ -207,8 +207,6 @@ Public Class ToolsAndWindowTests
                    Clipboard.Clear()
                    m.PasteToolStripMenuItem.PerformClick()
                    Assert.Equal({"Could not retrieve data off the clipboard.", "Could not retrieve data off the clipboard."}, Ui.Messages)
-                   ' Leaves no time field focused, whose Leave handler fails while the program closes.
-                   p.ckCh1Stat.Focus()
                End Sub)
     End Sub
 
@@ -238,11 +236,16 @@ Public Class ToolsAndWindowTests
     Public Sub ExitHandsTheInstrumentBackToItsFrontPanel()
         App.Start()
         Ui.Run(Sub()
-                   Dim m = Forms.frmMain
+                   Dim m = Forms.frmMain, p = Panel()
+                   ' Clicked and typed into, a time field keeps the focus.
+                   Click(p.NumCh1TD)
+                   p.NumCh1TD.Controls.OfType(Of TextBox)().Single().Text = "3.5"
                    m.ExitToolStripMenuItem.PerformClick()
+                   Assert.Empty(Ui.Messages)
                    Assert.True(m.IsDisposed And m.myUSB.myDevInfo.deviceHandle.IsClosed)
                End Sub)
         Assert.Equal(0, Device.GetByte(197))
+        Assert.Equal("3.5", Device.GetString(100))
         Device.SetByte(197, 1)
     End Sub
 End Class
