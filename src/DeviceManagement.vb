@@ -270,7 +270,7 @@ Friend NotInheritable Class DeviceManagement
 
             Marshal.FreeHGlobal(devBroadcastDeviceInterfaceBuffer)
 
-            If deviceNotificationHandle.ToInt32 = IntPtr.Zero.ToInt32 Then
+            If deviceNotificationHandle = IntPtr.Zero Then
                 Return False
             Else
                 Return True

@@ -20,10 +20,10 @@ Public Class comm
                 wait(waitnum + commwait)
             End If
             ReadOK = frmMain.ReadDataViaBulkTransfer(FullBuffer, bytesToRead)
-            ' Accepts only first bytes from &HD7 (215) to &HF2 (242), the range of reply codes
-            ' handled in ProcessStream. Replies to RPC calls (&HD8) are not parsed, so a read with
-            ' an in-range first byte counts as success.
-            If FullBuffer(0) < 215 Or FullBuffer(0) > 242 Then
+            ' Accepts only a successful read whose first byte is from &HD7 (215) to &HF2 (242), the
+            ' range of reply codes handled in ProcessStream. Replies to RPC calls (&HD8) are not
+            ' parsed, so such a read counts as success.
+            If Not ReadOK Or FullBuffer(0) < 215 Or FullBuffer(0) > 242 Then
                 ReadOK = False
             Else
                 If Stream(0) <> &HD8 Then
@@ -125,7 +125,8 @@ Public Class comm
 
             Stream(3) = 0
             ' Allows each bulk read up to 600000 ms while the instrument calibrates. The loop ends
-            ' only when a read succeeds. The 3000 ms timeout is restored afterwards.
+            ' when a read succeeds or a failed read has given up the device. The 3000 ms timeout
+            ' is restored afterwards.
             myPipeTimeout = 600000
             frmMain.myUSB.SetTimeout(myPipeTimeout)
             MsgBox("Press OK to start calibrartion. Another window will open when calibration is done.")
@@ -133,8 +134,8 @@ Public Class comm
             If frmMain.SendDataViaInterruptTransfer(Stream) Then
                 Do
                     ReadOK = frmMain.ReadDataViaBulkTransfer(FullBuffer, 64)
-                Loop Until ReadOK = True
-                MsgBox("Calibration Done.")
+                Loop Until ReadOK = True Or Not myDeviceDetected
+                MsgBox(If(ReadOK, "Calibration Done.", "Calibration Unsuccessful"))
             Else
                 MsgBox("Calibration Unsuccessful")
                 ReadOK = False
@@ -364,6 +365,7 @@ Public Class comm
             stopLoading()
         Catch exc As Exception
             MsgBox(exc.ToString)
+            stopLoading()
         End Try
     End Sub
     ''' <summary>
@@ -445,6 +447,7 @@ Public Class comm
 
         Catch exc As Exception
             MsgBox(exc.ToString)
+            stopLoading()
         End Try
     End Sub
 

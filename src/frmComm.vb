@@ -21,7 +21,8 @@ Public Class frmComm
         Dim bReceiveBuffer() As Byte = New Byte(63) {}
 
         Try
-            ' The flag is cleared in Finally, so it is reset even when the send or read throws.
+            ' The flag is cleared and the button enabled again in Finally, even when the send or
+            ' read throws.
             frmCommButton = True ' make sure we know the button was pressed
             btnSend.Enabled = False
             Dim success As Boolean
@@ -38,6 +39,7 @@ Public Class frmComm
             MsgBox(ex.ToString)
         Finally
             frmCommButton = False
+            btnSend.Enabled = True
         End Try
 
     End Sub

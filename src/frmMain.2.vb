@@ -190,8 +190,8 @@ Partial Public Class frmMain
             If openDialog.ShowDialog(Me) = DialogResult.OK Then
                 Dim filenm As String = openDialog.FileName
 
-                ' The path is recorded before parsing, so lastFile names this file even when
-                ' loading fails and the Catch runs.
+                ' The path is recorded before parsing; the Catch clears lastFile again when loading
+                ' fails, so Save does not write over the rejected file.
                 lastPath = Path.GetDirectoryName(filenm)
                 lastFile = filenm
                 Me.Text = "Northwind Labs Model 3800 MultiStim -- " + lastFile.ToString
@@ -213,11 +213,9 @@ Partial Public Class frmMain
                             result = String.Compare(columns(0), checkfile(field))
                             ' Each label must equal checkfile at the same field number, so rows
                             ' must appear in a fixed order. Field 0 is the header line and carries
-                            ' no data. A mismatch stops reading, but the steps after lSkip still
-                            ' run with whatever rows were already stored.
+                            ' no data. A mismatch stops reading and fails the load in the Catch.
                             If String.Compare(columns(0), checkfile(field)) <> 0 Then
-                                MsgBox("File Read Error")
-                                GoTo lSkip
+                                Throw New Exception("File Read Error")
                             End If
                             ' Fields 1 to 11 fill byte positions 0 to 87, fields 12 to 20 fill
                             ' time positions 100 to 171, and fields 21 to 25 fill word positions 0
@@ -273,7 +271,8 @@ lSkip:
         Catch ex As Exception
 
             ' A validation error can leave earlier positions already overwritten. The arrays are
-            ' not restored; only the child windows are hidden and the title reset.
+            ' not restored; only the child windows are hidden, the title reset and lastFile
+            ' cleared.
             MsgBox(ex.ToString)
             openDialog.Reset()
             frmPanel.Visible = False
@@ -283,6 +282,7 @@ lSkip:
             statOther.ForeColor = Color.DarkRed
             statOther.Text = "Bad File Load"
             Me.Text = "Northwind Labs Model 3800 MultiStim -- No File"
+            lastFile = String.Empty
         End Try
     End Sub
 
@@ -292,6 +292,7 @@ lSkip:
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         CopyToolStripMenuItem_Click(sender, e)
+        If Me.ActiveMdiChild Is Nothing Then Exit Sub
         Dim croActive As Control = Me.ActiveMdiChild.ActiveControl
         ' Mono's NumericUpDown writes its value back into any text it is given, so its edit box is emptied.
         If TypeOf croActive Is UpDownBase Then croActive = croActive.Controls.OfType(Of TextBox)().Single()
@@ -300,6 +301,7 @@ lSkip:
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         Dim activeChild As Form = Me.ActiveMdiChild
+        If activeChild Is Nothing Then Exit Sub
         Dim croActive As Control = activeChild.ActiveControl
         If croActive.Text IsNot "" Then
             Clipboard.SetDataObject(croActive.Text)
@@ -309,6 +311,7 @@ lSkip:
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
         Dim iData As IDataObject = Clipboard.GetDataObject()
         Dim activeChild As Form = Me.ActiveMdiChild
+        If activeChild Is Nothing Then Exit Sub
         Dim croActive As Control = activeChild.ActiveControl
         If iData IsNot Nothing AndAlso iData.GetDataPresent(DataFormats.Text) Then
             ' Replaces the whole text of the active control rather than inserting at the caret.

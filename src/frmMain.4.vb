@@ -173,8 +173,10 @@ Partial Public Class frmMain
             comm.Sendbyte(&HC4, frmCalibrate.Channel)
             comm.wait(10)
 
-            ' Every menu, the toolbar and the other forms stay disabled until calibration ends, so
-            ' no other device command can start while the worker holds the pipe.
+            ' Every menu, the toolbar, the status bar and the other forms stay disabled until
+            ' calibration ends, so no other device command can start while the worker holds the
+            ' pipe.
+            StatusStrip.Enabled = False
             FileMenu.Enabled = False
             EditMenu.Enabled = False
             HelpMenu.Enabled = False
@@ -215,6 +217,7 @@ Partial Public Class frmMain
 
             statOther.Text = ""
             tsProgress.Visible = False
+            StatusStrip.Enabled = True
 
             FileMenu.Enabled = True
             EditMenu.Enabled = True
@@ -267,7 +270,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub bkgDACcal_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bkgDACcal.RunWorkerCompleted
-        MsgBox(e.Result.ToString())
+        ' e.Result is left unset when not connected, and reading it rethrows a worker's error.
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message)
+        Else
+            MsgBox(If(e.Result, "Calibration Unsuccessful").ToString())
+        End If
         ' endback is set only after the user closes the result box, so the progress loop keeps
         ' cycling until then.
         endback = True
@@ -690,7 +698,7 @@ Partial Public Class frmMain
             msgLen = Convert.ToUInt32(msg.Length())
 
             ' Detection is redone when the device was never found or the USB handle is closed.
-            If Not myDeviceDetected Or UsbIsClosed() Then
+            If Not myDeviceDetected OrElse UsbIsClosed() Then
                 myDeviceDetected = FindMyDevice()
             End If
 

@@ -125,7 +125,7 @@ Partial Public Class frmMain
             With myUSB
                 ' Closing and stopping notifications happen only while the handle is open, so a
                 ' second call does nothing.
-                If (myUSB.myDevInfo.deviceHandle.IsClosed = False) Then
+                If myUSB.myDevInfo.deviceHandle IsNot Nothing AndAlso myUSB.myDevInfo.deviceHandle.IsClosed = False Then
 
                     myUSB.CloseDeviceHandle()
 
@@ -169,7 +169,7 @@ Partial Public Class frmMain
         '
 
         ' If the device is not detected or its handle is closed, look for the USB device.
-        If myDeviceDetected = False Or UsbIsClosed() = True Then
+        If myDeviceDetected = False OrElse UsbIsClosed() = True Then
             ' If the search fails, the read is skipped and the function returns False.
             myDeviceDetected = FindMyDevice()
         End If
@@ -281,15 +281,17 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub MenuStrip_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MenuStrip.Paint
-        Dim drawFont As New System.Drawing.Font("Microsoft Sans Serif", 8, FontStyle.Regular)
-        ' Both strips draw the same unit labels. Only the vertical offset differs.
-        e.Graphics.DrawString("Days    Hours    Min.     Sec.     mSec.     uSec.", drawFont, Brushes.Black, 318, 16)
+        Using drawFont As New System.Drawing.Font("Microsoft Sans Serif", 8, FontStyle.Regular)
+            ' Both strips draw the same unit labels. Only the vertical offset differs.
+            e.Graphics.DrawString("Days    Hours    Min.     Sec.     mSec.     uSec.", drawFont, Brushes.Black, 318, 16)
+        End Using
 
     End Sub
 
     Private Sub ToolStrip1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ToolStrip1.Paint
-        Dim drawFont As New System.Drawing.Font("Microsoft Sans Serif", 8, FontStyle.Regular)
-        e.Graphics.DrawString("Days    Hours    Min.     Sec.     mSec.     uSec.", drawFont, Brushes.Black, 318, -8)
+        Using drawFont As New System.Drawing.Font("Microsoft Sans Serif", 8, FontStyle.Regular)
+            e.Graphics.DrawString("Days    Hours    Min.     Sec.     mSec.     uSec.", drawFont, Brushes.Black, 318, -8)
+        End Using
 
     End Sub
 

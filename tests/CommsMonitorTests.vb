@@ -36,6 +36,10 @@ Public Class CommsMonitorTests
                    c.ReadBulk.PerformClick()
                    Assert.Contains("Bulk In FAILED", c.rtbDisplay.Text)
                    Assert.False(CaldaRen.Connected)
+                   ' A command that gets no reply leaves Send ready for the next one.
+                   c.txtSend.Text = "D9 30 30 00"
+                   c.btnSend.PerformClick()
+                   Assert.True(c.btnSend.Enabled)
                    Forms.frmMain.btDisconnected.PerformClick()
                    Assert.True(CaldaRen.Connected)
                End Sub)

@@ -96,18 +96,28 @@ Public Class FileTests
     <Fact>
     Public Sub OpenRefusesAWrongRowNameOrAnOutOfRangeValue()
         App.Connected()
-        Dim misnamed = SettingsFile("misnamed.draderex")
+        Dim good = SettingsFile("good.draderex")
+        Dim misnamed = SettingsFile("misnamed.draderex", "TrainNumber", "7")
         IO.File.WriteAllText(misnamed, IO.File.ReadAllText(misnamed).Replace("TrainWidth", "TrainLength"))
+        Dim rejected = IO.File.ReadAllText(misnamed)
         Dim outOfRange = SettingsFile("range.draderex", "TrainNumber", "101")
         Ui.Run(Sub()
+                   Open(good)
                    Open(misnamed)
-                   Assert.Equal({"File Read Error"}, Ui.Messages.ToArray())
+                   Assert.Contains("File Read Error", Assert.Single(Ui.Messages))
+                   Assert.Equal("Bad File Load", Forms.frmMain.statOther.Text)
+                   Assert.False(Forms.frmPanel.Visible)
+                   ' Save then asks for a name instead of writing over the rejected file.
+                   Ui.Answers.Enqueue(FileDialog(Path.Combine(Folder, "other.draderex")))
+                   Forms.frmMain.SaveToolStripMenuItem.PerformClick()
+                   Assert.Empty(Ui.Answers)
                    Ui.Clear()
                    Open(outOfRange)
                    Assert.Contains("Bad byte range train number. POS:17", Assert.Single(Ui.Messages))
-                   Assert.Equal("Bad File Load", Forms.frmMain.statOther.Text)
-                   Assert.False(Forms.frmPanel.Visible)
                End Sub)
+        Assert.Equal(rejected, IO.File.ReadAllText(misnamed))
+        ' The rows read before the wrong one never reach the instrument.
+        Assert.Equal(0, Device.GetByte(17))
     End Sub
 
     <Fact>

@@ -22,6 +22,7 @@ Public Class StartTests
                    Forms.frmMain.InstrumentControlsToolStripMenuItem.PerformClick()
                    Assert.True(Forms.frmPanel.Visible)
                    Forms.frmPanel.NumCh1TrNum.Value = 3
+                   CommsMonitorTests.Open().ReadBulk.PerformClick()
                End Sub)
         Assert.Empty(Ui.Messages)
     End Sub

@@ -119,6 +119,16 @@ Public Class ToolsAndWindowTests
                    Assert.Contains("RPC Call 6", c.rtbDisplay.Text)
                    Assert.Equal(3, Device.GetByte(196))
                End Sub)
+        ' Without the instrument the DAC calibration says it failed and gives the window back.
+        App.Start(attached:=False)
+        Ui.Run(Sub()
+                   Dim m = Forms.frmMain
+                   CommsMonitorTests.Open()
+                   Answer(Of frmCalibrate)("rbCh3")
+                   m.mnuDAC.PerformClick()
+                   Assert.Equal({"Please wait while calibrating", "Calibration Unsuccessful"}, Ui.Messages)
+                   Assert.True(m.ToolsMenu.Enabled And m.StatusStrip.Enabled)
+               End Sub)
     End Sub
 
     <Fact>
@@ -207,6 +217,11 @@ Public Class ToolsAndWindowTests
                    Clipboard.Clear()
                    m.PasteToolStripMenuItem.PerformClick()
                    Assert.Equal({"Could not retrieve data off the clipboard.", "Could not retrieve data off the clipboard."}, Ui.Messages)
+                   ' With every window closed there is nothing to cut, copy or paste.
+                   m.CloseAllToolStripMenuItem.PerformClick()
+                   m.CopyToolStripMenuItem.PerformClick()
+                   m.PasteToolStripMenuItem.PerformClick()
+                   m.CutToolStripMenuItem.PerformClick()
                End Sub)
     End Sub
 
