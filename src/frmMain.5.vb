@@ -221,7 +221,7 @@ Partial Public Class frmMain
     Private Sub MnuCopyChan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuCopyChan.Click
         Dim nChan As Integer
         For Each pnlChan As Panel In frmPanel.Controls
-            If pnlChan.BackColor = Color.Coral Then
+            If pnlChan.BackColor = SystemColors.ControlDark Then
                 ' Only the last character of the panel name gives the channel, e.g. "Chan3" gives
                 ' 3. A name ending in a non-digit throws FormatException.
                 nChan = Convert.ToInt32(Microsoft.VisualBasic.Right(pnlChan.Name.ToString, 1))
@@ -231,7 +231,7 @@ Partial Public Class frmMain
                 MnuPasteChan.Enabled = True
                 frmPanel.PasteChannel.Enabled = True
                 frmPanel.PasteAll.Enabled = True
-                ' Only the first Coral (highlighted) panel is copied.
+                ' Only the first highlighted panel is copied.
                 Exit For
             End If
         Next

@@ -24,8 +24,7 @@ Partial Public Class frmPanel
         End Select
         comm.Sendbyte(pos, BYTEData(pos))
         CbCh5Wave_Change()
-        Ch5CheckTimes()
-        If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 1)
+        If Ch5CheckTimes() = "" And ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 1)
         AddHandler CbCh5Wave.SelectedIndexChanged, AddressOf CbCh5Wave_SelectedIndexChanged
     End Sub
 
@@ -89,11 +88,10 @@ Partial Public Class frmPanel
         Dim pos As Integer = dc.Tag
         Decimal.TryParse(dc.Text, time)
         ' The box value is divided by the factor for the selected unit before it is stored.
-        ' Decimal.TryParse leaves time at 0 when the text does not parse, so an unreadable entry
-        ' is sent as "0". The comparison with STRINGData skips the device write when the value is
-        ' unchanged.
+        ' An unreadable entry is not sent, and the comparison with STRINGData skips the device
+        ' write when the value is unchanged.
         Dim tstring As String = (time / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)).ToString
-        If STRINGData(pos) <> tstring Then
+        If Decimal.TryParse(dc.Text, time) And STRINGData(pos) <> tstring Then
             Ch5TimeChange(pos, tstring, sender)
         End If
         AddHandler NumCh5TD.MouseUp, AddressOf Ch5Time_MouseUp
@@ -126,7 +124,7 @@ Partial Public Class frmPanel
             Dim pos As Integer = dc.Tag
             Decimal.TryParse(dc.Text, time)
             Dim tstring As String = (time / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)).ToString
-            If STRINGData(pos) <> tstring Then
+            If Decimal.TryParse(dc.Text, time) And STRINGData(pos) <> tstring Then
                 Ch5TimeChange(pos, tstring, sender)
             End If
         End If
@@ -266,14 +264,14 @@ Partial Public Class frmPanel
         If WORDData(pos) <> volts Then
             WORDData(pos) = dc.Value * vf(cbVUnitsCh5.SelectedIndex) + 32768
             comm.SendWord(pos, WORDData(pos))
-            If ckCh5BiPulse.Checked Then
+            If ckCh5BiPulse.Checked And dc Is NumCh5AP Then
                 ' The mirror reflects the word about 32768, which is 65536 minus the word. So
                 ' 40000 becomes 25536: the same magnitude with the opposite sign.
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
                 NumCh5AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh5.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh5AN.Enabled = False
-            Else
+            ElseIf Not ckCh5BiPulse.Checked Then
                 NumCh5AN.Enabled = True
             End If
 
@@ -315,12 +313,12 @@ Partial Public Class frmPanel
             strTime = strTime & "TP>=TW+TD "
         End If
         If bErr Then
-            imgCh5Status.Image = My.Resources.warning_30
+            imgCh5Status.Image = warningImage
             ' ckCh5Stat stays checked while the device is sent 0, so the box alone does not show
             ' whether output is running.
             If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 0)
         Else
-            If ckCh5Stat.Checked And imgCh5Status.Image Is My.Resources.warning_30 Then comm.Sendbyte(ckCh5Stat.Tag, 1)
+            If ckCh5Stat.Checked And imgCh5Status.Image Is warningImage Then comm.Sendbyte(ckCh5Stat.Tag, 1)
             imgCh5Status.Image = My.Resources.check_30
         End If
         frmMain.StatTime.Text = strTime
@@ -358,14 +356,12 @@ Partial Public Class frmPanel
             ' plus interphase plus delay, so width 0.1, interphase 0.05 and delay 0.2 give 0.45.
             ' For waveforms other than 0 the interphase counts as 0, and the result still exceeds
             ' width plus delay.
-            STRINGData(pos) = Math.Round(pd * 2 + tpi + tpw, 3).ToString
+            STRINGData(pos) = Math.Round((pd * 2 + tpi + tpw) / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex), 3).ToString
             comm.SendString(pos, STRINGData(pos))
-            ' The control's Value is passed ByRef, so the parsed number is written back into the
-            ' box.
-            Decimal.TryParse(STRINGData(pos), NumCh5PP.Value)
+            ' The stored value in the box's unit is written back into the box.
+            NumCh5PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)
             NumCh5PP.Enabled = False
-            Ch5CheckTimes()
-            If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 1)
+            If Ch5CheckTimes() = "" And ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 1)
         Else
             NumCh5PP.Enabled = True
         End If
@@ -383,22 +379,21 @@ Partial Public Class frmPanel
             Dim pp, pd, ptd As Decimal
             Decimal.TryParse(NumCh5PP.Text, pp)
             Decimal.TryParse(NumCh5TD.Text, pd)
-            ptd = Math.Round(pp + pd, 3)
+            ptd = Math.Round((pp + pd) / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex), 3)
             ' The train period slot is 24 below the pulse-period slot and the train width slot 32
             ' below it, so with pos 141 they are 117 and 109. Train period becomes pulse period
             ' plus train delay, and train width equals pulse period, so both train rules hold at
             ' equality. PP 0.45 with TD 1 gives TP 1.45 and TW 0.45.
             STRINGData(pos - 24) = ptd.ToString
-            ptd = Math.Round(pp, 3)
+            ptd = Math.Round(pp / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex), 3)
             STRINGData(pos - 32) = ptd.ToString
             comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), NumCh5TP.Value)
+            NumCh5TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)
             NumCh5TP.Enabled = False
             comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), NumCh5TW.Value)
+            NumCh5TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)
             NumCh5TW.Enabled = False
-            Ch5CheckTimes()
-            If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 1)
+            If Ch5CheckTimes() = "" And ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 1)
         Else
             NumCh5TP.Enabled = True
             NumCh5TW.Enabled = True

@@ -170,7 +170,7 @@ Partial Class frmPanel
         pos = CInt(CbCh6Wave.Tag)
         RemoveHandler CbCh6Wave.SelectedIndexChanged, AddressOf CbCh6Wave_SelectedIndexChanged
         ' When the status box is checked, the channel's status byte goes to 0 before the change
-        ' and back to 1 after it.
+        ' and back to 1 after it if the timings pass.
         If ckCh6Stat.Checked Then comm.Sendbyte(CInt(ckCh6Stat.Tag), 0)
         ' Combo index maps to the byte sent as 0→0, 1→2, 2→4, 3→5. Any other index sends 0.
         Select Case CByte(CbCh6Wave.SelectedIndex)
@@ -187,8 +187,7 @@ Partial Class frmPanel
         End Select
         comm.Sendbyte(pos, BYTEData(pos))
         CbCh6Wave_Change()
-        Ch6CheckTimes()
-        If ckCh6Stat.Checked Then comm.Sendbyte(CInt(ckCh6Stat.Tag), 1)
+        If Ch6CheckTimes() = "" And ckCh6Stat.Checked Then comm.Sendbyte(CInt(ckCh6Stat.Tag), 1)
         AddHandler CbCh6Wave.SelectedIndexChanged, AddressOf CbCh6Wave_SelectedIndexChanged
     End Sub
 
@@ -262,11 +261,11 @@ Partial Class frmPanel
         pos = CInt(TextNum.Tag)
         Decimal.TryParse(TextNum.Text, Tval)
         ' Divides by the unit factor to turn the displayed value back into stored units. With
-        ' factor 1000, a display of 2.5 is stored as "0.0025". If TryParse fails, Tval is 0 and
-        ' "0" is stored.
+        ' factor 1000, a display of 2.5 is stored as "0.0025". If TryParse fails, nothing is
+        ' stored.
         frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
         ' The comparison is on text, so "1" and "1.0" count as different and are sent again.
-        If STRINGData(pos) <> frm Then
+        If Decimal.TryParse(TextNum.Text, Tval) And STRINGData(pos) <> frm Then
             Ch6TimeChange(pos, frm, sender)
         End If
         AddHandler NumCh6TD.MouseUp, AddressOf Ch6Time_MouseUp
@@ -302,7 +301,7 @@ Partial Class frmPanel
             pos = CInt(TextNum.Tag)
             Decimal.TryParse(TextNum.Text, Tval)
             frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
-            If STRINGData(pos) <> frm Then
+            If Decimal.TryParse(TextNum.Text, Tval) And STRINGData(pos) <> frm Then
                 Ch6TimeChange(pos, frm, sender)
             End If
         End If
@@ -471,12 +470,12 @@ Partial Class frmPanel
         If WORDData(pos) <> value Then
             WORDData(pos) = CInt(NumVal.Value * vf(cbVUnitsCh6.SelectedIndex) + 32768)
             comm.SendWord(pos, WORDData(pos))
-            If ckCh6BiPulse.Checked = True Then
+            If ckCh6BiPulse.Checked = True And NumVal Is NumCh6AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
                 NumCh6AN.Value = CDec(WORDData(pos + 8) - 32768) / vf(cbVUnitsCh6.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh6AN.Enabled = False
-            Else
+            ElseIf Not ckCh6BiPulse.Checked Then
                 NumCh6AN.Enabled = True
             End If
         End If
@@ -524,10 +523,10 @@ Partial Class frmPanel
             reterr += "TP>=TW+TD "
         End If
         If warn = True Then
-            imgCh6Status.Image = My.Resources.warning_30
+            imgCh6Status.Image = warningImage
             If ckCh6Stat.Checked Then comm.Sendbyte(CInt(ckCh6Stat.Tag), 0)
         Else
-            If ckCh6Stat.Checked And imgCh6Status.Image Is My.Resources.warning_30 Then comm.Sendbyte(CInt(ckCh6Stat.Tag), 1)
+            If ckCh6Stat.Checked And imgCh6Status.Image Is warningImage Then comm.Sendbyte(CInt(ckCh6Stat.Tag), 1)
             imgCh6Status.Image = My.Resources.check_30
         End If
         frmMain.StatTime.Text = reterr

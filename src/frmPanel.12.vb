@@ -150,14 +150,14 @@ Partial Public Class frmPanel
         If WORDData(pos) <> data Then
             WORDData(pos) = UpDownBoxBase.Value * vf(cbVUnitsCh7.SelectedIndex) + 32768  'setting the usbudint value in the datafile
             comm.SendWord(pos, WORDData(pos))
-            If ckCh7BiPulse.Checked Then
+            If ckCh7BiPulse.Checked And UpDownBoxBase Is NumCh7AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
                 ' The mirrored value must fall within NumCh7AN's Minimum and Maximum, or the
                 ' assignment throws.
                 NumCh7AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh7.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh7AN.Enabled = False
-            Else
+            ElseIf Not ckCh7BiPulse.Checked Then
                 NumCh7AN.Enabled = True
             End If
 
@@ -200,10 +200,10 @@ Partial Public Class frmPanel
         ' On any timing error the channel is switched off on the instrument while ckCh7Stat stays
         ' checked.
         If bCheck Then
-            Me.imgCh7Status.Image = My.Resources.warning_30
+            Me.imgCh7Status.Image = warningImage
             If ckCh7Stat.Checked Then comm.Sendbyte(ckCh7Stat.Tag, 0)
         Else
-            If ckCh7Stat.Checked And Me.imgCh7Status.Image Is My.Resources.warning_30 Then comm.Sendbyte(ckCh7Stat.Tag, 1)
+            If ckCh7Stat.Checked And Me.imgCh7Status.Image Is warningImage Then comm.Sendbyte(ckCh7Stat.Tag, 1)
 
             Me.imgCh7Status.Image = My.Resources.check_30
         End If
@@ -242,15 +242,13 @@ Partial Public Class frmPanel
             End If
             ' Pulse period is 2 × width + interphase + delay, rounded to 3 places. For example, PW
             ' 0.1, PI 0.05 and PD 0.2 give 0.45. Interphase counts only when CbCh7Wave index is 0.
-            STRINGData(pos) = Math.Round(pwidth * 2 + pinterph + pdelay, 3).ToString()
+            STRINGData(pos) = Math.Round((pwidth * 2 + pinterph + pdelay) / factor(frmUnitsRes.cbUnitsCh7.SelectedIndex), 3).ToString()
             comm.SendString(pos, STRINGData(pos))
-            ' VB passes the property ByRef through a temporary and writes the parsed number back
-            ' into Value afterwards. A failed parse writes 0.
-            Decimal.TryParse(STRINGData(pos), Me.NumCh7PP.Value)
+            ' The stored value, in the unit shown, is written back into Value.
+            Me.NumCh7PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh7.SelectedIndex)
             Me.NumCh7PP.Enabled = False
 
-            Ch7CheckTimes()
-            If ckCh7Stat.Checked Then comm.Sendbyte(ckCh7Stat.Tag, 1)
+            If Ch7CheckTimes() = "" And ckCh7Stat.Checked Then comm.Sendbyte(ckCh7Stat.Tag, 1)
         Else
             Me.NumCh7PP.Enabled = True
         End If
@@ -273,17 +271,16 @@ Partial Public Class frmPanel
             ' Train period becomes pulse period + train delay, and train width becomes the pulse
             ' period. For example, PP 0.45 and TD 1 give TP 1.45 and TW 0.45, which meet both
             ' train checks in Ch7CheckTimes exactly.
-            STRINGData(pos - 24) = Math.Round(period + delay, 3).ToString()
-            STRINGData(pos - 32) = Math.Round(period, 3).ToString()
+            STRINGData(pos - 24) = Math.Round((period + delay) / factor(frmUnitsRes.cbUnitsCh7.SelectedIndex), 3).ToString()
+            STRINGData(pos - 32) = Math.Round(period / factor(frmUnitsRes.cbUnitsCh7.SelectedIndex), 3).ToString()
 
             comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), Me.NumCh7TP.Value)
+            Me.NumCh7TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh7.SelectedIndex)
             Me.NumCh7TP.Enabled = False
             comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), Me.NumCh7TW.Value)
+            Me.NumCh7TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh7.SelectedIndex)
             Me.NumCh7TW.Enabled = False
-            Ch7CheckTimes()
-            If ckCh7Stat.Checked Then comm.Sendbyte(ckCh7Stat.Tag, 1)
+            If Ch7CheckTimes() = "" And ckCh7Stat.Checked Then comm.Sendbyte(ckCh7Stat.Tag, 1)
         Else
             Me.NumCh7TP.Enabled = True
             Me.NumCh7TW.Enabled = True
@@ -558,8 +555,7 @@ Partial Public Class frmPanel
         comm.Sendbyte(pos, BYTEData(pos))
         ' Display and time checks run after the code is sent, still inside the off/on bracket.
         CbCh8Wave_Change()
-        Ch8CheckTimes()
-        If ckCh8Stat.Checked = True Then
+        If Ch8CheckTimes() = "" And ckCh8Stat.Checked = True Then
             comm.Sendbyte(ckCh8Stat.Tag, 1)
         End If
         AddHandler CbCh8Wave.SelectedIndexChanged, AddressOf CbCh8Wave_SelectedIndexChanged
@@ -636,10 +632,10 @@ Partial Public Class frmPanel
         ' On any timing error the channel is switched off on the instrument while ckCh8Stat stays
         ' checked.
         If bCheck Then
-            Me.imgCh8Status.Image = My.Resources.warning_30
+            Me.imgCh8Status.Image = warningImage
             If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 0)
         Else
-            If ckCh8Stat.Checked And Me.imgCh8Status.Image Is My.Resources.warning_30 Then comm.Sendbyte(ckCh8Stat.Tag, 1)
+            If ckCh8Stat.Checked And Me.imgCh8Status.Image Is warningImage Then comm.Sendbyte(ckCh8Stat.Tag, 1)
 
             Me.imgCh8Status.Image = My.Resources.check_30
         End If
@@ -794,14 +790,14 @@ Partial Public Class frmPanel
         If WORDData(pos) <> data Then
             WORDData(pos) = UpDownBoxBase.Value * vf(cbVUnitsCh8.SelectedIndex) + 32768  'setting the usbudint value in the datafile
             comm.SendWord(pos, WORDData(pos))
-            If ckCh8BiPulse.Checked Then
+            If ckCh8BiPulse.Checked And UpDownBoxBase Is NumCh8AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
                 ' The mirrored value must fall within NumCh8AN's Minimum and Maximum, or the
                 ' assignment throws.
                 NumCh8AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh8.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh8AN.Enabled = False
-            Else
+            ElseIf Not ckCh8BiPulse.Checked Then
                 NumCh8AN.Enabled = True
             End If
 
@@ -837,15 +833,13 @@ Partial Public Class frmPanel
             End If
             ' Pulse period is 2 × width + interphase + delay, rounded to 3 places. For example, PW
             ' 0.1, PI 0.05 and PD 0.2 give 0.45. Interphase counts only when CbCh8Wave index is 0.
-            STRINGData(pos) = Math.Round(pwidth * 2 + pinterph + pdelay, 3).ToString()
+            STRINGData(pos) = Math.Round((pwidth * 2 + pinterph + pdelay) / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex), 3).ToString()
             comm.SendString(pos, STRINGData(pos))
-            ' VB passes the property ByRef through a temporary and writes the parsed number back
-            ' into Value afterwards. A failed parse writes 0.
-            Decimal.TryParse(STRINGData(pos), Me.NumCh8PP.Value)
+            ' The stored value, in the unit shown, is written back into Value.
+            Me.NumCh8PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)
             Me.NumCh8PP.Enabled = False
 
-            Ch8CheckTimes()
-            If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 1)
+            If Ch8CheckTimes() = "" And ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 1)
         Else
             Me.NumCh8PP.Enabled = True
         End If
@@ -868,17 +862,16 @@ Partial Public Class frmPanel
             ' Train period becomes pulse period + train delay, and train width becomes the pulse
             ' period. For example, PP 0.45 and TD 1 give TP 1.45 and TW 0.45, which meet both
             ' train checks in Ch8CheckTimes exactly.
-            STRINGData(pos - 24) = Math.Round(period + delay, 3).ToString()
-            STRINGData(pos - 32) = Math.Round(period, 3).ToString()
+            STRINGData(pos - 24) = Math.Round((period + delay) / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex), 3).ToString()
+            STRINGData(pos - 32) = Math.Round(period / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex), 3).ToString()
 
             comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), Me.NumCh8TP.Value)
+            Me.NumCh8TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)
             Me.NumCh8TP.Enabled = False
             comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), Me.NumCh8TW.Value)
+            Me.NumCh8TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)
             Me.NumCh8TW.Enabled = False
-            Ch8CheckTimes()
-            If ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 1)
+            If Ch8CheckTimes() = "" And ckCh8Stat.Checked Then comm.Sendbyte(ckCh8Stat.Tag, 1)
         Else
             Me.NumCh8TP.Enabled = True
             Me.NumCh8TW.Enabled = True
@@ -918,7 +911,7 @@ Partial Public Class frmPanel
         Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)).ToString
         ' Compared as text, so the same value with different trailing zeros, such as 1.5 and 1.50,
         ' counts as a change and is resent.
-        If STRINGData(pos) <> str Then
+        If Decimal.TryParse(s.Text, d) And STRINGData(pos) <> str Then
             Ch8TimeChange(pos, str, sender)
         End If
         AddHandler NumCh8TD.MouseUp, AddressOf Ch8Time_MouseUp
@@ -948,7 +941,7 @@ Partial Public Class frmPanel
             Dim pos As Integer = s.Tag
             Decimal.TryParse(s.Text, d)
             Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh8.SelectedIndex)).ToString
-            If STRINGData(pos) <> str Then
+            If Decimal.TryParse(s.Text, d) And STRINGData(pos) <> str Then
                 Ch8TimeChange(pos, str, sender)
             End If
         End If

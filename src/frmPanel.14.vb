@@ -319,9 +319,9 @@ Partial Public Class frmPanel
             frmMain.MnuCopyChan.Enabled = False
             frmMain.MnuPasteChan.Enabled = False
             ' After un-highlighting, the main Copy and Paste items are enabled again only if some
-            ' panel is Coral.
+            ' panel is still highlighted.
             For Each pnl As Panel In Me.Controls
-                If pnl.BackColor = Color.Coral Then
+                If pnl.BackColor = System.Drawing.SystemColors.ControlDark Then
 
                     frmMain.MnuCopyChan.Enabled = True
                     If PasteChannel.Enabled Then

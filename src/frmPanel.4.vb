@@ -302,7 +302,7 @@ Partial Public Class frmPanel
         TQindex = CbCh1Wave.Tag
         RemoveHandler CbCh1Wave.SelectedIndexChanged, AddressOf CbCh1Wave_SelectedIndexChanged
         ' While the channel runs, its output is switched off before the waveform byte is sent, and
-        ' back on afterwards at 296. BYTEData for the status slot is left at 1, so the stored
+        ' back on afterwards if the timings pass. BYTEData for the status slot is left at 1, so the stored
         ' state stays on.
         If ckCh1Stat.Checked Then Sendbyte(ckCh1Stat.Tag, 0)
         ' List index to waveform code: 0→0, 1→2, 2→4, 3→5. Any other index sends 0.
@@ -325,8 +325,7 @@ Partial Public Class frmPanel
         End Select
         Sendbyte(TQindex, BYTEData(TQindex))
         CbCh1Wave_Change()
-        Ch1CheckTimes()
-        If ckCh1Stat.Checked Then Sendbyte(ckCh1Stat.Tag, 1)
+        If Ch1CheckTimes() = "" And ckCh1Stat.Checked Then Sendbyte(ckCh1Stat.Tag, 1)
         AddHandler CbCh1Wave.SelectedIndexChanged, AddressOf CbCh1Wave_SelectedIndexChanged
     End Sub
     ''' <summary>
@@ -405,13 +404,12 @@ Partial Public Class frmPanel
         Decimal.TryParse(tempTp.Text, tTpnum)
         ' The displayed value is divided by the factor for the selected unit to return to the base
         ' unit. This round trip only matches Ch1ResUnit_Change when the unit list's index equals
-        ' ResUnits for this channel. If the text does not parse, TryParse leaves 0, so "0" is
-        ' compared and may be sent.
+        ' ResUnits for this channel. Text that does not parse is not sent.
         tempstring = (tTpnum / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)).ToString
 
         ' Each timing control's Tag is its own STRINGData slot, such as the delay at 100 plus the
         ' channel tag. Nothing is sent unless the converted string differs from the stored one.
-        If STRINGData(Tqindex) <> tempstring Then Ch1TimeChange(Tqindex, tempstring, sender)
+        If Decimal.TryParse(tempTp.Text, tTpnum) And STRINGData(Tqindex) <> tempstring Then Ch1TimeChange(Tqindex, tempstring, sender)
         AddHandler NumCh1TD.MouseUp, AddressOf Ch1Time_MouseUp
         AddHandler NumCh1TW.MouseUp, AddressOf Ch1Time_MouseUp
         AddHandler NumCh1TP.MouseUp, AddressOf Ch1Time_MouseUp
@@ -447,7 +445,7 @@ Partial Public Class frmPanel
 
             tempstring = (tTpnum / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)).ToString
 
-            If STRINGData(Tqindex) <> tempstring Then
+            If Decimal.TryParse(tempTp.Text, tTpnum) And STRINGData(Tqindex) <> tempstring Then
                 Ch1TimeChange(Tqindex, tempstring, sender)
             End If
         End If

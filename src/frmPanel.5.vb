@@ -143,12 +143,12 @@ Partial Public Class frmPanel
         If Not WORDData(pos) = voltage Then
             WORDData(pos) = (thisnum.Value * vf(cbVUnitsCh1.SelectedIndex)) + 32768
             comm.SendWord(pos, WORDData(pos))
-            If ckCh1BiPulse.Checked Then
+            If ckCh1BiPulse.Checked And thisnum Is NumCh1AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
                 NumCh1AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh1AN.Enabled = False
-            Else
+            ElseIf Not ckCh1BiPulse.Checked Then
                 NumCh1AN.Enabled = True
             End If
         End If
@@ -191,12 +191,12 @@ Partial Public Class frmPanel
         End If
         ' A failed rule turns the channel output off if it is on.
         If warn = True Then
-            imgCh1Status.Image = My.Resources.warning_30
+            imgCh1Status.Image = warningImage
             If ckCh1Stat.Checked Then
                 comm.Sendbyte(ckCh1Stat.Tag, 0)
             End If
         Else
-            If ckCh1Stat.Checked = True And imgCh1Status.Image Is My.Resources.warning_30 Then
+            If ckCh1Stat.Checked = True And imgCh1Status.Image Is warningImage Then
                 comm.Sendbyte(ckCh1Stat.Tag, 1)
             End If
             imgCh1Status.Image = My.Resources.check_30
@@ -237,16 +237,14 @@ Partial Public Class frmPanel
             End If
             ' For wave 0, PP = 2 × PW + PI + PD. Other waves take PI as 0. For example, PW 0.1, PI
             ' 0.05 and PD 0.2 give 0.45, rounded to 3 places.
-            STRINGData(pos) = Math.Round(pwtime * 2 + pitime + pdtime, 3).ToString
+            STRINGData(pos) = Math.Round((pwtime * 2 + pitime + pdtime) / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex), 3).ToString
             comm.SendString(pos, STRINGData(pos))
-            ' Passing a property ByRef makes VB copy it to a temporary and write it back after the
-            ' call, so this sets NumCh1PP.Value. A failed parse writes 0. The value must lie
+            ' The stored value times the unit factor sets NumCh1PP.Value. The value must lie
             ' between the control's Minimum and Maximum or the assignment throws.
-            Decimal.TryParse(STRINGData(pos), NumCh1PP.Value)
+            NumCh1PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)
             ' PP is disabled while it is derived, so it cannot be edited away from the sum.
             NumCh1PP.Enabled = False
-            Ch1CheckTimes()
-            If ckCh1Stat.Checked Then
+            If Ch1CheckTimes() = "" And ckCh1Stat.Checked Then
                 comm.Sendbyte(ckCh1Stat.Tag, 1)
             End If
         Else
@@ -271,16 +269,15 @@ Partial Public Class frmPanel
             ' pos is the PP slot, so 24 below it is TP and 32 below is TW. TP = PP + TD and TW =
             ' PP. For example, PP 0.45 and TD 1 give TP 1.45 and TW 0.45, which meet the TW and TP
             ' rules in Ch1CheckTimes.
-            STRINGData(pos - 24) = Math.Round(pptime + ptrtime, 3).ToString
-            STRINGData(pos - 32) = Math.Round(pptime, 3).ToString
+            STRINGData(pos - 24) = Math.Round((pptime + ptrtime) / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex), 3).ToString
+            STRINGData(pos - 32) = Math.Round(pptime / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex), 3).ToString
             comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), NumCh1TP.Value)
+            NumCh1TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)
             NumCh1TP.Enabled = False
             comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), NumCh1TW.Value)
+            NumCh1TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)
             NumCh1TW.Enabled = False
-            Ch1CheckTimes()
-            If ckCh1Stat.Checked Then
+            If Ch1CheckTimes() = "" And ckCh1Stat.Checked Then
                 comm.Sendbyte(ckCh1Stat.Tag, 1)
             End If
         Else

@@ -8,8 +8,8 @@ Partial Public Class frmPanel
         Dim pos As Integer = CInt(CbCh2Wave.Tag)
         ' The handler is detached during the body so that changes made here cannot re-enter it.
         RemoveHandler CbCh2Wave.SelectedIndexChanged, AddressOf CbCh2Wave_SelectedIndexChanged
-        ' The running channel is paused while the wave type changes and resumed after the timing
-        ' check.
+        ' The running channel is paused while the wave type changes and resumed if the timing
+        ' check passes.
         If ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 0)
         ' Maps the list index to the wave code 0, 2, 4 or 5; any other index sends 0.
         Select Case CByte(CbCh2Wave.SelectedIndex)
@@ -27,8 +27,7 @@ Partial Public Class frmPanel
         comm.Sendbyte(pos, BYTEData(pos))
         CbCh2Wave_Change()
         ' Timing is re-checked because the pulse-period rule differs for index 0.
-        Ch2CheckTimes()
-        If ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
+        If Ch2CheckTimes() = "" And ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
         AddHandler CbCh2Wave.SelectedIndexChanged, AddressOf CbCh2Wave_SelectedIndexChanged
     End Sub
 
@@ -76,13 +75,13 @@ Partial Public Class frmPanel
         Dim zz As NumericUpDown = CType(sender, NumericUpDown)
         Dim pos As Integer = CInt(zz.Tag)
         ' Text is read instead of Value, so a typed entry that is not yet committed is used. Text
-        ' that does not parse gives 0.
+        ' that does not parse is not sent.
         Decimal.TryParse(zz.Text, newvalue)
         ' Converted by dividing by the factor for the channel's selected unit.
         Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
         ' MouseUp, KeyUp and Leave can all fire for one edit; this comparison sends each new value
         ' only once.
-        If STRINGData(pos) = newstring Then
+        If Not Decimal.TryParse(zz.Text, newvalue) Or STRINGData(pos) = newstring Then
         Else
             Ch2TimeChange(pos, newstring, sender)
         End If
@@ -98,7 +97,7 @@ Partial Public Class frmPanel
             Dim pos As Integer = CInt(zz.Tag)
             Decimal.TryParse(zz.Text, newvalue)
             Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
-            If STRINGData(pos) = newstring Then
+            If Not Decimal.TryParse(zz.Text, newvalue) Or STRINGData(pos) = newstring Then
             Else
                 Ch2TimeChange(pos, newstring, sender)
             End If
@@ -206,14 +205,14 @@ Partial Public Class frmPanel
         Else
             WORDData(pos) = (zz.Value * vf(cbVUnitsCh2.SelectedIndex)) + 32768
             comm.SendWord(pos, WORDData(pos))
-            If ckCh2BiPulse.Checked = True Then
+            If ckCh2BiPulse.Checked = True And zz Is NumCh2AP Then
                 WORDData(pos + 8) = -(CInt(WORDData(pos)) - 32768) + 32768
                 ' Setting Value raises none of the MouseUp, KeyUp or Leave handlers, so this does
                 ' not loop back here.
                 NumCh2AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh2.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh2AN.Enabled = False
-            Else
+            ElseIf Not ckCh2BiPulse.Checked Then
                 NumCh2AN.Enabled = True
             End If
         End If
@@ -256,10 +255,10 @@ Partial Public Class frmPanel
             stattext = stattext & "TP>=TW+TD "
         End If
         If timeoops Then
-            imgCh2Status.Image = My.Resources.warning_30
+            imgCh2Status.Image = warningImage
             If ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 0)
         Else
-            If ckCh2Stat.Checked And (imgCh2Status.Image Is My.Resources.warning_30) Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
+            If ckCh2Stat.Checked And (imgCh2Status.Image Is warningImage) Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
             imgCh2Status.Image = My.Resources.check_30
         End If
         ' This text is replaced on every check, so it is blank when all rules pass.
@@ -291,15 +290,13 @@ Partial Public Class frmPanel
             ' Interphase counts only for biphasic; otherwise PP = 2 * PW + PD.
             If CbCh2Wave.SelectedIndex = 0 Then Decimal.TryParse(NumCh2PI.Text, inter) Else inter = 0
             ' For example, PW 1.25, PI 0.5 and PD 2 give 5, rounded to three decimals.
-            STRINGData(pos) = Math.Round((width * 2 + inter + delay), 3).ToString
+            STRINGData(pos) = Math.Round((width * 2 + inter + delay) / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex), 3).ToString
             comm.SendString(pos, STRINGData(pos))
-            ' The property is passed ByRef, so VB writes the parsed result back into
-            ' NumCh2PP.Value.
-            Decimal.TryParse(STRINGData(pos), NumCh2PP.Value)
+            ' The stored value, in the unit shown, is written back into NumCh2PP.Value.
+            NumCh2PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)
             ' The box stays locked while PP is derived; unchecking re-enables it.
             NumCh2PP.Enabled = False
-            Ch2CheckTimes()
-            If ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
+            If Ch2CheckTimes() = "" And ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
         Else
             NumCh2PP.Enabled = True
         End If
@@ -320,16 +317,15 @@ Partial Public Class frmPanel
             ' Train period goes to pos - 24 and train width to pos - 32; with pos 140 these are
             ' 116 and 108. For example, PP 5 and TD 1 give TP 6 and TW 5, which meets both train
             ' rules exactly.
-            STRINGData(pos - 24) = Math.Round((pperio + tdelay), 3).ToString
-            STRINGData(pos - 32) = Math.Round(pperio, 3).ToString
+            STRINGData(pos - 24) = Math.Round((pperio + tdelay) / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex), 3).ToString
+            STRINGData(pos - 32) = Math.Round(pperio / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex), 3).ToString
             comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), NumCh2TP.Value)
+            NumCh2TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)
             NumCh2TP.Enabled = False
             comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), NumCh2TW.Value)
+            NumCh2TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)
             NumCh2TW.Enabled = False
-            Ch2CheckTimes()
-            If ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
+            If Ch2CheckTimes() = "" And ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 1)
         Else
             NumCh2TP.Enabled = True : NumCh2TW.Enabled = True
         End If

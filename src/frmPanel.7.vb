@@ -158,7 +158,7 @@ Partial Public Class frmPanel
 
     ''' <summary>
     ''' The channel is switched off, the waveform code is sent, the controls and timing check are
-    ''' updated, and then the channel is switched back on.
+    ''' updated, and then the channel is switched back on if the timings pass.
     ''' </summary>
     Private Sub CbCh3Wave_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CbCh3Wave.SelectedIndexChanged
         Dim pos As Integer = CbCh3Wave.Tag
@@ -184,9 +184,8 @@ Partial Public Class frmPanel
         End Select
         comm.Sendbyte(pos, BYTEData(pos))
         CbCh3Wave_Change()
-        Ch3CheckTimes()
-        ' Sent even if Ch3CheckTimes has just switched the channel off for a timing error.
-        If ckCh3Stat.Checked Then comm.Sendbyte(ckCh3Stat.Tag, 1)
+        ' Sent only when the timings pass; Ch3CheckTimes switches the channel off otherwise.
+        If Ch3CheckTimes() = "" And ckCh3Stat.Checked Then comm.Sendbyte(ckCh3Stat.Tag, 1)
         AddHandler CbCh3Wave.SelectedIndexChanged, AddressOf CbCh3Wave_SelectedIndexChanged
     End Sub
 
@@ -259,7 +258,7 @@ Partial Public Class frmPanel
         Dim nTextValue As Decimal
         Dim Temp As NumericUpDown = sender ' type cast
         Dim pos As Integer = Temp.Tag
-        ' If the text does not parse, nTextValue stays 0 and "0" is compared and possibly sent.
+        ' If the text does not parse, nothing is sent.
         Decimal.TryParse(Temp.Text, nTextValue)
         ' This divides by the factor of the combo's current index, while Ch3ResUnit_Change
         ' multiplies by factor(ResUnits(ch)). The value round-trips only while these are the same
@@ -267,7 +266,7 @@ Partial Public Class frmPanel
         Dim Time As String = (nTextValue / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)).ToString
         ' The comparison is on text, so a different number format of the same value still counts
         ' as a change and is resent.
-        If STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
+        If Decimal.TryParse(Temp.Text, nTextValue) And STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
         AddHandler NumCh3TD.MouseUp, AddressOf Ch3Time_MouseUp
         AddHandler NumCh3TW.MouseUp, AddressOf Ch3Time_MouseUp
         AddHandler NumCh3TP.MouseUp, AddressOf Ch3Time_MouseUp
@@ -298,7 +297,7 @@ Partial Public Class frmPanel
             Decimal.TryParse(Temp.Text, nTextValue)
             Dim Time As String = (nTextValue / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)).ToString
 
-            If STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
+            If Decimal.TryParse(Temp.Text, nTextValue) And STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
 
         End If
 
@@ -444,12 +443,12 @@ Partial Public Class frmPanel
         If WORDData(pos) <> TempData Then
             WORDData(pos) = CInt(Temp2.Value * vf(cbVUnitsCh3.SelectedIndex) + 32768)
             comm.SendWord(pos, WORDData(pos))
-            If (ckCh3BiPulse.Checked = True) Then
+            If (ckCh3BiPulse.Checked = True) And Temp2 Is NumCh3AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
                 NumCh3AN.Value = CDec(WORDData(pos + 8) - 32768) / vf(cbVUnitsCh3.SelectedIndex) ' AN
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh3AN.Enabled = False
-            Else
+            ElseIf Not ckCh3BiPulse.Checked Then
                 NumCh3AN.Enabled = True
             End If
         End If
@@ -503,11 +502,11 @@ Partial Public Class frmPanel
             report += "TP>=TW+TD "
         End If
         If haserror Then
-            imgCh3Status.Image = My.Resources.warning_30
+            imgCh3Status.Image = warningImage
             ' The output stays off while any rule fails.
             If ckCh3Stat.Checked Then comm.Sendbyte(ckCh3Stat.Tag, 0)
         Else
-            If ckCh3Stat.Checked And imgCh3Status.Image Is My.Resources.warning_30 Then comm.Sendbyte(ckCh3Stat.Tag, 1)
+            If ckCh3Stat.Checked And imgCh3Status.Image Is warningImage Then comm.Sendbyte(ckCh3Stat.Tag, 1)
             imgCh3Status.Image = My.Resources.check_30
         End If
         ' An empty report clears the status bar text.

@@ -11,7 +11,7 @@ Partial Public Class frmPanel
         ' PD, rounded to 3 decimals.
         If Me.ckCh3SquarePW.Checked Then
             ' A running channel is switched off before the derived time is sent and back on at the
-            ' end, so it never runs with PP out of step with PW.
+            ' end if the timings pass, so it never runs with PP out of step with PW.
             If Me.ckCh3Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh3Stat.Tag), 0)
             'calculate pp from pw, pi and pd
             Dim p As Decimal
@@ -29,17 +29,16 @@ Partial Public Class frmPanel
                 w = 0
             End If
             'write results
-            STRINGData(pos) = Math.Round(((p * 2) + w + d), 3).ToString()
+            STRINGData(pos) = Math.Round(((p * 2) + w + d) / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
             ' Example: PW 0.1, PI 0.05 and PD 0.2 give PP 0.45. Inputs are read from the displayed
             ' text, so a field that does not parse counts as 0.
             Call comm.SendString(pos, STRINGData(pos))
-            ' Passing Value ByRef makes VB write the parsed number back into the control; it must
-            ' fit NumCh3PP's Minimum and Maximum or the assignment throws.
-            Decimal.TryParse(STRINGData(pos), Me.NumCh3PP.Value)
+            ' The stored value, in the unit shown, is written back into the control; it must fit
+            ' NumCh3PP's Minimum and Maximum or the assignment throws.
+            Me.NumCh3PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)
             'disable NumCh3PP
             Me.NumCh3PP.Enabled = False
-            Call Me.Ch3CheckTimes()
-            If Me.ckCh3Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh3Stat.Tag), 1)
+            If Me.Ch3CheckTimes() = "" And Me.ckCh3Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh3Stat.Tag), 1)
         Else
             'enable unit input 
             Me.NumCh3PP.Enabled = True
@@ -67,21 +66,20 @@ Partial Public Class frmPanel
             Decimal.TryParse(Me.NumCh3PP.Text, p)
             Decimal.TryParse(Me.NumCh3TD.Text, d)
             'write results 
-            STRINGData(pos - 24) = Math.Round((p + d), 3).ToString()
-            STRINGData(pos - 32) = Math.Round(p, 3).ToString()
+            STRINGData(pos - 24) = Math.Round((p + d) / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
+            STRINGData(pos - 32) = Math.Round(p / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
 
             Call comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), Me.NumCh3TP.Value)
+            Me.NumCh3TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)
             'disable NumCh3TP & NumCh3TW
 
             Me.NumCh3TP.Enabled = False
 
             Call comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), Me.NumCh3TW.Value)
+            Me.NumCh3TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)
 
             Me.NumCh3TW.Enabled = False
-            Call Me.Ch3CheckTimes()
-            If Me.ckCh3Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh3Stat.Tag), 1)
+            If Me.Ch3CheckTimes() = "" And Me.ckCh3Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh3Stat.Tag), 1)
         Else
             'enable unit input for Tp and Tw
             Me.NumCh3TP.Enabled = True
@@ -382,8 +380,7 @@ Partial Public Class frmPanel
         Call comm.Sendbyte(pos, BYTEData(pos))
         ' Layout and time checks run before the channel is switched back on.
         Call Me.CbCh4Wave_Change()
-        Call Me.Ch4CheckTimes()
-        If Me.ckCh4Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh4Stat.Tag), 1)
+        If Me.Ch4CheckTimes() = "" And Me.ckCh4Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh4Stat.Tag), 1)
         AddHandler CbCh4Wave.SelectedIndexChanged, AddressOf Me.CbCh4Wave_SelectedIndexChanged
     End Sub
     Private Sub rbCh4Sdec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbCh4Sdec.CheckedChanged
@@ -455,7 +452,7 @@ Partial Public Class frmPanel
         Dim nc As NumericUpDown = DirectCast(sender, NumericUpDown)
         Dim pos As Integer = CInt(nc.Tag)
         Dim u As Decimal
-        ' Text that does not parse leaves u at 0. Example: 2.5 with a factor of 1000 is stored as
+        ' Text that does not parse is not sent. Example: 2.5 with a factor of 1000 is stored as
         ' "0.0025".
         Decimal.TryParse(nc.Text, u)
         ' Inverse of the multiply in Ch4ResUnit_Change; the two agree only while
@@ -463,7 +460,7 @@ Partial Public Class frmPanel
         Dim s As String = (u / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
         ' Compared as text, so an equal number written with different trailing zeros still counts
         ' as a change and is resent.
-        If STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
+        If Decimal.TryParse(nc.Text, u) And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
         'restore handler
         AddHandler NumCh4TD.MouseUp, AddressOf Me.Ch4Time_MouseUp
         AddHandler NumCh4TW.MouseUp, AddressOf Me.Ch4Time_MouseUp
@@ -498,7 +495,7 @@ Partial Public Class frmPanel
             Dim u As Decimal
             Decimal.TryParse(nc.Text, u)
             Dim s As String = (u / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
-            If STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
+            If Decimal.TryParse(nc.Text, u) And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
         End If
 
         'restore handler

@@ -169,14 +169,14 @@ Partial Public Class frmPanel
         comm.SendWord(pos, WORDData(pos))
         ' if the check box is checked then we need to send the value twice.
         ' to the serial port.  one value is for VA5D and the next is for VA6D
-        If ckCh4BiPulse.Checked = True Then
+        If ckCh4BiPulse.Checked = True And upd Is NumCh4AP Then
             ' need to send both aP and aN values if we have check
             WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
             NumCh4AN.Value = (CDec(WORDData(pos + 8) - 32768)) / vf(Me.cbVUnitsCh4.SelectedIndex)
             comm.SendWord(pos + 8, WORDData(pos + 8))
             ' While mirroring is on, NumCh4AN only shows the derived value.
             NumCh4AN.Enabled = False
-        Else
+        ElseIf Not ckCh4BiPulse.Checked Then
             NumCh4AN.Enabled = True
         End If
     End Sub
@@ -225,10 +225,10 @@ Partial Public Class frmPanel
         End If
 
         If ck = True Then
-            imgCh4Status.Image = My.Resources.warning_30
+            imgCh4Status.Image = warningImage
             If ckCh4Stat.Checked = True Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 0)
         Else
-            If ckCh4Stat.Checked = True And imgCh4Status.Image Is My.Resources.warning_30 Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 1)
+            If ckCh4Stat.Checked = True And imgCh4Status.Image Is warningImage Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 1)
             imgCh4Status.Image = My.Resources.check_30
         End If
         ' The short codes replace the status text, so it is cleared when all rules pass.
@@ -275,18 +275,16 @@ Partial Public Class frmPanel
                 PI = 0
             End If
             ' save and send string data to dbar
-            STRINGData(pos) = Math.Round(((PW * 2) + PI + PD), 3).ToString
+            STRINGData(pos) = Math.Round(((PW * 2) + PI + PD) / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex), 3).ToString
             comm.SendString(pos, STRINGData(pos))
-            ' Value is passed ByRef, so VB writes the parsed result back to the property. A string
-            ' that fails to parse writes 0.
-            Decimal.TryParse(STRINGData(pos), NumCh4PP.Value)
+            ' The stored value, in the unit shown, is written back to the property.
+            NumCh4PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)
             ' The period stays locked while it is derived, and is unlocked only when the box is
             ' cleared.
             NumCh4PP.Enabled = False
             'check heirchial limits on the others
-            Ch4CheckTimes()
-            ' turn stimulator back on if it was on
-            If ckCh4Stat.Checked Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 1)
+            ' turn stimulator back on if it was on and the limits hold
+            If Ch4CheckTimes() = "" And ckCh4Stat.Checked Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 1)
         Else
             NumCh4PP.Enabled = True
         End If
@@ -312,21 +310,20 @@ Partial Public Class frmPanel
             Decimal.TryParse(NumCh4TD.Text, TD)
 
             ' save and send string data PT pulse period + pulse Delay      PW=PP)
-            STRINGData(pos - 24) = Math.Round((PP + TD), 3).ToString
-            STRINGData(pos - 32) = Math.Round(PP, 3).ToString
+            STRINGData(pos - 24) = Math.Round((PP + TD) / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex), 3).ToString
+            STRINGData(pos - 32) = Math.Round(PP / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex), 3).ToString
 
             comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), NumCh4TP.Value)
+            NumCh4TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)
             ' Train period and width stay locked while they are derived.
             NumCh4TP.Enabled = False
 
             comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), NumCh4TW.Value)
+            NumCh4TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)
             NumCh4TW.Enabled = False
 
-            Ch4CheckTimes()
-            ' turn stimulator back on if it was on
-            If ckCh4Stat.Checked Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 1)
+            ' turn stimulator back on if it was on and the limits hold
+            If Ch4CheckTimes() = "" And ckCh4Stat.Checked Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 1)
         Else
             NumCh4TP.Enabled = True
             NumCh4TW.Enabled = True

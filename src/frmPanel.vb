@@ -38,6 +38,10 @@ Partial Public Class frmPanel
     Private vmx() As Decimal = {10.0D, 10000.0D}
     Private vmn() As Decimal = {-10, -10000.0D}
 
+    ' Each read of My.Resources.warning_30 makes a new Bitmap, so the timing checks show this one
+    ' and recognise it.
+    Private warningImage As Bitmap = My.Resources.warning_30
+
 #End Region
 
     Public Sub New()

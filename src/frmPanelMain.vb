@@ -17,7 +17,7 @@ Partial Public Class frmPanel
     Private Sub Ch6PWchange(ByVal pos As Integer)
         If ckCh6SquarePW.Checked = True Then
             ' A running channel is switched off before the new time is sent and back on at the
-            ' end, so the device never runs with a half-updated pulse.
+            ' end if the timings pass, so the device never runs with a half-updated pulse.
             If ckCh6Stat.Checked = True Then
                 comm.Sendbyte(ckCh6Stat.Tag, 0)
             End If
@@ -32,16 +32,14 @@ Partial Public Class frmPanel
             End If
             ' Rounded to three decimals so the string sent to the device is the same one read back
             ' into NumCh6PP.
-            STRINGData(pos) = (Math.Round(c * 2 + b + a, 3)).ToString
+            STRINGData(pos) = (Math.Round((c * 2 + b + a) / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
             comm.SendString(pos, STRINGData(pos))
-            ' VB passes the property ByRef with copy-back, so the parsed value lands in
-            ' NumCh6PP.Value.
-            Decimal.TryParse(STRINGData(pos), NumCh6PP.Value)
+            ' The stored value, in the unit shown, lands in NumCh6PP.Value.
+            NumCh6PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)
             ' Disabled while derived, so the user cannot type a period that the next recalculation
             ' would overwrite.
             NumCh6PP.Enabled = False
-            Ch6CheckTimes()
-            If ckCh6Stat.Checked = True Then
+            If Ch6CheckTimes() = "" And ckCh6Stat.Checked = True Then
                 comm.Sendbyte(ckCh6Stat.Tag, 1)
             End If
         Else
@@ -69,16 +67,15 @@ Partial Public Class frmPanel
             ' STRINGData keeps each time field as a block of eight channel slots (TD at 100, TW at
             ' 108, TP at 116, PP at 140, see Ch7ResUnit_Change). With pos as the PP slot, pos - 24
             ' is TP and pos - 32 is TW of the same channel; any other Tag breaks this.
-            STRINGData(pos - 24) = (Math.Round(a + b, 3)).ToString
-            STRINGData(pos - 32) = (Math.Round(a, 3)).ToString
+            STRINGData(pos - 24) = (Math.Round((a + b) / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
+            STRINGData(pos - 32) = (Math.Round(a / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
             comm.SendString(pos - 24, STRINGData(pos - 24))
-            Decimal.TryParse(STRINGData(pos - 24), NumCh6TP.Value)
+            NumCh6TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)
             NumCh6TP.Enabled = False
             comm.SendString(pos - 32, STRINGData(pos - 32))
-            Decimal.TryParse(STRINGData(pos - 32), NumCh6TW.Value)
+            NumCh6TW.Value = Decimal.Parse(STRINGData(pos - 32)) * factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)
             NumCh6TW.Enabled = False
-            Ch6CheckTimes()
-            If ckCh6Stat.Checked = True Then
+            If Ch6CheckTimes() = "" And ckCh6Stat.Checked = True Then
                 comm.Sendbyte(ckCh6Stat.Tag, 1)
             End If
         Else
@@ -355,8 +352,7 @@ Partial Public Class frmPanel
         comm.Sendbyte(pos, BYTEData(pos))
         ' Display and time checks run after the code is sent, still inside the off/on bracket.
         CbCh7Wave_Change()
-        Ch7CheckTimes()
-        If ckCh7Stat.Checked = True Then
+        If Ch7CheckTimes() = "" And ckCh7Stat.Checked = True Then
             comm.Sendbyte(ckCh7Stat.Tag, 1)
         End If
         AddHandler CbCh7Wave.SelectedIndexChanged, AddressOf CbCh7Wave_SelectedIndexChanged
@@ -430,7 +426,7 @@ Partial Public Class frmPanel
         Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh7.SelectedIndex)).ToString
         ' Compared as text, so the same value with different trailing zeros, such as 1.5 and 1.50,
         ' counts as a change and is resent.
-        If STRINGData(pos) <> str Then
+        If Decimal.TryParse(s.Text, d) And STRINGData(pos) <> str Then
             Ch7TimeChange(pos, str, sender)
         End If
         AddHandler NumCh7TD.MouseUp, AddressOf Ch7Time_MouseUp
@@ -460,7 +456,7 @@ Partial Public Class frmPanel
             Dim pos As Integer = s.Tag
             Decimal.TryParse(s.Text, d)
             Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh7.SelectedIndex)).ToString
-            If STRINGData(pos) <> str Then
+            If Decimal.TryParse(s.Text, d) And STRINGData(pos) <> str Then
                 Ch7TimeChange(pos, str, sender)
             End If
         End If

@@ -84,7 +84,12 @@ Public Class PanelTests
                        Dim period = Num(ch, "TP")
                        TypeInto(period, (period.Maximum + 1).ToString())
                        Assert.Equal(period.Maximum, Dec(Device.GetString(116 + ch - 1)))
-                       ' An emptied field gives 0.
+                       ' An emptied field sends nothing while clicked into, and gives 0 on leaving.
+                       period.Focus()
+                       Dim box = period.Controls.OfType(Of TextBox)().Single()
+                       box.Text = ""
+                       Click(box)
+                       Assert.Equal(period.Maximum, Dec(Device.GetString(116 + ch - 1)))
                        TypeInto(period, "")
                        Assert.Equal(0D, Dec(Device.GetString(116 + ch - 1)))
                    Next
@@ -109,6 +114,11 @@ Public Class PanelTests
                        TypeInto(Num(ch, "AP"), "2.25")
                        Assert.Equal(32768 + 2250, Device.GetWord(8 + i))
                        Assert.Equal(32768 - 2250, Device.GetWord(16 + i))
+                       Assert.Equal(-2.25D, Num(ch, "AN").Value)
+                       ' The offset is not mirrored.
+                       TypeInto(Num(ch, "AO"), "1")
+                       Assert.Equal(32768 + 1000, Device.GetWord(i))
+                       Assert.Equal({32768 + 2250, 32768 - 2250}, {Device.GetWord(8 + i), Device.GetWord(16 + i)})
                        Assert.Equal(-2.25D, Num(ch, "AN").Value)
                        bi.Checked = False
                    Next
@@ -139,6 +149,13 @@ Public Class PanelTests
                        Assert.Equal(0.65D, Dec(Device.GetString(108 + i)))
                        Assert.Equal(1.65D, Dec(Device.GetString(116 + i)))
                        Assert.Equal(1.65D, Num(ch, "TP").Value)
+                       ' In seconds the derived times still reach the instrument in milliseconds.
+                       Dim units = Find(Of ComboBox)("cbUnitsCh" & ch, Forms.frmUnitsRes)
+                       units.SelectedIndex = 0
+                       TypeInto(Num(ch, "PW"), "0.0003")
+                       Assert.Equal({0.85D, 0.85D, 1.85D}, {Dec(Device.GetString(140 + i)), Dec(Device.GetString(108 + i)), Dec(Device.GetString(116 + i))})
+                       Assert.Equal(0.00185D, Num(ch, "TP").Value)
+                       units.SelectedIndex = 1
                        all.Checked = False
                        pulse.Checked = False
                    Next
@@ -176,6 +193,44 @@ Public Class PanelTests
                            Click(mark)
                            Assert.Single(Ui.Messages)
                        Next
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARunningChannelStaysOffWhileAWaveOrSquareChangeBreaksATimingRule()
+        ' Monophasic timings whose pulse period is too short for biphasic.
+        Dim good = {"PD", "0.5", "PW", "1", "PI", "0.5", "PP", "2", "TD", "1", "TW", "2.5", "TP", "4"}
+        App.Connected()
+        Ui.Run(Sub()
+                   For ch = 1 To 8
+                       Dim i = ch - 1, wave = Find(Of ComboBox)("CbCh" & ch & "Wave")
+                       Dim pulse = Find(Of CheckBox)("ckCh" & ch & "SquarePW"), all = Find(Of CheckBox)("ckCh" & ch & "SquareAll")
+                       all.Checked = False
+                       pulse.Checked = False
+                       wave.SelectedIndex = 1
+                       For k = 0 To good.Length - 1 Step 2
+                           TypeInto(Num(ch, good(k)), good(k + 1))
+                       Next
+                       Find(Of CheckBox)("ckCh" & ch & "Stat").Checked = True
+                       wave.SelectedIndex = 0
+                       Assert.Equal(0, Device.GetByte(i))
+                       wave.SelectedIndex = 1
+                       Assert.Equal(1, Device.GetByte(i))
+                       wave.SelectedIndex = 0
+                       ' The derived pulse period of 3 outgrows the train width.
+                       pulse.Checked = True
+                       Assert.Equal(0, Device.GetByte(i))
+                       all.Checked = True
+                       Assert.Equal(1, Device.GetByte(i))
+                       ' A pulse period typed too short, then the square train option taken again.
+                       all.Checked = False
+                       pulse.Checked = False
+                       TypeInto(Num(ch, "PP"), "2")
+                       all.Checked = True
+                       Assert.Equal(0, Device.GetByte(i))
+                       all.Checked = False
+                       Find(Of CheckBox)("ckCh" & ch & "Stat").Checked = False
                    Next
                End Sub)
     End Sub
