@@ -241,7 +241,6 @@ Partial Public Class frmMain
                             field = field + 1
                         End While
                     End Using
-lSkip:
                     openDialog.Reset()
                     SaveToolStripMenuItem.Enabled = True
                     SaveToolStripButton.Enabled = True

@@ -86,12 +86,12 @@ Partial Public Class frmPanel
         Dim time As Decimal
         Dim dc As NumericUpDown = sender
         Dim pos As Integer = dc.Tag
-        Decimal.TryParse(dc.Text, time)
+        Dim parsed As Boolean = Decimal.TryParse(dc.Text, time)
         ' The box value is divided by the factor for the selected unit before it is stored.
         ' An unreadable entry is not sent, and the comparison with STRINGData skips the device
         ' write when the value is unchanged.
         Dim tstring As String = (time / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)).ToString
-        If Decimal.TryParse(dc.Text, time) And STRINGData(pos) <> tstring Then
+        If parsed And STRINGData(pos) <> tstring Then
             Ch5TimeChange(pos, tstring, sender)
         End If
         AddHandler NumCh5TD.MouseUp, AddressOf Ch5Time_MouseUp
@@ -122,9 +122,9 @@ Partial Public Class frmPanel
             Dim time As Decimal
             Dim dc As NumericUpDown = sender
             Dim pos As Integer = dc.Tag
-            Decimal.TryParse(dc.Text, time)
+            Dim parsed As Boolean = Decimal.TryParse(dc.Text, time)
             Dim tstring As String = (time / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)).ToString
-            If Decimal.TryParse(dc.Text, time) And STRINGData(pos) <> tstring Then
+            If parsed And STRINGData(pos) <> tstring Then
                 Ch5TimeChange(pos, tstring, sender)
             End If
         End If

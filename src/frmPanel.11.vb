@@ -259,13 +259,13 @@ Partial Class frmPanel
         RemoveHandler NumCh6ScC.MouseUp, AddressOf Ch6Time_MouseUp
         TextNum = CType(sender, NumericUpDown)
         pos = CInt(TextNum.Tag)
-        Decimal.TryParse(TextNum.Text, Tval)
+        Dim parsed As Boolean = Decimal.TryParse(TextNum.Text, Tval)
         ' Divides by the unit factor to turn the displayed value back into stored units. With
         ' factor 1000, a display of 2.5 is stored as "0.0025". If TryParse fails, nothing is
         ' stored.
         frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
         ' The comparison is on text, so "1" and "1.0" count as different and are sent again.
-        If Decimal.TryParse(TextNum.Text, Tval) And STRINGData(pos) <> frm Then
+        If parsed And STRINGData(pos) <> frm Then
             Ch6TimeChange(pos, frm, sender)
         End If
         AddHandler NumCh6TD.MouseUp, AddressOf Ch6Time_MouseUp
@@ -299,9 +299,9 @@ Partial Class frmPanel
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             TextNum = CType(sender, NumericUpDown)
             pos = CInt(TextNum.Tag)
-            Decimal.TryParse(TextNum.Text, Tval)
+            Dim parsed As Boolean = Decimal.TryParse(TextNum.Text, Tval)
             frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
-            If Decimal.TryParse(TextNum.Text, Tval) And STRINGData(pos) <> frm Then
+            If parsed And STRINGData(pos) <> frm Then
                 Ch6TimeChange(pos, frm, sender)
             End If
         End If

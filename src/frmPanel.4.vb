@@ -401,7 +401,7 @@ Partial Public Class frmPanel
         RemoveHandler NumCh1ScC.MouseUp, AddressOf Ch1Time_MouseUp
         tempTp = sender
         Tqindex = tempTp.Tag
-        Decimal.TryParse(tempTp.Text, tTpnum)
+        Dim parsed As Boolean = Decimal.TryParse(tempTp.Text, tTpnum)
         ' The displayed value is divided by the factor for the selected unit to return to the base
         ' unit. This round trip only matches Ch1ResUnit_Change when the unit list's index equals
         ' ResUnits for this channel. Text that does not parse is not sent.
@@ -409,7 +409,7 @@ Partial Public Class frmPanel
 
         ' Each timing control's Tag is its own STRINGData slot, such as the delay at 100 plus the
         ' channel tag. Nothing is sent unless the converted string differs from the stored one.
-        If Decimal.TryParse(tempTp.Text, tTpnum) And STRINGData(Tqindex) <> tempstring Then Ch1TimeChange(Tqindex, tempstring, sender)
+        If parsed And STRINGData(Tqindex) <> tempstring Then Ch1TimeChange(Tqindex, tempstring, sender)
         AddHandler NumCh1TD.MouseUp, AddressOf Ch1Time_MouseUp
         AddHandler NumCh1TW.MouseUp, AddressOf Ch1Time_MouseUp
         AddHandler NumCh1TP.MouseUp, AddressOf Ch1Time_MouseUp
@@ -441,11 +441,11 @@ Partial Public Class frmPanel
         If e.KeyCode = System.Windows.Forms.Keys.Return Or e.KeyCode = System.Windows.Forms.Keys.Up Or e.KeyCode = System.Windows.Forms.Keys.Down Then
             tempTp = sender
             Tqindex = tempTp.Tag
-            Decimal.TryParse(tempTp.Text, tTpnum)
+            Dim parsed As Boolean = Decimal.TryParse(tempTp.Text, tTpnum)
 
             tempstring = (tTpnum / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)).ToString
 
-            If Decimal.TryParse(tempTp.Text, tTpnum) And STRINGData(Tqindex) <> tempstring Then
+            If parsed And STRINGData(Tqindex) <> tempstring Then
                 Ch1TimeChange(Tqindex, tempstring, sender)
             End If
         End If

@@ -76,12 +76,12 @@ Partial Public Class frmPanel
         Dim pos As Integer = CInt(zz.Tag)
         ' Text is read instead of Value, so a typed entry that is not yet committed is used. Text
         ' that does not parse is not sent.
-        Decimal.TryParse(zz.Text, newvalue)
+        Dim parsed As Boolean = Decimal.TryParse(zz.Text, newvalue)
         ' Converted by dividing by the factor for the channel's selected unit.
         Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
         ' MouseUp, KeyUp and Leave can all fire for one edit; this comparison sends each new value
         ' only once.
-        If Not Decimal.TryParse(zz.Text, newvalue) Or STRINGData(pos) = newstring Then
+        If Not parsed Or STRINGData(pos) = newstring Then
         Else
             Ch2TimeChange(pos, newstring, sender)
         End If
@@ -95,9 +95,9 @@ Partial Public Class frmPanel
             Dim newvalue As Decimal
             Dim zz As NumericUpDown = CType(sender, NumericUpDown)
             Dim pos As Integer = CInt(zz.Tag)
-            Decimal.TryParse(zz.Text, newvalue)
+            Dim parsed As Boolean = Decimal.TryParse(zz.Text, newvalue)
             Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
-            If Not Decimal.TryParse(zz.Text, newvalue) Or STRINGData(pos) = newstring Then
+            If Not parsed Or STRINGData(pos) = newstring Then
             Else
                 Ch2TimeChange(pos, newstring, sender)
             End If

@@ -259,14 +259,14 @@ Partial Public Class frmPanel
         Dim Temp As NumericUpDown = sender ' type cast
         Dim pos As Integer = Temp.Tag
         ' If the text does not parse, nothing is sent.
-        Decimal.TryParse(Temp.Text, nTextValue)
+        Dim parsed As Boolean = Decimal.TryParse(Temp.Text, nTextValue)
         ' This divides by the factor of the combo's current index, while Ch3ResUnit_Change
         ' multiplies by factor(ResUnits(ch)). The value round-trips only while these are the same
         ' index.
         Dim Time As String = (nTextValue / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)).ToString
         ' The comparison is on text, so a different number format of the same value still counts
         ' as a change and is resent.
-        If Decimal.TryParse(Temp.Text, nTextValue) And STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
+        If parsed And STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
         AddHandler NumCh3TD.MouseUp, AddressOf Ch3Time_MouseUp
         AddHandler NumCh3TW.MouseUp, AddressOf Ch3Time_MouseUp
         AddHandler NumCh3TP.MouseUp, AddressOf Ch3Time_MouseUp
@@ -294,10 +294,10 @@ Partial Public Class frmPanel
             Dim nTextValue As Decimal
             Dim Temp As NumericUpDown = sender ' type cast
             Dim pos As Integer = Temp.Tag
-            Decimal.TryParse(Temp.Text, nTextValue)
+            Dim parsed As Boolean = Decimal.TryParse(Temp.Text, nTextValue)
             Dim Time As String = (nTextValue / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)).ToString
 
-            If Decimal.TryParse(Temp.Text, nTextValue) And STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
+            If parsed And STRINGData(pos) <> Time Then Ch3TimeChange(pos, Time, sender)
 
         End If
 

@@ -454,13 +454,13 @@ Partial Public Class frmPanel
         Dim u As Decimal
         ' Text that does not parse is not sent. Example: 2.5 with a factor of 1000 is stored as
         ' "0.0025".
-        Decimal.TryParse(nc.Text, u)
+        Dim parsed As Boolean = Decimal.TryParse(nc.Text, u)
         ' Inverse of the multiply in Ch4ResUnit_Change; the two agree only while
         ' frmUnitsRes.cbUnitsCh4.SelectedIndex equals ResUnits(pos).
         Dim s As String = (u / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
         ' Compared as text, so an equal number written with different trailing zeros still counts
         ' as a change and is resent.
-        If Decimal.TryParse(nc.Text, u) And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
+        If parsed And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
         'restore handler
         AddHandler NumCh4TD.MouseUp, AddressOf Me.Ch4Time_MouseUp
         AddHandler NumCh4TW.MouseUp, AddressOf Me.Ch4Time_MouseUp
@@ -493,9 +493,9 @@ Partial Public Class frmPanel
 
             Dim pos As Integer = CInt(nc.Tag)
             Dim u As Decimal
-            Decimal.TryParse(nc.Text, u)
+            Dim parsed As Boolean = Decimal.TryParse(nc.Text, u)
             Dim s As String = (u / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
-            If Decimal.TryParse(nc.Text, u) And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
+            If parsed And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
         End If
 
         'restore handler

@@ -420,13 +420,13 @@ Partial Public Class frmPanel
         Dim d As Decimal
         Dim s As NumericUpDown = CType(sender, NumericUpDown)
         Dim pos As Integer = s.Tag
-        Decimal.TryParse(s.Text, d)
+        Dim parsed As Boolean = Decimal.TryParse(s.Text, d)
         ' Converts back to the stored base using frmUnitsRes.cbUnitsCh7; this index must match the
         ' ResUnits value used when loading.
         Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh7.SelectedIndex)).ToString
         ' Compared as text, so the same value with different trailing zeros, such as 1.5 and 1.50,
         ' counts as a change and is resent.
-        If Decimal.TryParse(s.Text, d) And STRINGData(pos) <> str Then
+        If parsed And STRINGData(pos) <> str Then
             Ch7TimeChange(pos, str, sender)
         End If
         AddHandler NumCh7TD.MouseUp, AddressOf Ch7Time_MouseUp
@@ -454,9 +454,9 @@ Partial Public Class frmPanel
             Dim d As Decimal
             Dim s As NumericUpDown = CType(sender, NumericUpDown)
             Dim pos As Integer = s.Tag
-            Decimal.TryParse(s.Text, d)
+            Dim parsed As Boolean = Decimal.TryParse(s.Text, d)
             Dim str As String = (d / factor(frmUnitsRes.cbUnitsCh7.SelectedIndex)).ToString
-            If Decimal.TryParse(s.Text, d) And STRINGData(pos) <> str Then
+            If parsed And STRINGData(pos) <> str Then
                 Ch7TimeChange(pos, str, sender)
             End If
         End If
