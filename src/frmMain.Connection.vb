@@ -722,4 +722,3 @@ Partial Public Class frmMain
     End Function
 
 End Class
-' End Model3800

@@ -6,12 +6,6 @@ Imports System.Media
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Private variables"
-#End Region
-
-#Region "Controls"
-#End Region
-
 #Region "Private Methods"
 
 #Region "USB Device Change and Properties"

@@ -3,7 +3,7 @@ Imports System.Drawing
 Partial Public Class frmPanel
     Inherits System.Windows.Forms.Form
 
-#Region "Huvudkontroll Designer deklarationer"
+#Region "Bi-pulse check boxes"
     Friend WithEvents ckCh2BiPulse As System.Windows.Forms.CheckBox
     Friend WithEvents ckCh3BiPulse As System.Windows.Forms.CheckBox
     Friend WithEvents ckCh4BiPulse As System.Windows.Forms.CheckBox

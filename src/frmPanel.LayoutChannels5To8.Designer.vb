@@ -1,7 +1,6 @@
 Partial Public Class frmPanel
     Inherits System.Windows.Forms.Form
 
-#Region "Code"
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponentPart4()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmPanel))
@@ -733,5 +732,4 @@ Partial Public Class frmPanel
         Me.Label65.Name = "Label65"
         resources.ApplyResources(Me.Label66, "Label66")
     End Sub
-#End Region
 End Class
