@@ -29,7 +29,7 @@ Public NotInheritable Class AboutBox1
             comm.GetFirmData(2, 183)
             comm.GetFirmData(2, 184)
             comm.GetFirmData(2, 189)
-            comm.GetFirmData(0, 197)
+            comm.GetFirmData(0, CommandList.Reset)
 
             ' Four parts joined by dashes, e.g. 1, 2, 0 and 5 give "1-2-0-5".
             LabelFirmware.Text = CaldaRen.STRINGData(181).ToString & "-" & CaldaRen.STRINGData(182).ToString & "-" & CaldaRen.STRINGData(183).ToString & "-" & CaldaRen.STRINGData(184).ToString

@@ -282,8 +282,8 @@ Public Class comm
             startLoading()
             ' Reads the mode byte before zeroing it, so the value saved in BYTEData(199) can be
             ' restored at the end.
-            ReadOK = GetFirmData(0, 199)
-            Sendbyte(199, 0)
+            ReadOK = GetFirmData(0, CommandList.SendPWMData)
+            Sendbyte(CommandList.SendPWMData, 0)
             For i As Integer = 0 To 95
                 If i < 8 Then
                     ' Bytes 0-7 are read, then forced to 0. Their read values stay in BYTEData,
@@ -361,7 +361,7 @@ Public Class comm
                 End If
 
             Next
-            Sendbyte(199, BYTEData(199)) 'get back to control mode
+            Sendbyte(CommandList.SendPWMData, BYTEData(CommandList.SendPWMData)) 'get back to control mode
             stopLoading()
         Catch exc As Exception
             MsgBox(exc.ToString)
@@ -374,7 +374,7 @@ Public Class comm
     ''' </summary>
     Friend Shared Sub SendAllData(Optional ByVal control As Integer = 0)
         Try
-            Sendbyte(199, 0)
+            Sendbyte(CommandList.SendPWMData, 0)
             startLoading()
             Dim i As Integer
             If control = 0 Or control = 1 Then
@@ -436,7 +436,7 @@ Public Class comm
 
                 If i = 7 Then
                     ' The mode byte is restored only after bytes 0-7 are back.
-                    Sendbyte(199, BYTEData(199)) 'get back to control mode
+                    Sendbyte(CommandList.SendPWMData, BYTEData(CommandList.SendPWMData)) 'get back to control mode
                     frmMain.statUSB.ForeColor = Color.DarkGreen
                     frmMain.statUSB.Text = "Instrument Connected"
 
@@ -723,7 +723,7 @@ Public Class comm
 
                         ' Position 199 is the mode byte. Zero shows Enable, and stopLoading then
                         ' disables the control buttons.
-                        If myValue = 199 Then
+                        If myValue = CommandList.SendPWMData Then
                             If LenMsg = 0 Then
                                 frmMain.Disable.Visible = False
                                 frmMain.Enable.Visible = True
@@ -736,7 +736,7 @@ Public Class comm
                         ' Position 197 drives the connected display. A nonzero value also reads
                         ' the text strings 172-179. validData then holds the result of the last of
                         ' those reads.
-                        If myValue = 197 Then
+                        If myValue = CommandList.Reset Then
                             If LenMsg = 0 Then
                                 frmMain.btConnected.Visible = False
                                 frmMain.btDisconnected.Visible = True

@@ -161,7 +161,7 @@ Public Class frmComm
             Next
 
             ' Index 199 is read last and its result is not checked.
-            success = GetFirmData(0, 199)
+            success = GetFirmData(0, CommandList.SendPWMData)
 
         Catch ex As Exception
             MsgBox(ex.ToString)

@@ -81,7 +81,7 @@ Partial Public Class frmMain
         Disable.Visible = True
         Enable.Visible = False
 
-        comm.Sendbyte(&HC7, 1)
+        comm.Sendbyte(CommandList.SendPWMData, 1)
         EnableButtons()
 
         AddHandler Enable.Click, AddressOf Enable_Click
@@ -128,7 +128,7 @@ Partial Public Class frmMain
         Disable.Visible = False
         Enable.Visible = True
 
-        comm.Sendbyte(&HC7, 0)
+        comm.Sendbyte(CommandList.SendPWMData, 0)
         DisableButtons()
 
         AddHandler Enable.Click, AddressOf Enable_Click
@@ -299,7 +299,7 @@ Partial Public Class frmMain
         Me.ActiveControl = MenuStrip
         If connected Then
             ' The closing command is sent only when connected. The close is never cancelled.
-            comm.Sendbyte(&HC5, 0)
+            comm.Sendbyte(CommandList.Reset, 0)
             comm.wait(100)
         End If
         e.Cancel = False
@@ -673,7 +673,7 @@ Partial Public Class frmMain
                 statUSB.Text = "USB Connected - No Instrument Communication"
                 ' The result of GetFirmData is returned directly as the connection state. The
                 ' status line stays orange whatever the result.
-                somerror = comm.GetFirmData(&H0, &HC5)
+                somerror = comm.GetFirmData(0, CommandList.Reset)
                 Test3800connection = somerror
             Else
                 Test3800connection = False

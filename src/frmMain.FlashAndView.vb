@@ -79,8 +79,8 @@ Partial Public Class frmMain
                 controlload = False
                 Disable.Visible = False
                 Enable.Visible = True
-                ' Send &HC7 once, before either the RAM or the flash path.
-                Sendbyte(&HC7, 0)
+                ' Send the outputs-enabled byte once, before either the RAM or the flash path.
+                Sendbyte(CommandList.SendPWMData, 0)
 
                 If frmLoad.rbLoad0.Checked = True Then
                     ' Working memory is read directly with GetAllData. No slot is selected and

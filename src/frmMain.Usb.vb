@@ -18,7 +18,7 @@ Partial Public Class frmMain
         ' The OS sends WM_DEVICECHANGE messages to notify apps of hardware changes.
         ' Overrides WndProc to handle device change messages.
         Try
-            If m.Msg = &H219 Then ' WM_DEVICECHANGE
+            If m.Msg = DeviceManagement.WM_DEVICECHANGE Then
 
                 OnDeviceChange(m)
             End If
@@ -40,7 +40,7 @@ Partial Public Class frmMain
             'A device has been attached
             '
 
-            If (m.WParam.ToInt32() = &H8000) Then ' DBT_DEVICEARRIVAL
+            If (m.WParam.ToInt32() = DeviceManagement.DBT_DEVICEARRIVAL) Then
                 ' DeviceNameMatch against myDevicePathName filters out notifications for other USB
                 ' devices, so only this instrument changes the state.
                 If (myDeviceManagement.DeviceNameMatch(m, myDevicePathName)) Then
@@ -50,7 +50,7 @@ Partial Public Class frmMain
                 '
                 'A device has been removed
                 '
-            ElseIf (m.WParam.ToInt32() = &H8004) Then ' DBT_DEVICEREMOVECOMPLETE
+            ElseIf (m.WParam.ToInt32() = DeviceManagement.DBT_DEVICEREMOVECOMPLETE) Then
                 If (myDeviceManagement.DeviceNameMatch(m, myDevicePathName)) Then
                     ' On removal of this instrument, the status label and Enable/Disable buttons
                     ' are reset so nothing can be sent to a missing device.
@@ -62,7 +62,7 @@ Partial Public Class frmMain
                     Disable.Enabled = False
                 End If
 
-            ElseIf (m.WParam.ToInt32() = 7 And myUSB.myDevInfo.deviceHandle Is Nothing) Then
+            ElseIf (m.WParam.ToInt32() = DeviceManagement.DBT_DEVNODES_CHANGED And myUSB.myDevInfo.deviceHandle Is Nothing) Then
                 ' Traps this condition to keep from looping when the device handle is not set.
                 Connected = Find3800()
                 ' wParam 7 is DBT_DEVNODES_CHANGED. A search only runs while deviceHandle is
@@ -311,7 +311,7 @@ Partial Public Class frmMain
             ' The two buttons are swapped so Enable shows after a reset.
             Disable.Visible = False
             Enable.Visible = True
-            Sendbyte(199, 0)  'go to flash
+            Sendbyte(CommandList.SendPWMData, 0)  'go to flash
             endLoad = False
             SendAllData(0)
 
@@ -353,7 +353,7 @@ Partial Public Class frmMain
     Private Sub btConnected_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btConnected.Click
         ' Only the controls change here. Connected keeps its value.
         If Connected Then
-            Sendbyte(197, 0) 'disconnect
+            Sendbyte(CommandList.Reset, 0) 'disconnect
             btConnected.Visible = False
             btDisconnected.Visible = True
             btDownload.Enabled = False
