@@ -16,18 +16,18 @@ Partial Public Class frmPanel
 #Region "Ch 1"
 
     Private Sub btnCh1Mtrig_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCh1Mtrig.Click
-        Dim TQindex As Integer
-        TQindex = btnCh1Mtrig.Tag
+        Dim pos As Integer
+        pos = btnCh1Mtrig.Tag
 
         ' The handler is unhooked while it runs and rehooked at 34, so a second click cannot
         ' re-enter it mid-send.
         RemoveHandler btnCh1Mtrig.Click, AddressOf btnCh1Mtrig_Click
-        BYTEData(TQindex) = 1
+        BYTEData(pos) = 1
         ' Selecting index 1 raises Ch1Combo_SelectedIndexChanged when the index actually changes.
         ' That sends the trigger mode and keeps this button visible.
         CbCh1Trig.SelectedIndex = 1
 
-        Sendbyte(TQindex, BYTEData(TQindex))
+        Sendbyte(pos, BYTEData(pos))
 
         ' The sound plays only when the option is on, frmMain.Disable is visible and the channel
         ' is on. Background mode keeps the UI from blocking while it plays.
@@ -40,8 +40,8 @@ Partial Public Class frmPanel
     ''' frmMain.Enable is visible.
     ''' </summary>
     Private Sub ckCh1Stat_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh1Stat.CheckedChanged
-        Dim TQindex As Integer
-        TQindex = ckCh1Stat.Tag
+        Dim pos As Integer
+        pos = ckCh1Stat.Tag
 
         RemoveHandler ckCh1Stat.CheckedChanged, AddressOf ckCh1Stat_CheckedChanged
 
@@ -52,8 +52,8 @@ Partial Public Class frmPanel
                 ckCh1Stat.Image = My.Resources.pause_30
             End If
             lbChCh1.Image = My.Resources.onCh1
-            BYTEData(TQindex) = 1
-            Sendbyte(TQindex, BYTEData(TQindex))
+            BYTEData(pos) = 1
+            Sendbyte(pos, BYTEData(pos))
         Else
             If frmMain.Enable.Visible = True Then
                 ckCh1Stat.Image = My.Resources.play_green__30_gray
@@ -61,8 +61,8 @@ Partial Public Class frmPanel
                 ckCh1Stat.Image = My.Resources.play_green_30
             End If
             lbChCh1.Image = My.Resources.offCh1
-            BYTEData(TQindex) = 0
-            Sendbyte(TQindex, BYTEData(TQindex))
+            BYTEData(pos) = 0
+            Sendbyte(pos, BYTEData(pos))
 
         End If
 
@@ -77,8 +77,8 @@ Partial Public Class frmPanel
         CbCh1Wave_Change()
     End Sub
     Private Sub cbVUnitsCh1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbVUnitsCh1.SelectedIndexChanged
-        Dim TQindex As Integer
-        TQindex = ckCh1Stat.Tag
+        Dim pos As Integer
+        pos = ckCh1Stat.Tag
 
         NumCh1AO.Maximum = 99999
         NumCh1AO.Minimum = -99999
@@ -86,7 +86,7 @@ Partial Public Class frmPanel
         ' Value falls outside Minimum and Maximum. Only then are the limits for the new unit
         ' applied. Words are stored offset by 32768: a word of 32768 shows 0 in every unit, and
         ' 33768 shows 1000 divided by vf for the unit.
-        NumCh1AO.Value = (WORDData(0 + TQindex) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
+        NumCh1AO.Value = (WORDData(0 + pos) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
         NumCh1AO.Maximum = vmxo(cbVUnitsCh1.SelectedIndex)
         NumCh1AO.Minimum = vmno(cbVUnitsCh1.SelectedIndex)
         NumCh1AO.DecimalPlaces = vp(cbVUnitsCh1.SelectedIndex)
@@ -96,7 +96,7 @@ Partial Public Class frmPanel
         NumCh1AP.Minimum = -99999
         ' The amplitude words lie in blocks spaced 8 apart (0, 8, 16, 24, 32), each offset by this
         ' channel's tag.
-        NumCh1AP.Value = (WORDData(8 + TQindex) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
+        NumCh1AP.Value = (WORDData(8 + pos) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
         NumCh1AP.Maximum = vmx(cbVUnitsCh1.SelectedIndex)
         NumCh1AP.Minimum = vmn(cbVUnitsCh1.SelectedIndex)
         NumCh1AP.DecimalPlaces = vp(cbVUnitsCh1.SelectedIndex)
@@ -104,7 +104,7 @@ Partial Public Class frmPanel
 
         NumCh1AN.Maximum = 99999
         NumCh1AN.Minimum = -99999
-        NumCh1AN.Value = (WORDData(16 + TQindex) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
+        NumCh1AN.Value = (WORDData(16 + pos) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
         NumCh1AN.DecimalPlaces = vp(cbVUnitsCh1.SelectedIndex)
         NumCh1AN.Increment = vi(cbVUnitsCh1.SelectedIndex)
         NumCh1AN.Maximum = vmx(cbVUnitsCh1.SelectedIndex)
@@ -113,7 +113,7 @@ Partial Public Class frmPanel
 
         NumCh1AC.Maximum = 99999
         NumCh1AC.Minimum = -99999
-        NumCh1AC.Value = (WORDData(24 + TQindex) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
+        NumCh1AC.Value = (WORDData(24 + pos) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
         NumCh1AC.DecimalPlaces = vp(cbVUnitsCh1.SelectedIndex)
         NumCh1AC.Increment = vi(cbVUnitsCh1.SelectedIndex)
         NumCh1AC.Maximum = vmx(cbVUnitsCh1.SelectedIndex)
@@ -121,7 +121,7 @@ Partial Public Class frmPanel
 
         NumCh1AS.Maximum = 99999
         NumCh1AS.Minimum = -99999
-        NumCh1AS.Value = (WORDData(32 + TQindex) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
+        NumCh1AS.Value = (WORDData(32 + pos) - 32768) / vf(cbVUnitsCh1.SelectedIndex)
         NumCh1AS.DecimalPlaces = vp(cbVUnitsCh1.SelectedIndex)
         NumCh1AS.Increment = vi(cbVUnitsCh1.SelectedIndex)
         NumCh1AS.Maximum = vmx(cbVUnitsCh1.SelectedIndex)
@@ -132,8 +132,8 @@ Partial Public Class frmPanel
         CbCh1Wave_Change()
     End Sub
     Friend Sub Ch1ResUnit_Change()
-        Dim TQindex As Integer
-        TQindex = ckCh1Stat.Tag
+        Dim pos As Integer
+        pos = ckCh1Stat.Tag
         NumCh1TD.Maximum = 999999999
         ' The minimum drops to 0 before Value is set, so a stored delay below the old minimum does
         ' not throw.
@@ -141,62 +141,62 @@ Partial Public Class frmPanel
         ' Timings are kept as strings in the base unit and multiplied by the unit factor for
         ' display. Decimal.Parse throws if the stored string is not a number. The string slots run
         ' from 100 to 164, in blocks spaced 8 apart.
-        NumCh1TD.Value = Decimal.Parse(STRINGData(100 + TQindex)) * factor(ResUnits(TQindex))
+        NumCh1TD.Value = Decimal.Parse(STRINGData(100 + pos)) * factor(ResUnits(pos))
         ' The places table holds four entries per unit, picked by resolution. For example, units 1
         ' with resolution 2 reads entry 6.
-        NumCh1TD.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1TD.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1TD.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
-        NumCh1TD.Minimum = incr(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1TD.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1TD.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1TD.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
+        NumCh1TD.Minimum = incr(ResUnits(pos)) * power(ResRes(pos))
 
 
         NumCh1TW.Maximum = 999999999
-        NumCh1TW.Value = Decimal.Parse(STRINGData(108 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1TW.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1TW.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1TW.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1TW.Value = Decimal.Parse(STRINGData(108 + pos)) * factor(ResUnits(pos))
+        NumCh1TW.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1TW.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1TW.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         NumCh1TP.Maximum = 999999999
-        NumCh1TP.Value = Decimal.Parse(STRINGData(116 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1TP.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1TP.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1TP.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1TP.Value = Decimal.Parse(STRINGData(116 + pos)) * factor(ResUnits(pos))
+        NumCh1TP.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1TP.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1TP.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         NumCh1PD.Maximum = 999999999
-        NumCh1PD.Value = Decimal.Parse(STRINGData(124 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1PD.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1PD.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1PD.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1PD.Value = Decimal.Parse(STRINGData(124 + pos)) * factor(ResUnits(pos))
+        NumCh1PD.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1PD.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1PD.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         NumCh1PW.Maximum = 999999999
-        NumCh1PW.Value = Decimal.Parse(STRINGData(132 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1PW.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1PW.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1PW.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1PW.Value = Decimal.Parse(STRINGData(132 + pos)) * factor(ResUnits(pos))
+        NumCh1PW.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1PW.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1PW.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         NumCh1PP.Maximum = 999999999
-        NumCh1PP.Value = Decimal.Parse(STRINGData(140 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1PP.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1PP.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1PP.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1PP.Value = Decimal.Parse(STRINGData(140 + pos)) * factor(ResUnits(pos))
+        NumCh1PP.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1PP.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1PP.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         NumCh1PI.Maximum = 999999999
-        NumCh1PI.Value = Decimal.Parse(STRINGData(148 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1PI.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1PI.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1PI.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1PI.Value = Decimal.Parse(STRINGData(148 + pos)) * factor(ResUnits(pos))
+        NumCh1PI.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1PI.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1PI.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         NumCh1ScS.Maximum = 999999999
-        NumCh1ScS.Value = Decimal.Parse(STRINGData(156 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1ScS.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1ScS.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1ScS.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1ScS.Value = Decimal.Parse(STRINGData(156 + pos)) * factor(ResUnits(pos))
+        NumCh1ScS.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1ScS.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1ScS.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         NumCh1ScC.Maximum = 999999999
-        NumCh1ScC.Value = Decimal.Parse(STRINGData(164 + TQindex)) * factor(ResUnits(TQindex))
-        NumCh1ScC.DecimalPlaces = places(ResRes(TQindex) + (ResUnits(TQindex) * 4))
-        NumCh1ScC.Increment = incr(ResUnits(TQindex)) * power(ResRes(TQindex)) * power(ResMul(TQindex))
-        NumCh1ScC.Maximum = max(ResUnits(TQindex)) * power(ResRes(TQindex))
+        NumCh1ScC.Value = Decimal.Parse(STRINGData(164 + pos)) * factor(ResUnits(pos))
+        NumCh1ScC.DecimalPlaces = places(ResRes(pos) + (ResUnits(pos) * 4))
+        NumCh1ScC.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
+        NumCh1ScC.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
 
     End Sub
@@ -298,8 +298,8 @@ Partial Public Class frmPanel
 
     End Sub
     Private Sub CbCh1Wave_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbCh1Wave.SelectedIndexChanged
-        Dim TQindex As Integer
-        TQindex = CbCh1Wave.Tag
+        Dim pos As Integer
+        pos = CbCh1Wave.Tag
         RemoveHandler CbCh1Wave.SelectedIndexChanged, AddressOf CbCh1Wave_SelectedIndexChanged
         ' While the channel runs, its output is switched off before the waveform byte is sent, and
         ' back on afterwards if the timings pass. BYTEData for the status slot is left at 1, so the stored
@@ -309,21 +309,21 @@ Partial Public Class frmPanel
         Select Case CByte(CbCh1Wave.SelectedIndex)
 
             Case 0      'Unipolar Square
-                BYTEData(TQindex) = 0
+                BYTEData(pos) = 0
 
             Case 1      'Single Square
-                BYTEData(TQindex) = 2
+                BYTEData(pos) = 2
 
             Case 2      'Linear Ramp
-                BYTEData(TQindex) = 4
+                BYTEData(pos) = 4
 
             Case 3      'Staircase
-                BYTEData(TQindex) = 5
+                BYTEData(pos) = 5
 
             Case Else
-                BYTEData(TQindex) = 0
+                BYTEData(pos) = 0
         End Select
-        Sendbyte(TQindex, BYTEData(TQindex))
+        Sendbyte(pos, BYTEData(pos))
         CbCh1Wave_Change()
         If Ch1CheckTimes() = "" And ckCh1Stat.Checked Then Sendbyte(ckCh1Stat.Tag, 1)
         AddHandler CbCh1Wave.SelectedIndexChanged, AddressOf CbCh1Wave_SelectedIndexChanged
@@ -333,20 +333,20 @@ Partial Public Class frmPanel
     ''' selected, and then 0 is sent.
     ''' </summary>
     Private Sub rbCh1Sdec_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbCh1Sdec.CheckedChanged
-        Dim TQindex As Integer
+        Dim pos As Integer
 
-        TQindex = rbCh1Sdec.Tag
+        pos = rbCh1Sdec.Tag
         RemoveHandler rbCh1Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
         If rbCh1Sdec.Checked Then
-            BYTEData(TQindex) = 1
+            BYTEData(pos) = 1
         Else
-            BYTEData(TQindex) = 0
+            BYTEData(pos) = 0
         End If
-        Sendbyte(TQindex, BYTEData(TQindex))
+        Sendbyte(pos, BYTEData(pos))
         AddHandler rbCh1Sdec.CheckedChanged, AddressOf rbCh1Sdec_CheckedChanged
     End Sub
     Private Sub Ch1Combo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbCh1Trig.SelectedIndexChanged, CbCh1Gate.SelectedIndexChanged, CbCh1Sync.SelectedIndexChanged
-        Dim TQindex As Integer
+        Dim pos As Integer
         Dim tempcombo As ComboBox
         tempcombo = sender
         RemoveHandler tempcombo.SelectedIndexChanged, AddressOf Ch1Combo_SelectedIndexChanged
@@ -354,9 +354,9 @@ Partial Public Class frmPanel
         ' its SelectedIndex goes out unchanged, so the list order must match the instrument's
         ' codes.
         If ckCh1Stat.Checked Then Sendbyte(ckCh1Stat.Tag, 0)
-        TQindex = tempcombo.Tag
-        BYTEData(TQindex) = tempcombo.SelectedIndex
-        Sendbyte(TQindex, BYTEData(TQindex))
+        pos = tempcombo.Tag
+        BYTEData(pos) = tempcombo.SelectedIndex
+        Sendbyte(pos, BYTEData(pos))
         Ch1ManTrigCheck()
         If ckCh1Stat.Checked Then Sendbyte(ckCh1Stat.Tag, 1)
         AddHandler tempcombo.SelectedIndexChanged, AddressOf Ch1Combo_SelectedIndexChanged
@@ -372,11 +372,11 @@ Partial Public Class frmPanel
         End If
     End Sub
     Private Sub NumCh1TrNum_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumCh1TrNum.ValueChanged
-        Dim TQindex As Integer
-        TQindex = NumCh1TrNum.Tag
+        Dim pos As Integer
+        pos = NumCh1TrNum.Tag
         RemoveHandler NumCh1TrNum.ValueChanged, AddressOf NumCh1TrNum_ValueChanged
-        BYTEData(TQindex) = NumCh1TrNum.Value
-        Sendbyte(TQindex, BYTEData(TQindex))
+        BYTEData(pos) = NumCh1TrNum.Value
+        Sendbyte(pos, BYTEData(pos))
         AddHandler NumCh1TrNum.ValueChanged, AddressOf NumCh1TrNum_ValueChanged
 
     End Sub
@@ -388,7 +388,7 @@ Partial Public Class frmPanel
         Dim tTpnum As Decimal
         Dim tempTp As NumericUpDown
         Dim tempstring As String
-        Dim Tqindex As Integer
+        Dim pos As Integer
         ' All nine controls are unhooked while Ch1TimeChange runs, then rehooked at 361.
         RemoveHandler NumCh1TD.MouseUp, AddressOf Ch1Time_MouseUp
         RemoveHandler NumCh1TW.MouseUp, AddressOf Ch1Time_MouseUp
@@ -400,7 +400,7 @@ Partial Public Class frmPanel
         RemoveHandler NumCh1ScS.MouseUp, AddressOf Ch1Time_MouseUp
         RemoveHandler NumCh1ScC.MouseUp, AddressOf Ch1Time_MouseUp
         tempTp = sender
-        Tqindex = tempTp.Tag
+        pos = tempTp.Tag
         Dim parsed As Boolean = Decimal.TryParse(tempTp.Text, tTpnum)
         ' The displayed value is divided by the factor for the selected unit to return to the base
         ' unit. This round trip only matches Ch1ResUnit_Change when the unit list's index equals
@@ -409,7 +409,7 @@ Partial Public Class frmPanel
 
         ' Each timing control's Tag is its own STRINGData slot, such as the delay at 100 plus the
         ' channel tag. Nothing is sent unless the converted string differs from the stored one.
-        If parsed And STRINGData(Tqindex) <> tempstring Then Ch1TimeChange(Tqindex, tempstring, sender)
+        If parsed And STRINGData(pos) <> tempstring Then Ch1TimeChange(pos, tempstring, sender)
         AddHandler NumCh1TD.MouseUp, AddressOf Ch1Time_MouseUp
         AddHandler NumCh1TW.MouseUp, AddressOf Ch1Time_MouseUp
         AddHandler NumCh1TP.MouseUp, AddressOf Ch1Time_MouseUp
@@ -426,7 +426,7 @@ Partial Public Class frmPanel
         Dim tTpnum As Decimal
         Dim tempTp As NumericUpDown
         Dim tempstring As String
-        Dim Tqindex As Integer
+        Dim pos As Integer
         RemoveHandler NumCh1TD.KeyUp, AddressOf Ch1Times_KeyUp
         RemoveHandler NumCh1TW.KeyUp, AddressOf Ch1Times_KeyUp
         RemoveHandler NumCh1TP.KeyUp, AddressOf Ch1Times_KeyUp
@@ -440,13 +440,13 @@ Partial Public Class frmPanel
         ' keystroke.
         If e.KeyCode = System.Windows.Forms.Keys.Return Or e.KeyCode = System.Windows.Forms.Keys.Up Or e.KeyCode = System.Windows.Forms.Keys.Down Then
             tempTp = sender
-            Tqindex = tempTp.Tag
+            pos = tempTp.Tag
             Dim parsed As Boolean = Decimal.TryParse(tempTp.Text, tTpnum)
 
             tempstring = (tTpnum / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)).ToString
 
-            If parsed And STRINGData(Tqindex) <> tempstring Then
-                Ch1TimeChange(Tqindex, tempstring, sender)
+            If parsed And STRINGData(pos) <> tempstring Then
+                Ch1TimeChange(pos, tempstring, sender)
             End If
         End If
         AddHandler NumCh1TD.KeyUp, AddressOf Ch1Times_KeyUp

@@ -18,15 +18,15 @@ Partial Public Class frmPanel
         RemoveHandler NumCh1ScC.Leave, AddressOf Ch1Times_Leave
         Dim thisnum As NumericUpDown = sender
         Dim pos As Integer = thisnum.Tag
-        Dim mdt, unit As Decimal
+        Dim mdt, baseTime As Decimal
         ' Windows checks typed text against Minimum and Maximum before Leave; Mono does on reading Value.
         If thisnum.Text <> "" Then mdt = thisnum.Value
         ' Unparsable text gives 0.
         Decimal.TryParse(thisnum.Text, mdt)
         ' The display value divided by the unit factor gives the stored base value. For example,
         ' with a factor of 1000, 2.5 is stored as 0.0025.
-        unit = mdt / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)
-        Dim thistime As String = unit.ToString
+        baseTime = mdt / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)
+        Dim thistime As String = baseTime.ToString
         ' The value is compared as text, so an unchanged value is not resent.
         If Not STRINGData(pos) = thistime Then
             Ch1TimeChange(pos, thistime, sender)
@@ -263,13 +263,13 @@ Partial Public Class frmPanel
             If ckCh1Stat.Checked Then
                 comm.Sendbyte(ckCh1Stat.Tag, 0)
             End If
-            Dim pptime, ptrtime As Decimal
+            Dim pptime, tdtime As Decimal
             Decimal.TryParse(NumCh1PP.Text, pptime)
-            Decimal.TryParse(NumCh1TD.Text, ptrtime)
+            Decimal.TryParse(NumCh1TD.Text, tdtime)
             ' pos is the PP slot, so 24 below it is TP and 32 below is TW. TP = PP + TD and TW =
             ' PP. For example, PP 0.45 and TD 1 give TP 1.45 and TW 0.45, which meet the TW and TP
             ' rules in Ch1CheckTimes.
-            STRINGData(pos - 24) = Math.Round((pptime + ptrtime) / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex), 3).ToString
+            STRINGData(pos - 24) = Math.Round((pptime + tdtime) / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex), 3).ToString
             STRINGData(pos - 32) = Math.Round(pptime / factor(frmUnitsRes.cbUnitsCh1.SelectedIndex), 3).ToString
             comm.SendString(pos - 24, STRINGData(pos - 24))
             NumCh1TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh1.SelectedIndex)
@@ -301,7 +301,7 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub ckCh2Stat_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh2Stat.CheckedChanged
-        Dim ledpos As Integer = ckCh2Stat.Tag
+        Dim pos As Integer = ckCh2Stat.Tag
         RemoveHandler ckCh2Stat.CheckedChanged, AddressOf ckCh2Stat_CheckedChanged
         If ckCh2Stat.Checked Then
             ' Gray icons are used while frmMain.Enable is visible.
@@ -311,8 +311,8 @@ Partial Public Class frmPanel
                 ckCh2Stat.Image = My.Resources.pause_30
             End If
             lbChCh2.Image = My.Resources.onCh2
-            BYTEData(ledpos) = 1
-            comm.Sendbyte(ledpos, BYTEData(ledpos))
+            BYTEData(pos) = 1
+            comm.Sendbyte(pos, BYTEData(pos))
         Else
             If frmMain.Enable.Visible Then
                 ckCh2Stat.Image = My.Resources.play_green__30_gray
@@ -320,8 +320,8 @@ Partial Public Class frmPanel
                 ckCh2Stat.Image = My.Resources.play_green_30
             End If
             lbChCh2.Image = My.Resources.offCh2
-            BYTEData(ledpos) = 0
-            comm.Sendbyte(ledpos, BYTEData(ledpos))
+            BYTEData(pos) = 0
+            comm.Sendbyte(pos, BYTEData(pos))
         End If
         AddHandler ckCh2Stat.CheckedChanged, AddressOf ckCh2Stat_CheckedChanged
     End Sub

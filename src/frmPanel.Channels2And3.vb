@@ -72,11 +72,11 @@ Partial Public Class frmPanel
     Private Sub Ch2Time_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumCh2TP.MouseUp, NumCh2TW.MouseUp, NumCh2TD.MouseUp, NumCh2ScS.MouseUp, NumCh2ScC.MouseUp, NumCh2PP.MouseUp, NumCh2PW.MouseUp, NumCh2PI.MouseUp, NumCh2PD.MouseUp
         RemoveHandler NumCh2TD.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2TW.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2TP.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2PW.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2PP.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2PD.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2PI.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2ScS.MouseUp, AddressOf Ch2Time_MouseUp : RemoveHandler NumCh2ScC.MouseUp, AddressOf Ch2Time_MouseUp
         Dim newvalue As Decimal
-        Dim zz As NumericUpDown = CType(sender, NumericUpDown)
-        Dim pos As Integer = CInt(zz.Tag)
+        Dim field As NumericUpDown = CType(sender, NumericUpDown)
+        Dim pos As Integer = CInt(field.Tag)
         ' Text is read instead of Value, so a typed entry that is not yet committed is used. Text
         ' that does not parse is not sent.
-        Dim parsed As Boolean = Decimal.TryParse(zz.Text, newvalue)
+        Dim parsed As Boolean = Decimal.TryParse(field.Text, newvalue)
         ' Converted by dividing by the factor for the channel's selected unit.
         Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
         ' MouseUp, KeyUp and Leave can all fire for one edit; this comparison sends each new value
@@ -93,9 +93,9 @@ Partial Public Class frmPanel
         ' Only Enter and the arrow keys commit, so typing digits sends nothing.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             Dim newvalue As Decimal
-            Dim zz As NumericUpDown = CType(sender, NumericUpDown)
-            Dim pos As Integer = CInt(zz.Tag)
-            Dim parsed As Boolean = Decimal.TryParse(zz.Text, newvalue)
+            Dim field As NumericUpDown = CType(sender, NumericUpDown)
+            Dim pos As Integer = CInt(field.Tag)
+            Dim parsed As Boolean = Decimal.TryParse(field.Text, newvalue)
             Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
             If Not parsed Or STRINGData(pos) = newstring Then
             Else
@@ -109,10 +109,10 @@ Partial Public Class frmPanel
       ByVal e As System.EventArgs) Handles NumCh2TP.Leave, NumCh2TW.Leave, NumCh2TD.Leave, NumCh2ScS.Leave, NumCh2ScC.Leave, NumCh2PP.Leave, NumCh2PW.Leave, NumCh2PI.Leave, NumCh2PD.Leave
         RemoveHandler NumCh2TD.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2TW.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2TP.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2PW.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2PP.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2PD.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2PI.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2ScS.Leave, AddressOf Ch2Times_Leave : RemoveHandler NumCh2ScC.Leave, AddressOf Ch2Times_Leave
         Dim newvalue As Decimal
-        Dim zz As NumericUpDown = CType(sender, NumericUpDown)
-        Dim pos As Integer = CInt(zz.Tag)
-        If zz.Text <> "" Then newvalue = zz.Value
-        Decimal.TryParse(zz.Text, newvalue)
+        Dim field As NumericUpDown = CType(sender, NumericUpDown)
+        Dim pos As Integer = CInt(field.Tag)
+        If field.Text <> "" Then newvalue = field.Value
+        Decimal.TryParse(field.Text, newvalue)
         Dim newstring As String = (newvalue / factor(frmUnitsRes.cbUnitsCh2.SelectedIndex)).ToString
         If STRINGData(pos) = newstring Then
         Else
@@ -156,29 +156,29 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub Ch2Volts_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumCh2AP.MouseUp, NumCh2AN.MouseUp, NumCh2AO.MouseUp, NumCh2AS.MouseUp, NumCh2AC.MouseUp
-        Dim zz As NumericUpDown = CType(sender, NumericUpDown)
-        RemoveHandler zz.MouseUp, AddressOf Ch2Volts_MouseUp
+        Dim field As NumericUpDown = CType(sender, NumericUpDown)
+        RemoveHandler field.MouseUp, AddressOf Ch2Volts_MouseUp
         Ch2VoltsChanged(sender)
-        AddHandler zz.MouseUp, AddressOf Ch2Volts_MouseUp
+        AddHandler field.MouseUp, AddressOf Ch2Volts_MouseUp
     End Sub
 
     Private Sub Ch2Volts_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NumCh2AP.KeyUp, NumCh2AN.KeyUp, NumCh2AO.KeyUp, NumCh2AS.KeyUp, NumCh2AC.KeyUp
-        Dim zz As NumericUpDown = CType(sender, NumericUpDown)
-        RemoveHandler zz.KeyUp, AddressOf Ch2Volts_KeyUp
+        Dim field As NumericUpDown = CType(sender, NumericUpDown)
+        RemoveHandler field.KeyUp, AddressOf Ch2Volts_KeyUp
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then Ch2VoltsChanged(sender)
-        AddHandler zz.KeyUp, AddressOf Ch2Volts_KeyUp
+        AddHandler field.KeyUp, AddressOf Ch2Volts_KeyUp
     End Sub
 
     Private Sub Ch2Volts_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumCh2AP.Leave, NumCh2AN.Leave, NumCh2AO.Leave, NumCh2AS.Leave, NumCh2AC.Leave
-        Dim zz As NumericUpDown = CType(sender, NumericUpDown)
-        RemoveHandler zz.Leave, AddressOf Ch2Volts_Leave
+        Dim field As NumericUpDown = CType(sender, NumericUpDown)
+        RemoveHandler field.Leave, AddressOf Ch2Volts_Leave
         Ch2VoltsChanged(sender)
-        AddHandler zz.Leave, AddressOf Ch2Volts_Leave
+        AddHandler field.Leave, AddressOf Ch2Volts_Leave
     End Sub
 
     Private Sub ckCh2BiPulse_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckCh2BiPulse.CheckedChanged
-        Dim zz As CheckBox = CType(sender, CheckBox)
-        Dim pos As Integer = CInt(zz.Tag)
+        Dim ck As CheckBox = CType(sender, CheckBox)
+        Dim pos As Integer = CInt(ck.Tag)
         If ckCh2BiPulse.Checked = True Then
             ' Mirrors the amplitude about 32768 into the slot 8 above, so 40000 becomes 25536. The
             ' subtraction is done in Integer, so the negative intermediate is allowed.
@@ -195,17 +195,17 @@ Partial Public Class frmPanel
 
     Private Sub Ch2VoltsChanged(ByVal sender As Object)
         Dim newvalue As Integer
-        Dim zz As NumericUpDown = CType(sender, NumericUpDown)
-        Dim pos As Integer = CInt(zz.Tag)
+        Dim field As NumericUpDown = CType(sender, NumericUpDown)
+        Dim pos As Integer = CInt(field.Tag)
         ' Word = value * unit factor + 32768, so 0 maps to 32768. The Decimal result is rounded to
         ' Integer.
-        newvalue = (zz.Value * vf(cbVUnitsCh2.SelectedIndex)) + 32768
+        newvalue = (field.Value * vf(cbVUnitsCh2.SelectedIndex)) + 32768
         ' Only a changed word is sent, since MouseUp, KeyUp and Leave can repeat the same value.
         If WORDData(pos) = newvalue Then
         Else
-            WORDData(pos) = (zz.Value * vf(cbVUnitsCh2.SelectedIndex)) + 32768
+            WORDData(pos) = (field.Value * vf(cbVUnitsCh2.SelectedIndex)) + 32768
             comm.SendWord(pos, WORDData(pos))
-            If ckCh2BiPulse.Checked = True And zz Is NumCh2AP Then
+            If ckCh2BiPulse.Checked = True And field Is NumCh2AP Then
                 WORDData(pos + 8) = -(CInt(WORDData(pos)) - 32768) + 32768
                 ' Setting Value raises none of the MouseUp, KeyUp or Leave handlers, so this does
                 ' not loop back here.
@@ -219,42 +219,42 @@ Partial Public Class frmPanel
     End Sub
 
     Private Function Ch2CheckTimes() As String
-        Dim stattext, retermsg As String
-        Dim timeoops As Boolean = False
-        retermsg = "" : stattext = ""
+        Dim stattext, message As String
+        Dim hasError As Boolean = False
+        message = "" : stattext = ""
         ' Biphasic needs room for two widths plus the interphase. For example, PW 1, PI 0.5 and PD
         ' 2 need a PP of at least 4.5.
         If CbCh2Wave.SelectedIndex = 0 Then
             If NumCh2PP.Value < 2 * NumCh2PW.Value + NumCh2PI.Value + NumCh2PD.Value Then
-                timeoops = True
-                retermsg = retermsg & "Pulse Period must be > 2 * Pulse Width + Pulse Interphase + Pulse Delay. " & vbNewLine
+                hasError = True
+                message = message & "Pulse Period must be > 2 * Pulse Width + Pulse Interphase + Pulse Delay. " & vbNewLine
                 stattext = stattext & "PP>=2*PW+PI+PD "
             End If
         Else
             ' Here equality already fails: PW 1 and PD 2 need a PP above 3.
             If NumCh2PP.Value <= NumCh2PW.Value + NumCh2PD.Value Then
-                timeoops = True
-                retermsg = retermsg & "Pulse Period must be >  Pulse Width + Pulse Delay. " & vbNewLine
+                hasError = True
+                message = message & "Pulse Period must be >  Pulse Width + Pulse Delay. " & vbNewLine
                 stattext = stattext & "PP>=PW+PD "
             End If
         End If
         If NumCh2PW.Value = 0 Then
-            timeoops = True
-            retermsg = retermsg & "Pulse Width must be greater than 0. " & vbNewLine
+            hasError = True
+            message = message & "Pulse Width must be greater than 0. " & vbNewLine
             stattext = stattext & "PW=0 "
         End If
         If NumCh2TW.Value < NumCh2PP.Value Then
-            timeoops = True
-            retermsg = retermsg & "Train Width must be > or = Pulse Period " & vbNewLine
+            hasError = True
+            message = message & "Train Width must be > or = Pulse Period " & vbNewLine
             stattext = stattext & "TW>=PP "
         End If
         ' For example, TW 5 and TD 1 need a TP of at least 6.
         If NumCh2TP.Value < NumCh2TW.Value + NumCh2TD.Value Then
-            timeoops = True
-            retermsg = retermsg & "Train Period must be > or =  Train Width + Train Delay  " & vbNewLine
+            hasError = True
+            message = message & "Train Period must be > or =  Train Width + Train Delay  " & vbNewLine
             stattext = stattext & "TP>=TW+TD "
         End If
-        If timeoops Then
+        If hasError Then
             imgCh2Status.Image = warningImage
             If ckCh2Stat.Checked Then comm.Sendbyte(CInt(ckCh2Stat.Tag), 0)
         Else
@@ -263,7 +263,7 @@ Partial Public Class frmPanel
         End If
         ' This text is replaced on every check, so it is blank when all rules pass.
         frmMain.StatTime.Text = stattext
-        Return retermsg
+        Return message
     End Function
 
     Private Sub imgCh2Status_Click(ByVal sender As Object, ByVal e As EventArgs) Handles imgCh2Status.Click
@@ -275,8 +275,8 @@ Partial Public Class frmPanel
 
     Private Sub ckCh2SquarePW_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh2SquarePW.CheckedChanged
         'this square control comes into effect at time change, bypassing this action
-        Dim zz As CheckBox = CType(sender, CheckBox)
-        Dim pos As Integer = CInt(zz.Tag)
+        Dim ck As CheckBox = CType(sender, CheckBox)
+        Dim pos As Integer = CInt(ck.Tag)
         ' The checkbox Tag must be the slot holding the pulse period, the same slot Ch2TimeChange
         ' passes.
         Ch2PWchange(pos)
@@ -304,8 +304,8 @@ Partial Public Class frmPanel
 
     Private Sub ckCh2SquareAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh2SquareAll.CheckedChanged
         'comes into effect at time change, bypassing this action
-        Dim zz As CheckBox = CType(sender, CheckBox)
-        Dim pos As Integer = CInt(zz.Tag)
+        Dim ck As CheckBox = CType(sender, CheckBox)
+        Dim pos As Integer = CInt(ck.Tag)
         Ch2Allchange(pos)
     End Sub
 

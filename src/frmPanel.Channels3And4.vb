@@ -14,22 +14,22 @@ Partial Public Class frmPanel
             ' end if the timings pass, so it never runs with PP out of step with PW.
             If Me.ckCh3Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh3Stat.Tag), 0)
             'calculate pp from pw, pi and pd
-            Dim p As Decimal
-            Dim w As Decimal
-            Dim d As Decimal
-            Decimal.TryParse(Me.NumCh3PW.Text, p)
-            Decimal.TryParse(Me.NumCh3PD.Text, d)
+            Dim pw As Decimal
+            Dim pi As Decimal
+            Dim pd As Decimal
+            Decimal.TryParse(Me.NumCh3PW.Text, pw)
+            Decimal.TryParse(Me.NumCh3PD.Text, pd)
 
             ' Only the rectangular wave (index 0) has an inter-pulse interval, matching
             ' CbCh4Wave_Change where PI is enabled only for that wave; every other wave counts it
             ' as 0.
             If Me.CbCh3Wave.SelectedIndex = 0 Then
-                Decimal.TryParse(Me.NumCh3PI.Text, w)
+                Decimal.TryParse(Me.NumCh3PI.Text, pi)
             Else
-                w = 0
+                pi = 0
             End If
             'write results
-            STRINGData(pos) = Math.Round(((p * 2) + w + d) / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
+            STRINGData(pos) = Math.Round(((pw * 2) + pi + pd) / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
             ' Example: PW 0.1, PI 0.05 and PD 0.2 give PP 0.45. Inputs are read from the displayed
             ' text, so a field that does not parse counts as 0.
             Call comm.SendString(pos, STRINGData(pos))
@@ -59,15 +59,15 @@ Partial Public Class frmPanel
         If Me.ckCh3SquareAll.Checked Then
             If Me.ckCh3Stat.Checked Then Call comm.Sendbyte(CInt(Me.ckCh3Stat.Tag), 0)
             'calculate tp and tw from pp and td
-            Dim p As Decimal
+            Dim pp As Decimal
             ' The checkbox Tag must sit 24 slots past the TP entry and 32 past the TW entry in
             ' STRINGData; moving the Tag breaks both offsets.
-            Dim d As Decimal
-            Decimal.TryParse(Me.NumCh3PP.Text, p)
-            Decimal.TryParse(Me.NumCh3TD.Text, d)
+            Dim td As Decimal
+            Decimal.TryParse(Me.NumCh3PP.Text, pp)
+            Decimal.TryParse(Me.NumCh3TD.Text, td)
             'write results 
-            STRINGData(pos - 24) = Math.Round((p + d) / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
-            STRINGData(pos - 32) = Math.Round(p / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
+            STRINGData(pos - 24) = Math.Round((pp + td) / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
+            STRINGData(pos - 32) = Math.Round(pp / factor(frmUnitsRes.cbUnitsCh3.SelectedIndex), 3).ToString()
 
             Call comm.SendString(pos - 24, STRINGData(pos - 24))
             Me.NumCh3TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh3.SelectedIndex)
@@ -449,18 +449,18 @@ Partial Public Class frmPanel
         RemoveHandler NumCh4ScS.MouseUp, AddressOf Me.Ch4Time_MouseUp
         RemoveHandler NumCh4ScC.MouseUp, AddressOf Me.Ch4Time_MouseUp
 
-        Dim nc As NumericUpDown = DirectCast(sender, NumericUpDown)
-        Dim pos As Integer = CInt(nc.Tag)
-        Dim u As Decimal
+        Dim field As NumericUpDown = DirectCast(sender, NumericUpDown)
+        Dim pos As Integer = CInt(field.Tag)
+        Dim displayValue As Decimal
         ' Text that does not parse is not sent. Example: 2.5 with a factor of 1000 is stored as
         ' "0.0025".
-        Dim parsed As Boolean = Decimal.TryParse(nc.Text, u)
+        Dim parsed As Boolean = Decimal.TryParse(field.Text, displayValue)
         ' Inverse of the multiply in Ch4ResUnit_Change; the two agree only while
         ' frmUnitsRes.cbUnitsCh4.SelectedIndex equals ResUnits(pos).
-        Dim s As String = (u / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
+        Dim newTime As String = (displayValue / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
         ' Compared as text, so an equal number written with different trailing zeros still counts
         ' as a change and is resent.
-        If parsed And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
+        If parsed And STRINGData(pos) <> newTime Then Call Me.Ch4TimeChange(pos, newTime, sender)
         'restore handler
         AddHandler NumCh4TD.MouseUp, AddressOf Me.Ch4Time_MouseUp
         AddHandler NumCh4TW.MouseUp, AddressOf Me.Ch4Time_MouseUp
@@ -488,14 +488,14 @@ Partial Public Class frmPanel
 
         ' Only Enter and the arrow keys commit, so typing does not send each partial number.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            Dim nc As NumericUpDown = DirectCast(sender, NumericUpDown)
+            Dim field As NumericUpDown = DirectCast(sender, NumericUpDown)
 
 
-            Dim pos As Integer = CInt(nc.Tag)
-            Dim u As Decimal
-            Dim parsed As Boolean = Decimal.TryParse(nc.Text, u)
-            Dim s As String = (u / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
-            If parsed And STRINGData(pos) <> s Then Call Me.Ch4TimeChange(pos, s, sender)
+            Dim pos As Integer = CInt(field.Tag)
+            Dim displayValue As Decimal
+            Dim parsed As Boolean = Decimal.TryParse(field.Text, displayValue)
+            Dim newTime As String = (displayValue / factor(frmUnitsRes.cbUnitsCh4.SelectedIndex)).ToString()
+            If parsed And STRINGData(pos) <> newTime Then Call Me.Ch4TimeChange(pos, newTime, sender)
         End If
 
         'restore handler

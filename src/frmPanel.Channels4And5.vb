@@ -134,10 +134,10 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub ckCh4BiPulse_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh4BiPulse.CheckedChanged
-        Dim upd As CheckBox
+        Dim ck As CheckBox
         Dim pos As Integer
-        upd = CType(sender, CheckBox)
-        pos = CInt(upd.Tag)
+        ck = CType(sender, CheckBox)
+        pos = CInt(ck.Tag)
 
         If ckCh4BiPulse.Checked = True Then
             ' need to send both aP and aN values if we have check
@@ -151,17 +151,17 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub Ch4VoltsChanged(ByVal sender As Object)
-        Dim valint As Integer
+        Dim newWord As Integer
         Dim upd As NumericUpDown
         Dim pos As Integer
         upd = CType(sender, NumericUpDown)
         ' get control postion in arrays
         pos = CInt(upd.Tag)
         ' convert to DbarValues value
-        valint = Convert.ToInt32((upd.Value * vf(Me.cbVUnitsCh4.SelectedIndex)) + 32768)
+        newWord = Convert.ToInt32((upd.Value * vf(Me.cbVUnitsCh4.SelectedIndex)) + 32768)
 
         ' An unchanged word sends nothing and also skips the mirrored negative amplitude.
-        If WORDData(pos) = valint Then Exit Sub
+        If WORDData(pos) = newWord Then Exit Sub
 
         ' convert to DbarValues value
         WORDData(pos) = Convert.ToInt32((upd.Value * vf(Me.cbVUnitsCh4.SelectedIndex)) + 32768)
@@ -188,7 +188,7 @@ Partial Public Class frmPanel
     Private Function Ch4CheckTimes() As String
         Dim msg As String
         Dim stat As String
-        Dim ck As Boolean = False
+        Dim hasError As Boolean = False
         stat = ""
         msg = ""
 
@@ -197,34 +197,34 @@ Partial Public Class frmPanel
         ' than PW + PD.
         If CbCh4Wave.SelectedIndex = 0 Then
             If NumCh4PP.Value < (2 * NumCh4PW.Value) + NumCh4PI.Value + NumCh4PD.Value Then
-                ck = True
+                hasError = True
                 msg = msg & "Pulse Period must be > 2 * Pulse Width + Pulse Interphase + Pulse Delay. " & vbCrLf
                 stat = stat & "PP>=2*PW+PI+PD "
             End If
         Else
             If NumCh4PP.Value <= NumCh4PW.Value + NumCh4PD.Value Then
-                ck = True
+                hasError = True
                 msg = msg & "Pulse Period must be >  Pulse Width + Pulse Delay. " & vbCrLf
                 stat = stat & "PP>=PW+PD "
             End If
         End If
         If NumCh4PW.Value = 0 Then
-            ck = True
+            hasError = True
             msg = msg & "Pulse Width must be greater than 0. " & vbCrLf
             stat = stat & "PW=0 "
         End If
         If NumCh4TW.Value < NumCh4PP.Value Then
-            ck = True
+            hasError = True
             msg = msg & "Train Width must be > or = Pulse Period " & vbCrLf
             stat = stat & "TW>=PP "
         End If
         If NumCh4TP.Value < NumCh4TW.Value + NumCh4TD.Value Then
-            ck = True
+            hasError = True
             msg = msg & "Train Period must be > or =  Train Width + Train Delay  " & vbCrLf
             stat = stat & "TP>=TW+TD "
         End If
 
-        If ck = True Then
+        If hasError = True Then
             imgCh4Status.Image = warningImage
             If ckCh4Stat.Checked = True Then comm.Sendbyte(CInt(ckCh4Stat.Tag), 0)
         Else
@@ -249,11 +249,11 @@ Partial Public Class frmPanel
 
     Private Sub ckCh4SquarePW_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh4SquarePW.CheckedChanged
 
-        Dim upd As CheckBox
+        Dim ck As CheckBox
         Dim pos As Integer
-        upd = CType(sender, CheckBox)
+        ck = CType(sender, CheckBox)
         ' get control postion in arrays
-        pos = CInt(upd.Tag)
+        pos = CInt(ck.Tag)
         ' The checkbox Tag must be the channel's pulse period slot, because Ch4PWchange writes
         ' STRINGData at that index.
         Ch4PWchange(pos)
@@ -291,11 +291,11 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub ckCh4SquareAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh4SquareAll.CheckedChanged
-        Dim upd As CheckBox
+        Dim ck As CheckBox
         Dim pos As Integer
-        upd = CType(sender, CheckBox)
+        ck = CType(sender, CheckBox)
         ' get control postion in arrays
-        pos = CInt(upd.Tag)
+        pos = CInt(ck.Tag)
         ' As with the PW box, the Tag must be the pulse period slot, because Ch4Allchange writes
         ' at pos - 24 and pos - 32.
         Ch4Allchange(pos)
