@@ -496,7 +496,7 @@ Partial Public Class frmPanel
         End If
 
         ' 4. Train Period >= TW + TD
-        If (CDec(NumCh3TP.Value) < CDec(NumCh3TW.Value + NumCh3TD.Value)) Then
+        If (NumCh3TP.Value < NumCh3TW.Value + NumCh3TD.Value) Then
             haserror = True
             message += "Train Period must be > or =  Train Width + Train Delay  " & vbCrLf
             report += "TP>=TW+TD "

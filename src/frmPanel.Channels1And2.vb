@@ -382,8 +382,6 @@ Partial Public Class frmPanel
 
     Friend Sub Ch2ResUnit_Change()
         Dim pos As Integer = ckCh2Stat.Tag
-        Dim zero As New Decimal()
-        Dim resChange As Boolean = True
         ' The range is widened before Value is set, as for the amplitudes. Only TD has its Minimum
         ' reset, ending at incr × power(ResRes), so TD cannot be shown as 0 afterwards.
         NumCh2TD.Maximum = 999999999

@@ -182,7 +182,7 @@ Partial Public Class frmPanel
         If ckCh2BiPulse.Checked = True Then
             ' Mirrors the amplitude about 32768 into the slot 8 above, so 40000 becomes 25536. The
             ' subtraction is done in Integer, so the negative intermediate is allowed.
-            WORDData(pos + 8) = -(CInt(WORDData(pos)) - 32768) + 32768
+            WORDData(pos + 8) = -(WORDData(pos) - 32768) + 32768
             NumCh2AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh2.SelectedIndex)
             comm.SendWord(pos + 8, WORDData(pos + 8))
             ' The negative box stays locked while biphasic pulses are tied; unchecking leaves its
@@ -206,7 +206,7 @@ Partial Public Class frmPanel
             WORDData(pos) = (field.Value * vf(cbVUnitsCh2.SelectedIndex)) + 32768
             comm.SendWord(pos, WORDData(pos))
             If ckCh2BiPulse.Checked = True And field Is NumCh2AP Then
-                WORDData(pos + 8) = -(CInt(WORDData(pos)) - 32768) + 32768
+                WORDData(pos + 8) = -(WORDData(pos) - 32768) + 32768
                 ' Setting Value raises none of the MouseUp, KeyUp or Leave handlers, so this does
                 ' not loop back here.
                 NumCh2AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh2.SelectedIndex)

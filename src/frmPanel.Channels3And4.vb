@@ -159,7 +159,7 @@ Partial Public Class frmPanel
         ' WORDData holds amplitudes offset by 32768, so 32768 means zero, with one block of 8
         ' slots per amplitude (0, 8, 16, 24, 32 past pos). Example: a word of 33768 with a vf
         ' factor of 100 shows 10.
-        Me.NumCh4AO.Value = CType(CType(WORDData(0 + pos) - 32768, Decimal) / Me.vf(Me.cbVUnitsCh4.SelectedIndex), Decimal)
+        Me.NumCh4AO.Value = (WORDData(0 + pos) - 32768) / Me.vf(Me.cbVUnitsCh4.SelectedIndex)
         ' Narrowing after the value is set makes the control clamp a value beyond the new limits.
         ' The offset uses its own limits (vmxo, vmno); the other amplitudes use vmx and vmn.
         Me.NumCh4AO.Maximum = Me.vmxo(Me.cbVUnitsCh4.SelectedIndex)
@@ -169,7 +169,7 @@ Partial Public Class frmPanel
 
         Me.NumCh4AP.Maximum = 99999
         Me.NumCh4AP.Minimum = -99999
-        Me.NumCh4AP.Value = CType(CType(WORDData(8 + pos) - 32768, Decimal) / Me.vf(Me.cbVUnitsCh4.SelectedIndex), Decimal)
+        Me.NumCh4AP.Value = (WORDData(8 + pos) - 32768) / Me.vf(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AP.Maximum = vmx(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AP.Minimum = vmn(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AP.DecimalPlaces = Me.vp(Me.cbVUnitsCh4.SelectedIndex)
@@ -177,7 +177,7 @@ Partial Public Class frmPanel
 
         Me.NumCh4AN.Maximum = 99999
         Me.NumCh4AN.Minimum = -99999
-        Me.NumCh4AN.Value = CType(CType(WORDData(16 + pos) - 32768, Decimal) / Me.vf(Me.cbVUnitsCh4.SelectedIndex), Decimal)
+        Me.NumCh4AN.Value = (WORDData(16 + pos) - 32768) / Me.vf(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AN.DecimalPlaces = Me.vp(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AN.Increment = vi(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AN.Maximum = vmx(Me.cbVUnitsCh4.SelectedIndex)
@@ -185,7 +185,7 @@ Partial Public Class frmPanel
 
         Me.NumCh4AC.Maximum = 99999
         Me.NumCh4AC.Minimum = -99999
-        Me.NumCh4AC.Value = CType(CType(WORDData(24 + pos) - 32768, Decimal) / Me.vf(Me.cbVUnitsCh4.SelectedIndex), Decimal)
+        Me.NumCh4AC.Value = (WORDData(24 + pos) - 32768) / Me.vf(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AC.DecimalPlaces = Me.vp(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AC.Increment = vi(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AC.Maximum = vmx(Me.cbVUnitsCh4.SelectedIndex)
@@ -193,7 +193,7 @@ Partial Public Class frmPanel
 
         Me.NumCh4AS.Maximum = 99999
         Me.NumCh4AS.Minimum = -99999
-        Me.NumCh4AS.Value = CType(CType(WORDData(32 + pos) - 32768, Decimal) / Me.vf(Me.cbVUnitsCh4.SelectedIndex), Decimal)
+        Me.NumCh4AS.Value = (WORDData(32 + pos) - 32768) / Me.vf(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AS.DecimalPlaces = Me.vp(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AS.Increment = vi(Me.cbVUnitsCh4.SelectedIndex)
         Me.NumCh4AS.Maximum = vmx(Me.cbVUnitsCh4.SelectedIndex)
@@ -213,7 +213,7 @@ Partial Public Class frmPanel
         ' Decimal.Parse throws on an empty or non-numeric entry, so every time slot in STRINGData
         ' must already hold a number. Multiplying by factor undoes the division done on entry in
         ' Ch4Time_MouseUp.
-        Me.NumCh4TD.Value = CDec(Decimal.Parse(STRINGData(100 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4TD.Value = Decimal.Parse(STRINGData(100 + pos)) * factor(ResUnits(pos))
         ' places holds four resolution entries per unit, hence ResRes + ResUnits × 4.
         Me.NumCh4TD.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         ' Step = incr(unit) × power(res) × power(mul).
@@ -224,49 +224,49 @@ Partial Public Class frmPanel
         Me.NumCh4TD.Minimum = incr(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4TW.Maximum = 999999999
-        Me.NumCh4TW.Value = CDec(Decimal.Parse(STRINGData(108 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4TW.Value = Decimal.Parse(STRINGData(108 + pos)) * factor(ResUnits(pos))
         Me.NumCh4TW.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4TW.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4TW.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4TP.Maximum = 999999999
-        Me.NumCh4TP.Value = CDec(Decimal.Parse(STRINGData(116 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4TP.Value = Decimal.Parse(STRINGData(116 + pos)) * factor(ResUnits(pos))
         Me.NumCh4TP.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4TP.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4TP.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4PD.Maximum = 999999999
-        Me.NumCh4PD.Value = CDec(Decimal.Parse(STRINGData(124 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4PD.Value = Decimal.Parse(STRINGData(124 + pos)) * factor(ResUnits(pos))
         Me.NumCh4PD.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4PD.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4PD.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4PW.Maximum = 999999999
-        Me.NumCh4PW.Value = CDec(Decimal.Parse(STRINGData(132 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4PW.Value = Decimal.Parse(STRINGData(132 + pos)) * factor(ResUnits(pos))
         Me.NumCh4PW.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4PW.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4PW.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4PP.Maximum = 999999999
-        Me.NumCh4PP.Value = CDec(Decimal.Parse(STRINGData(140 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4PP.Value = Decimal.Parse(STRINGData(140 + pos)) * factor(ResUnits(pos))
         Me.NumCh4PP.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4PP.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4PP.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4PI.Maximum = 999999999
-        Me.NumCh4PI.Value = CDec(Decimal.Parse(STRINGData(148 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4PI.Value = Decimal.Parse(STRINGData(148 + pos)) * factor(ResUnits(pos))
         Me.NumCh4PI.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4PI.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4PI.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4ScS.Maximum = 999999999
-        Me.NumCh4ScS.Value = CDec(Decimal.Parse(STRINGData(156 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4ScS.Value = Decimal.Parse(STRINGData(156 + pos)) * factor(ResUnits(pos))
         Me.NumCh4ScS.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4ScS.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4ScS.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
 
         Me.NumCh4ScC.Maximum = 999999999
-        Me.NumCh4ScC.Value = CDec(Decimal.Parse(STRINGData(164 + pos))) * factor(ResUnits(pos))
+        Me.NumCh4ScC.Value = Decimal.Parse(STRINGData(164 + pos)) * factor(ResUnits(pos))
         Me.NumCh4ScC.DecimalPlaces = places((ResRes(pos)) + ResUnits(pos) * 4)
         Me.NumCh4ScC.Increment = incr(ResUnits(pos)) * power(ResRes(pos)) * power(ResMul(pos))
         Me.NumCh4ScC.Maximum = max(ResUnits(pos)) * power(ResRes(pos))
