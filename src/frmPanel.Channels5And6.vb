@@ -41,17 +41,17 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub Ch5Combo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbCh5Gate.SelectedIndexChanged, CbCh5Sync.SelectedIndexChanged, CbCh5Trig.SelectedIndexChanged
-        Dim dc As ComboBox = sender
-        RemoveHandler dc.SelectedIndexChanged, AddressOf Ch5Combo_SelectedIndexChanged
+        Dim combo As ComboBox = sender
+        RemoveHandler combo.SelectedIndexChanged, AddressOf Ch5Combo_SelectedIndexChanged
 
         If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 0)
-        Dim pos As Integer = dc.Tag
+        Dim pos As Integer = combo.Tag
         ' The combo index is sent unchanged as the byte value.
-        BYTEData(pos) = dc.SelectedIndex
+        BYTEData(pos) = combo.SelectedIndex
         comm.Sendbyte(pos, BYTEData(pos))
         Ch5ManTrigCheck()
         If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 1)
-        AddHandler dc.SelectedIndexChanged, AddressOf Ch5Combo_SelectedIndexChanged
+        AddHandler combo.SelectedIndexChanged, AddressOf Ch5Combo_SelectedIndexChanged
     End Sub
 
     Friend Sub Ch5ManTrigCheck()
@@ -84,9 +84,9 @@ Partial Public Class frmPanel
         RemoveHandler NumCh5ScS.MouseUp, AddressOf Ch5Time_MouseUp
         RemoveHandler NumCh5ScC.MouseUp, AddressOf Ch5Time_MouseUp
         Dim time As Decimal
-        Dim dc As NumericUpDown = sender
-        Dim pos As Integer = dc.Tag
-        Dim parsed As Boolean = Decimal.TryParse(dc.Text, time)
+        Dim box As NumericUpDown = sender
+        Dim pos As Integer = box.Tag
+        Dim parsed As Boolean = Decimal.TryParse(box.Text, time)
         ' The box value is divided by the factor for the selected unit before it is stored.
         ' An unreadable entry is not sent, and the comparison with STRINGData skips the device
         ' write when the value is unchanged.
@@ -120,9 +120,9 @@ Partial Public Class frmPanel
         ' Leave.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             Dim time As Decimal
-            Dim dc As NumericUpDown = sender
-            Dim pos As Integer = dc.Tag
-            Dim parsed As Boolean = Decimal.TryParse(dc.Text, time)
+            Dim box As NumericUpDown = sender
+            Dim pos As Integer = box.Tag
+            Dim parsed As Boolean = Decimal.TryParse(box.Text, time)
             Dim tstring As String = (time / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)).ToString
             If parsed And STRINGData(pos) <> tstring Then
                 Ch5TimeChange(pos, tstring, sender)
@@ -150,10 +150,10 @@ Partial Public Class frmPanel
         RemoveHandler NumCh5ScS.Leave, AddressOf Ch5Times_Leave
         RemoveHandler NumCh5ScC.Leave, AddressOf Ch5Times_Leave
         Dim time As Decimal
-        Dim dc As NumericUpDown = sender
-        Dim pos As Integer = dc.Tag
-        If dc.Text <> "" Then time = dc.Value
-        Decimal.TryParse(dc.Text, time)
+        Dim box As NumericUpDown = sender
+        Dim pos As Integer = box.Tag
+        If box.Text <> "" Then time = box.Value
+        Decimal.TryParse(box.Text, time)
         Dim tstring As String = (time / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)).ToString
         If STRINGData(pos) <> tstring Then
             Ch5TimeChange(pos, tstring, sender)
@@ -216,31 +216,31 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub Ch5Volts_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumCh5AO.MouseUp, NumCh5AN.MouseUp, NumCh5AC.MouseUp, NumCh5AP.MouseUp, NumCh5AS.MouseUp
-        Dim dc As NumericUpDown = sender
-        RemoveHandler dc.MouseUp, AddressOf Ch5Volts_MouseUp
+        Dim box As NumericUpDown = sender
+        RemoveHandler box.MouseUp, AddressOf Ch5Volts_MouseUp
         Ch5VoltsChanged(sender)
-        AddHandler dc.MouseUp, AddressOf Ch5Volts_MouseUp
+        AddHandler box.MouseUp, AddressOf Ch5Volts_MouseUp
     End Sub
 
     Private Sub Ch5Volts_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NumCh5AO.KeyUp, NumCh5AN.KeyUp, NumCh5AC.KeyUp, NumCh5AP.KeyUp, NumCh5AS.KeyUp
-        Dim dc As NumericUpDown = sender
-        RemoveHandler dc.KeyUp, AddressOf Ch5Volts_KeyUp
+        Dim box As NumericUpDown = sender
+        RemoveHandler box.KeyUp, AddressOf Ch5Volts_KeyUp
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             Ch5VoltsChanged(sender)
         End If
-        AddHandler dc.KeyUp, AddressOf Ch5Volts_KeyUp
+        AddHandler box.KeyUp, AddressOf Ch5Volts_KeyUp
     End Sub
 
     Private Sub Ch5Volts_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumCh5AO.Leave, NumCh5AN.Leave, NumCh5AC.Leave, NumCh5AP.Leave, NumCh5AS.Leave
-        Dim dc As NumericUpDown = sender
-        RemoveHandler dc.Leave, AddressOf Ch5Volts_Leave
+        Dim box As NumericUpDown = sender
+        RemoveHandler box.Leave, AddressOf Ch5Volts_Leave
         Ch5VoltsChanged(sender)
-        AddHandler dc.Leave, AddressOf Ch5Volts_Leave
+        AddHandler box.Leave, AddressOf Ch5Volts_Leave
     End Sub
 
     Private Sub ckCh5BiPulse_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh5BiPulse.CheckedChanged
-        Dim dc As CheckBox = sender
-        Dim pos As Integer = dc.Tag
+        Dim ck As CheckBox = sender
+        Dim pos As Integer = ck.Tag
         If ckCh5BiPulse.Checked Then
             ' Turning biphasic on mirrors the word at once and locks NumCh5AN. Turning it off only
             ' unlocks the box and leaves the mirrored value in place.
@@ -254,17 +254,17 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub Ch5VoltsChanged(ByVal sender As Object)
-        Dim volts As Integer
-        Dim dc As NumericUpDown = sender
-        Dim pos As Integer = dc.Tag
+        Dim word As Integer
+        Dim box As NumericUpDown = sender
+        Dim pos As Integer = box.Tag
         ' Amplitudes are offset binary around 32768: the word is the value times the factor for
         ' the selected unit, plus 32768, rounded to an integer. A value of 2 with a factor of 1000
         ' gives 34768.
-        volts = dc.Value * vf(cbVUnitsCh5.SelectedIndex) + 32768
-        If WORDData(pos) <> volts Then
-            WORDData(pos) = dc.Value * vf(cbVUnitsCh5.SelectedIndex) + 32768
+        word = box.Value * vf(cbVUnitsCh5.SelectedIndex) + 32768
+        If WORDData(pos) <> word Then
+            WORDData(pos) = box.Value * vf(cbVUnitsCh5.SelectedIndex) + 32768
             comm.SendWord(pos, WORDData(pos))
-            If ckCh5BiPulse.Checked And dc Is NumCh5AP Then
+            If ckCh5BiPulse.Checked And box Is NumCh5AP Then
                 ' The mirror reflects the word about 32768, which is 65536 minus the word. So
                 ' 40000 becomes 25536: the same magnitude with the opposite sign.
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
@@ -280,7 +280,7 @@ Partial Public Class frmPanel
     Private Function Ch5CheckTimes() As String
         Dim bErr As Boolean = False
         Dim strErr As String = ""
-        Dim strTime As String = ""
+        Dim statusCodes As String = ""
         ' pulse period constains the pulse width and pulse interphase
         If CbCh5Wave.SelectedIndex = 0 Then
             ' For waveform 0 the period may equal the sum. For the other waveforms it must be
@@ -288,29 +288,29 @@ Partial Public Class frmPanel
             If NumCh5PP.Value < (2 * NumCh5PW.Value + NumCh5PI.Value + NumCh5PD.Value) Then
                 bErr = True
                 strErr = strErr & "Pulse Period must be > 2 * Pulse Width + Pulse Interphase + Pulse Delay. " & vbCrLf
-                strTime = strTime & "PP>=2*PW+PI+PD "
+                statusCodes = statusCodes & "PP>=2*PW+PI+PD "
             End If
         Else
             If NumCh5PP.Value <= (NumCh5PW.Value + NumCh5PD.Value) Then
                 bErr = True
                 strErr = strErr & "Pulse Period must be >  Pulse Width + Pulse Delay. " & vbCrLf
-                strTime = strTime & "PP>=PW+PD "
+                statusCodes = statusCodes & "PP>=PW+PD "
             End If
         End If
         If NumCh5PW.Value = 0 Then
             bErr = True
             strErr = strErr & "Pulse Width must be greater than 0. " & vbCrLf
-            strTime = strTime & "PW=0 "
+            statusCodes = statusCodes & "PW=0 "
         End If
         If NumCh5TW.Value < NumCh5PP.Value Then
             bErr = True
             strErr = strErr & "Train Width must be > or = Pulse Period " & vbCrLf
-            strTime = strTime & "TW>=PP "
+            statusCodes = statusCodes & "TW>=PP "
         End If
         If NumCh5TP.Value < (NumCh5TW.Value + NumCh5TD.Value) Then
             bErr = True
             strErr = strErr & "Train Period must be > or =  Train Width + Train Delay  " & vbCrLf
-            strTime = strTime & "TP>=TW+TD "
+            statusCodes = statusCodes & "TP>=TW+TD "
         End If
         If bErr Then
             imgCh5Status.Image = warningImage
@@ -321,7 +321,7 @@ Partial Public Class frmPanel
             If ckCh5Stat.Checked And imgCh5Status.Image Is warningImage Then comm.Sendbyte(ckCh5Stat.Tag, 1)
             imgCh5Status.Image = My.Resources.check_30
         End If
-        frmMain.StatTime.Text = strTime
+        frmMain.StatTime.Text = statusCodes
         Return strErr
     End Function
 
@@ -335,28 +335,28 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub ckCh5SquarePW_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh5SquarePW.CheckedChanged
-        Dim dc As CheckBox = sender
-        Dim pos As Integer = dc.Tag
+        Dim ck As CheckBox = sender
+        Dim pos As Integer = ck.Tag
         Ch5PWchange(pos)
     End Sub
 
     Private Sub Ch5PWchange(ByVal pos As Integer)
         If ckCh5SquarePW.Checked Then
             If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 0)
-            Dim pd As Decimal
-            Decimal.TryParse(NumCh5PW.Text, pd)
-            Dim tpw, tpi As Decimal
-            Decimal.TryParse(NumCh5PD.Text, tpw)
+            Dim pw As Decimal
+            Decimal.TryParse(NumCh5PW.Text, pw)
+            Dim pd, pi As Decimal
+            Decimal.TryParse(NumCh5PD.Text, pd)
             If CbCh5Wave.SelectedIndex = 0 Then
-                Decimal.TryParse(NumCh5PI.Text, tpi)
+                Decimal.TryParse(NumCh5PI.Text, pi)
             Else
-                tpi = 0
+                pi = 0
             End If
-            ' Here pd holds the pulse width and tpw the pulse delay. The period is twice the width
+            ' Here pw holds the pulse width and pd the pulse delay. The period is twice the width
             ' plus interphase plus delay, so width 0.1, interphase 0.05 and delay 0.2 give 0.45.
             ' For waveforms other than 0 the interphase counts as 0, and the result still exceeds
             ' width plus delay.
-            STRINGData(pos) = Math.Round((pd * 2 + tpi + tpw) / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex), 3).ToString
+            STRINGData(pos) = Math.Round((pw * 2 + pi + pd) / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex), 3).ToString
             comm.SendString(pos, STRINGData(pos))
             ' The stored value in the box's unit is written back into the box.
             NumCh5PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh5.SelectedIndex)
@@ -368,18 +368,18 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub ckCh5SquareAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckCh5SquareAll.CheckedChanged
-        Dim dc As CheckBox = sender
-        Dim pos As Integer = dc.Tag
+        Dim ck As CheckBox = sender
+        Dim pos As Integer = ck.Tag
         Ch5Allchange(pos)
     End Sub
 
     Private Sub Ch5Allchange(ByVal pos As Integer)
         If ckCh5SquareAll.Checked Then
             If ckCh5Stat.Checked Then comm.Sendbyte(ckCh5Stat.Tag, 0)
-            Dim pp, pd, ptd As Decimal
+            Dim pp, td, ptd As Decimal
             Decimal.TryParse(NumCh5PP.Text, pp)
-            Decimal.TryParse(NumCh5TD.Text, pd)
-            ptd = Math.Round((pp + pd) / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex), 3)
+            Decimal.TryParse(NumCh5TD.Text, td)
+            ptd = Math.Round((pp + td) / factor(frmUnitsRes.cbUnitsCh5.SelectedIndex), 3)
             ' The train period slot is 24 below the pulse-period slot and the train width slot 32
             ' below it, so with pos 141 they are 117 and 109. Train period becomes pulse period
             ' plus train delay, and train width equals pulse period, so both train rules hold at
