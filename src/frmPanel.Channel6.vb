@@ -241,9 +241,9 @@ Partial Class frmPanel
     End Sub
 
     Private Sub Ch6Time_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumCh6TD.MouseUp, NumCh6TW.MouseUp, NumCh6TP.MouseUp, NumCh6PW.MouseUp, NumCh6PP.MouseUp, NumCh6PD.MouseUp, NumCh6PI.MouseUp, NumCh6ScS.MouseUp, NumCh6ScC.MouseUp
-        Dim TextNum As NumericUpDown
+        Dim box As NumericUpDown
         Dim pos As Integer
-        Dim frm As String
+        Dim storedText As String
         Dim Tval As Decimal
 
         ' All nine time controls share this handler, so all nine are detached while one value is
@@ -257,16 +257,16 @@ Partial Class frmPanel
         RemoveHandler NumCh6PI.MouseUp, AddressOf Ch6Time_MouseUp
         RemoveHandler NumCh6ScS.MouseUp, AddressOf Ch6Time_MouseUp
         RemoveHandler NumCh6ScC.MouseUp, AddressOf Ch6Time_MouseUp
-        TextNum = CType(sender, NumericUpDown)
-        pos = CInt(TextNum.Tag)
-        Dim parsed As Boolean = Decimal.TryParse(TextNum.Text, Tval)
+        box = CType(sender, NumericUpDown)
+        pos = CInt(box.Tag)
+        Dim parsed As Boolean = Decimal.TryParse(box.Text, Tval)
         ' Divides by the unit factor to turn the displayed value back into stored units. With
         ' factor 1000, a display of 2.5 is stored as "0.0025". If TryParse fails, nothing is
         ' stored.
-        frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
+        storedText = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
         ' The comparison is on text, so "1" and "1.0" count as different and are sent again.
-        If parsed And STRINGData(pos) <> frm Then
-            Ch6TimeChange(pos, frm, sender)
+        If parsed And STRINGData(pos) <> storedText Then
+            Ch6TimeChange(pos, storedText, sender)
         End If
         AddHandler NumCh6TD.MouseUp, AddressOf Ch6Time_MouseUp
         AddHandler NumCh6TW.MouseUp, AddressOf Ch6Time_MouseUp
@@ -280,9 +280,9 @@ Partial Class frmPanel
     End Sub
 
     Private Sub Ch6Times_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NumCh6TD.KeyUp, NumCh6TW.KeyUp, NumCh6TP.KeyUp, NumCh6PW.KeyUp, NumCh6PP.KeyUp, NumCh6PD.KeyUp, NumCh6PI.KeyUp, NumCh6ScS.KeyUp, NumCh6ScC.KeyUp
-        Dim TextNum As NumericUpDown
+        Dim box As NumericUpDown
         Dim pos As Integer
-        Dim frm As String
+        Dim storedText As String
         Dim Tval As Decimal
 
         RemoveHandler NumCh6TD.KeyUp, AddressOf Ch6Times_KeyUp
@@ -297,12 +297,12 @@ Partial Class frmPanel
         ' Only Enter, Up and Down commit a value, so typing digits sends nothing until one of
         ' these keys or a Leave.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
-            TextNum = CType(sender, NumericUpDown)
-            pos = CInt(TextNum.Tag)
-            Dim parsed As Boolean = Decimal.TryParse(TextNum.Text, Tval)
-            frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
-            If parsed And STRINGData(pos) <> frm Then
-                Ch6TimeChange(pos, frm, sender)
+            box = CType(sender, NumericUpDown)
+            pos = CInt(box.Tag)
+            Dim parsed As Boolean = Decimal.TryParse(box.Text, Tval)
+            storedText = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
+            If parsed And STRINGData(pos) <> storedText Then
+                Ch6TimeChange(pos, storedText, sender)
             End If
         End If
         AddHandler NumCh6TD.KeyUp, AddressOf Ch6Times_KeyUp
@@ -317,9 +317,9 @@ Partial Class frmPanel
     End Sub
 
     Private Sub Ch6Times_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumCh6TD.Leave, NumCh6TW.Leave, NumCh6TP.Leave, NumCh6PW.Leave, NumCh6PP.Leave, NumCh6PD.Leave, NumCh6PI.Leave, NumCh6ScS.Leave, NumCh6ScC.Leave
-        Dim TextNum As NumericUpDown
+        Dim box As NumericUpDown
         Dim pos As Integer
-        Dim frm As String
+        Dim storedText As String
         Dim Tval As Decimal
 
         RemoveHandler NumCh6TD.Leave, AddressOf Ch6Times_Leave
@@ -332,13 +332,13 @@ Partial Class frmPanel
         RemoveHandler NumCh6ScS.Leave, AddressOf Ch6Times_Leave
         RemoveHandler NumCh6ScC.Leave, AddressOf Ch6Times_Leave
 
-        TextNum = CType(sender, NumericUpDown)
-        pos = CInt(TextNum.Tag)
-        If TextNum.Text <> "" Then Tval = TextNum.Value
-        Decimal.TryParse(TextNum.Text, Tval)
-        frm = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
-        If STRINGData(pos) <> frm Then
-            Ch6TimeChange(pos, frm, sender)
+        box = CType(sender, NumericUpDown)
+        pos = CInt(box.Tag)
+        If box.Text <> "" Then Tval = box.Value
+        Decimal.TryParse(box.Text, Tval)
+        storedText = (Tval / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)).ToString
+        If STRINGData(pos) <> storedText Then
+            Ch6TimeChange(pos, storedText, sender)
         End If
         AddHandler NumCh6TD.Leave, AddressOf Ch6Times_Leave
         AddHandler NumCh6TW.Leave, AddressOf Ch6Times_Leave
@@ -404,36 +404,36 @@ Partial Class frmPanel
     End Sub
 
     Private Sub Ch6Volts_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NumCh6AC.MouseUp, NumCh6AN.MouseUp, NumCh6AO.MouseUp, NumCh6AP.MouseUp, NumCh6AS.MouseUp
-        Dim NumVal As NumericUpDown
-        NumVal = CType(sender, NumericUpDown)
-        RemoveHandler NumVal.MouseUp, AddressOf Ch6Volts_MouseUp
+        Dim box As NumericUpDown
+        box = CType(sender, NumericUpDown)
+        RemoveHandler box.MouseUp, AddressOf Ch6Volts_MouseUp
 
         Ch6VoltsChanged(sender)
 
-        AddHandler NumVal.MouseUp, AddressOf Ch6Volts_MouseUp
+        AddHandler box.MouseUp, AddressOf Ch6Volts_MouseUp
     End Sub
 
 
     Private Sub Ch6Volts_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles NumCh6AC.KeyUp, NumCh6AN.KeyUp, NumCh6AO.KeyUp, NumCh6AP.KeyUp, NumCh6AS.KeyUp
-        Dim NumVal As NumericUpDown
-        NumVal = CType(sender, NumericUpDown)
-        RemoveHandler NumVal.KeyUp, AddressOf Ch6Volts_KeyUp
+        Dim box As NumericUpDown
+        box = CType(sender, NumericUpDown)
+        RemoveHandler box.KeyUp, AddressOf Ch6Volts_KeyUp
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Then
             Ch6VoltsChanged(sender)
         End If
 
-        AddHandler NumVal.KeyUp, AddressOf Ch6Volts_KeyUp
+        AddHandler box.KeyUp, AddressOf Ch6Volts_KeyUp
     End Sub
 
     Private Sub Ch6Volts_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumCh6AC.Leave, NumCh6AN.Leave, NumCh6AO.Leave, NumCh6AP.Leave, NumCh6AS.Leave
-        Dim NumVal As NumericUpDown
-        NumVal = CType(sender, NumericUpDown)
-        RemoveHandler NumVal.Leave, AddressOf Ch6Volts_Leave
+        Dim box As NumericUpDown
+        box = CType(sender, NumericUpDown)
+        RemoveHandler box.Leave, AddressOf Ch6Volts_Leave
 
         Ch6VoltsChanged(sender)
 
-        AddHandler NumVal.Leave, AddressOf Ch6Volts_Leave
+        AddHandler box.Leave, AddressOf Ch6Volts_Leave
     End Sub
     Private Sub ckCh6BiPulse_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckCh6BiPulse.CheckedChanged
         Dim pos As Integer
@@ -459,18 +459,18 @@ Partial Class frmPanel
     ''' </summary>
     Private Sub Ch6VoltsChanged(ByVal sender As Object)
         Dim value As Integer
-        Dim NumVal As NumericUpDown
+        Dim box As NumericUpDown
         Dim pos As Integer
-        NumVal = CType(sender, NumericUpDown)
-        pos = CInt(NumVal.Tag)
+        box = CType(sender, NumericUpDown)
+        pos = CInt(box.Tag)
         ' Voltages are stored as counts offset by 32768. With vf=1000, 1.5 becomes
         ' 1500+32768=34268. CInt rounds half to even.
-        value = CInt(NumVal.Value * vf(cbVUnitsCh6.SelectedIndex) + 32768)
+        value = CInt(box.Value * vf(cbVUnitsCh6.SelectedIndex) + 32768)
         ' Nothing is sent when the rounded count is unchanged.
         If WORDData(pos) <> value Then
-            WORDData(pos) = CInt(NumVal.Value * vf(cbVUnitsCh6.SelectedIndex) + 32768)
+            WORDData(pos) = CInt(box.Value * vf(cbVUnitsCh6.SelectedIndex) + 32768)
             comm.SendWord(pos, WORDData(pos))
-            If ckCh6BiPulse.Checked = True And NumVal Is NumCh6AP Then
+            If ckCh6BiPulse.Checked = True And box Is NumCh6AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
                 NumCh6AN.Value = CDec(WORDData(pos + 8) - 32768) / vf(cbVUnitsCh6.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
@@ -486,41 +486,41 @@ Partial Class frmPanel
     ''' empty when all rules pass. While warning, the channel's status byte is sent as 0.
     ''' </summary>
     Private Function Ch6CheckTimes() As String
-        Dim retstr As String
-        Dim reterr As String
+        Dim messages As String
+        Dim statusCodes As String
         Dim warn As Boolean = False
-        reterr = ""
-        retstr = ""
+        statusCodes = ""
+        messages = ""
         If CbCh6Wave.SelectedIndex = 0 Then
             ' Wave 0 allows equality: PW=1, PI=0.5, PD=2 pass with PP=4.5 or more.
             If NumCh6PP.Value < 2 * NumCh6PW.Value + NumCh6PI.Value + NumCh6PD.Value Then
                 warn = True
-                retstr += "Pulse Period must be > 2 * Pulse Width + Pulse Interphase + Pulse Delay. " & vbNewLine
-                reterr += "PP>=2*PW+PI+PD "
+                messages += "Pulse Period must be > 2 * Pulse Width + Pulse Interphase + Pulse Delay. " & vbNewLine
+                statusCodes += "PP>=2*PW+PI+PD "
             End If
         Else
             ' For the other waves equality is flagged, so PW=1 and PD=2 need PP strictly above 3.
             If NumCh6PP.Value <= NumCh6PW.Value + NumCh6PD.Value Then
                 warn = True
-                retstr += "Pulse Period must be >  Pulse Width + Pulse Delay. " & vbNewLine
-                reterr += "PP>=PW+PD "
+                messages += "Pulse Period must be >  Pulse Width + Pulse Delay. " & vbNewLine
+                statusCodes += "PP>=PW+PD "
             End If
         End If
         If NumCh6PW.Value = 0 Then
             warn = True
-            retstr += "Pulse Width must be greater than 0. " & vbNewLine
-            reterr += "PW=0 "
+            messages += "Pulse Width must be greater than 0. " & vbNewLine
+            statusCodes += "PW=0 "
         End If
         If NumCh6TW.Value < NumCh6PP.Value Then
             warn = True
-            retstr += "Train Width must be > or = Pulse Period " & vbNewLine
-            reterr += "TW>=PP "
+            messages += "Train Width must be > or = Pulse Period " & vbNewLine
+            statusCodes += "TW>=PP "
         End If
 
         If NumCh6TP.Value < NumCh6TW.Value + NumCh6TD.Value Then
             warn = True
-            retstr += "Train Period must be > or =  Train Width + Train Delay  " & vbNewLine
-            reterr += "TP>=TW+TD "
+            messages += "Train Period must be > or =  Train Width + Train Delay  " & vbNewLine
+            statusCodes += "TP>=TW+TD "
         End If
         If warn = True Then
             imgCh6Status.Image = warningImage
@@ -529,8 +529,8 @@ Partial Class frmPanel
             If ckCh6Stat.Checked And imgCh6Status.Image Is warningImage Then comm.Sendbyte(CInt(ckCh6Stat.Tag), 1)
             imgCh6Status.Image = My.Resources.check_30
         End If
-        frmMain.StatTime.Text = reterr
-        Return retstr
+        frmMain.StatTime.Text = statusCodes
+        Return messages
     End Function
 
     Private Sub imgCh6Status_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgCh6Status.Click
