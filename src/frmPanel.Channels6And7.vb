@@ -21,18 +21,18 @@ Partial Public Class frmPanel
             If ckCh6Stat.Checked = True Then
                 comm.Sendbyte(ckCh6Stat.Tag, 0)
             End If
-            Dim a, b, c As Decimal
+            Dim pd, pi, pw As Decimal
             ' TryParse leaves 0 on empty or unparsable text, so a blank field adds nothing to the
             ' sum.
-            Decimal.TryParse(NumCh6PW.Text, c)
-            Decimal.TryParse(NumCh6PD.Text, a)
+            Decimal.TryParse(NumCh6PW.Text, pw)
+            Decimal.TryParse(NumCh6PD.Text, pd)
             If CbCh6Wave.SelectedIndex = 0 Then
-                Decimal.TryParse(NumCh6PI.Text, b)
-            Else : b = 0
+                Decimal.TryParse(NumCh6PI.Text, pi)
+            Else : pi = 0
             End If
             ' Rounded to three decimals so the string sent to the device is the same one read back
             ' into NumCh6PP.
-            STRINGData(pos) = (Math.Round((c * 2 + b + a) / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
+            STRINGData(pos) = (Math.Round((pw * 2 + pi + pd) / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
             comm.SendString(pos, STRINGData(pos))
             ' The stored value, in the unit shown, lands in NumCh6PP.Value.
             NumCh6PP.Value = Decimal.Parse(STRINGData(pos)) * factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)
@@ -61,14 +61,14 @@ Partial Public Class frmPanel
             If ckCh6Stat.Checked = True Then
                 comm.Sendbyte(ckCh6Stat.Tag, 0)
             End If
-            Dim a, b As Decimal
-            Decimal.TryParse(NumCh6PP.Text, a)
-            Decimal.TryParse(NumCh6TD.Text, b)
+            Dim pp, td As Decimal
+            Decimal.TryParse(NumCh6PP.Text, pp)
+            Decimal.TryParse(NumCh6TD.Text, td)
             ' STRINGData keeps each time field as a block of eight channel slots (TD at 100, TW at
             ' 108, TP at 116, PP at 140, see Ch7ResUnit_Change). With pos as the PP slot, pos - 24
             ' is TP and pos - 32 is TW of the same channel; any other Tag breaks this.
-            STRINGData(pos - 24) = (Math.Round((a + b) / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
-            STRINGData(pos - 32) = (Math.Round(a / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
+            STRINGData(pos - 24) = (Math.Round((pp + td) / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
+            STRINGData(pos - 32) = (Math.Round(pp / factor(frmUnitsRes.cbUnitsCh6.SelectedIndex), 3)).ToString
             comm.SendString(pos - 24, STRINGData(pos - 24))
             NumCh6TP.Value = Decimal.Parse(STRINGData(pos - 24)) * factor(frmUnitsRes.cbUnitsCh6.SelectedIndex)
             NumCh6TP.Enabled = False
