@@ -11,33 +11,32 @@ Partial Public Class frmPanel
         Dim Ch As Integer
         ' Each array holds 8 entries, index 0-7 for channels 1-8, so the loop below can address
         ' the per-channel controls by number.
-        Dim TempST(7) As CheckBox
-        Dim TempMW(7) As ComboBox
-        Dim TempTrZ(7) As NumericUpDown
-        Dim TempM(7) As ComboBox
-        Dim TempTU(7) As ComboBox
-        Dim TempTUVC(7) As ComboBox
-        Dim TempTO(7) As ComboBox
-        Dim TempWA(7) As ComboBox
-        Dim TempWO(7) As NumericUpDown
-        Dim TempDO(7) As NumericUpDown
-        Dim TempWI(7) As NumericUpDown
-        Dim TempVW(7) As NumericUpDown
-        Dim TempSM(7) As NumericUpDown
-        Dim TempSO(7) As NumericUpDown
-        Dim TempVO(7) As ComboBox
-        Dim TempAP(7) As RadioButton
-        Dim TempAM(7) As RadioButton
-        Dim TempAV(7) As NumericUpDown
-        Dim TempAO(7) As NumericUpDown
-        Dim TempAN(7) As NumericUpDown
-        Dim DAC56OUT(7) As NumericUpDown
-        Dim DAC810OUT(7) As NumericUpDown
-        Dim ADCCHIOFFS(7) As NumericUpDown
-        Dim ADCCHICONT(7) As NumericUpDown
-        Dim ADCCHSCAL(7) As NumericUpDown
-        Dim TempUM(7) As ComboBox
-        Dim TempMuM(7) As ComboBox
+        Dim statusChecks(7) As CheckBox
+        Dim triggerCombos(7) As ComboBox
+        Dim trainNumberBoxes(7) As NumericUpDown
+        Dim resolutionCombos(7) As ComboBox
+        Dim voltUnitCombos(7) As ComboBox
+        Dim gateCombos(7) As ComboBox
+        Dim syncCombos(7) As ComboBox
+        Dim trainDelayBoxes(7) As NumericUpDown
+        Dim trainPeriodBoxes(7) As NumericUpDown
+        Dim pulseDelayBoxes(7) As NumericUpDown
+        Dim pulseWidthBoxes(7) As NumericUpDown
+        Dim pulsePeriodBoxes(7) As NumericUpDown
+        Dim trainWidthBoxes(7) As NumericUpDown
+        Dim waveCombos(7) As ComboBox
+        Dim spacingDecRadios(7) As RadioButton
+        Dim spacingIncRadios(7) As RadioButton
+        Dim interphaseBoxes(7) As NumericUpDown
+        Dim spacingStartBoxes(7) As NumericUpDown
+        Dim spacingChangeBoxes(7) As NumericUpDown
+        Dim ampOffsetBoxes(7) As NumericUpDown
+        Dim ampPositiveBoxes(7) As NumericUpDown
+        Dim ampNegativeBoxes(7) As NumericUpDown
+        Dim ampChangeBoxes(7) As NumericUpDown
+        Dim ampStartBoxes(7) As NumericUpDown
+        Dim timeUnitCombos(7) As ComboBox
+        Dim multiplierCombos(7) As ComboBox
 
         ' Must run before the loop, which copies the units, multiplier and resolution selections
         ' from that form's combos into ResUnits, ResMul and ResRes.
@@ -47,238 +46,238 @@ Partial Public Class frmPanel
         ' between leaves it True.
         NoComms = True
 
-        TempM(0) = frmUnitsRes.CbCh1Res
-        TempM(1) = frmUnitsRes.CbCh2Res
-        TempM(2) = frmUnitsRes.CbCh3Res
-        TempM(3) = frmUnitsRes.CbCh4Res
-        TempM(4) = frmUnitsRes.CbCh5Res
-        TempM(5) = frmUnitsRes.CbCh6Res
-        TempM(6) = frmUnitsRes.CbCh7Res
-        TempM(7) = frmUnitsRes.CbCh8Res
+        resolutionCombos(0) = frmUnitsRes.CbCh1Res
+        resolutionCombos(1) = frmUnitsRes.CbCh2Res
+        resolutionCombos(2) = frmUnitsRes.CbCh3Res
+        resolutionCombos(3) = frmUnitsRes.CbCh4Res
+        resolutionCombos(4) = frmUnitsRes.CbCh5Res
+        resolutionCombos(5) = frmUnitsRes.CbCh6Res
+        resolutionCombos(6) = frmUnitsRes.CbCh7Res
+        resolutionCombos(7) = frmUnitsRes.CbCh8Res
 
-        TempMuM(0) = frmUnitsRes.cbMulCh1
-        TempMuM(1) = frmUnitsRes.cbMulCh2
-        TempMuM(2) = frmUnitsRes.cbMulCh3
-        TempMuM(3) = frmUnitsRes.cbMulCh4
-        TempMuM(4) = frmUnitsRes.cbMulCh5
-        TempMuM(5) = frmUnitsRes.cbMulCh6
-        TempMuM(6) = frmUnitsRes.cbMulCh7
-        TempMuM(7) = frmUnitsRes.cbMulCh8
+        multiplierCombos(0) = frmUnitsRes.cbMulCh1
+        multiplierCombos(1) = frmUnitsRes.cbMulCh2
+        multiplierCombos(2) = frmUnitsRes.cbMulCh3
+        multiplierCombos(3) = frmUnitsRes.cbMulCh4
+        multiplierCombos(4) = frmUnitsRes.cbMulCh5
+        multiplierCombos(5) = frmUnitsRes.cbMulCh6
+        multiplierCombos(6) = frmUnitsRes.cbMulCh7
+        multiplierCombos(7) = frmUnitsRes.cbMulCh8
 
-        TempUM(0) = frmUnitsRes.cbUnitsCh1
-        TempUM(1) = frmUnitsRes.cbUnitsCh2
-        TempUM(2) = frmUnitsRes.cbUnitsCh3
-        TempUM(3) = frmUnitsRes.cbUnitsCh4
-        TempUM(4) = frmUnitsRes.cbUnitsCh5
-        TempUM(5) = frmUnitsRes.cbUnitsCh6
-        TempUM(6) = frmUnitsRes.cbUnitsCh7
-        TempUM(7) = frmUnitsRes.cbUnitsCh8
+        timeUnitCombos(0) = frmUnitsRes.cbUnitsCh1
+        timeUnitCombos(1) = frmUnitsRes.cbUnitsCh2
+        timeUnitCombos(2) = frmUnitsRes.cbUnitsCh3
+        timeUnitCombos(3) = frmUnitsRes.cbUnitsCh4
+        timeUnitCombos(4) = frmUnitsRes.cbUnitsCh5
+        timeUnitCombos(5) = frmUnitsRes.cbUnitsCh6
+        timeUnitCombos(6) = frmUnitsRes.cbUnitsCh7
+        timeUnitCombos(7) = frmUnitsRes.cbUnitsCh8
 
-        TempST(0) = ckCh1Stat
-        TempST(1) = ckCh2Stat
-        TempST(2) = ckCh3Stat
-        TempST(3) = ckCh4Stat
-        TempST(4) = ckCh5Stat
-        TempST(5) = ckCh6Stat
-        TempST(6) = ckCh7Stat
-        TempST(7) = ckCh8Stat
+        statusChecks(0) = ckCh1Stat
+        statusChecks(1) = ckCh2Stat
+        statusChecks(2) = ckCh3Stat
+        statusChecks(3) = ckCh4Stat
+        statusChecks(4) = ckCh5Stat
+        statusChecks(5) = ckCh6Stat
+        statusChecks(6) = ckCh7Stat
+        statusChecks(7) = ckCh8Stat
 
-        TempMW(0) = CbCh1Trig
-        TempMW(1) = CbCh2Trig
-        TempMW(2) = CbCh3Trig
-        TempMW(3) = CbCh4Trig
-        TempMW(4) = CbCh5Trig
-        TempMW(5) = CbCh6Trig
-        TempMW(6) = CbCh7Trig
-        TempMW(7) = CbCh8Trig
+        triggerCombos(0) = CbCh1Trig
+        triggerCombos(1) = CbCh2Trig
+        triggerCombos(2) = CbCh3Trig
+        triggerCombos(3) = CbCh4Trig
+        triggerCombos(4) = CbCh5Trig
+        triggerCombos(5) = CbCh6Trig
+        triggerCombos(6) = CbCh7Trig
+        triggerCombos(7) = CbCh8Trig
 
-        TempTrZ(0) = NumCh1TrNum
-        TempTrZ(1) = NumCh2TrNum
-        TempTrZ(2) = NumCh3TrNum
-        TempTrZ(3) = NumCh4TrNum
-        TempTrZ(4) = NumCh5TrNum
-        TempTrZ(5) = NumCh6TrNum
-        TempTrZ(6) = NumCh7TrNum
-        TempTrZ(7) = NumCh8TrNum
+        trainNumberBoxes(0) = NumCh1TrNum
+        trainNumberBoxes(1) = NumCh2TrNum
+        trainNumberBoxes(2) = NumCh3TrNum
+        trainNumberBoxes(3) = NumCh4TrNum
+        trainNumberBoxes(4) = NumCh5TrNum
+        trainNumberBoxes(5) = NumCh6TrNum
+        trainNumberBoxes(6) = NumCh7TrNum
+        trainNumberBoxes(7) = NumCh8TrNum
 
-        TempVO(0) = CbCh1Wave
-        TempVO(1) = CbCh2Wave
-        TempVO(2) = CbCh3Wave
-        TempVO(3) = CbCh4Wave
-        TempVO(4) = CbCh5Wave
-        TempVO(5) = CbCh6Wave
-        TempVO(6) = CbCh7Wave
-        TempVO(7) = CbCh8Wave
+        waveCombos(0) = CbCh1Wave
+        waveCombos(1) = CbCh2Wave
+        waveCombos(2) = CbCh3Wave
+        waveCombos(3) = CbCh4Wave
+        waveCombos(4) = CbCh5Wave
+        waveCombos(5) = CbCh6Wave
+        waveCombos(6) = CbCh7Wave
+        waveCombos(7) = CbCh8Wave
 
-        TempTUVC(0) = cbVUnitsCh1
-        TempTUVC(1) = cbVUnitsCh2
-        TempTUVC(2) = cbVUnitsCh3
-        TempTUVC(3) = cbVUnitsCh4
-        TempTUVC(4) = cbVUnitsCh5
-        TempTUVC(5) = cbVUnitsCh6
-        TempTUVC(6) = cbVUnitsCh7
-        TempTUVC(7) = cbVUnitsCh8
+        voltUnitCombos(0) = cbVUnitsCh1
+        voltUnitCombos(1) = cbVUnitsCh2
+        voltUnitCombos(2) = cbVUnitsCh3
+        voltUnitCombos(3) = cbVUnitsCh4
+        voltUnitCombos(4) = cbVUnitsCh5
+        voltUnitCombos(5) = cbVUnitsCh6
+        voltUnitCombos(6) = cbVUnitsCh7
+        voltUnitCombos(7) = cbVUnitsCh8
 
-        TempAP(0) = rbCh1Sdec
-        TempAP(1) = rbCh2Sdec
-        TempAP(2) = rbCh3Sdec
-        TempAP(3) = rbCh4Sdec
-        TempAP(4) = rbCh5Sdec
-        TempAP(5) = rbCh6Sdec
-        TempAP(6) = rbCh7Sdec
-        TempAP(7) = rbCh8Sdec
-        TempAM(0) = rbCh1Sinc
-        TempAM(1) = rbCh2Sinc
-        TempAM(2) = rbCh3Sinc
-        TempAM(3) = rbCh4Sinc
-        TempAM(4) = rbCh5Sinc
-        TempAM(5) = rbCh6Sinc
-        TempAM(6) = rbCh7Sinc
-        TempAM(7) = rbCh8Sinc
+        spacingDecRadios(0) = rbCh1Sdec
+        spacingDecRadios(1) = rbCh2Sdec
+        spacingDecRadios(2) = rbCh3Sdec
+        spacingDecRadios(3) = rbCh4Sdec
+        spacingDecRadios(4) = rbCh5Sdec
+        spacingDecRadios(5) = rbCh6Sdec
+        spacingDecRadios(6) = rbCh7Sdec
+        spacingDecRadios(7) = rbCh8Sdec
+        spacingIncRadios(0) = rbCh1Sinc
+        spacingIncRadios(1) = rbCh2Sinc
+        spacingIncRadios(2) = rbCh3Sinc
+        spacingIncRadios(3) = rbCh4Sinc
+        spacingIncRadios(4) = rbCh5Sinc
+        spacingIncRadios(5) = rbCh6Sinc
+        spacingIncRadios(6) = rbCh7Sinc
+        spacingIncRadios(7) = rbCh8Sinc
 
-        TempTO(0) = CbCh1Gate
-        TempTO(1) = CbCh2Gate
-        TempTO(2) = CbCh3Gate
-        TempTO(3) = CbCh4Gate
-        TempTO(4) = CbCh5Gate
-        TempTO(5) = CbCh6Gate
-        TempTO(6) = CbCh7Gate
-        TempTO(7) = CbCh8Gate
+        gateCombos(0) = CbCh1Gate
+        gateCombos(1) = CbCh2Gate
+        gateCombos(2) = CbCh3Gate
+        gateCombos(3) = CbCh4Gate
+        gateCombos(4) = CbCh5Gate
+        gateCombos(5) = CbCh6Gate
+        gateCombos(6) = CbCh7Gate
+        gateCombos(7) = CbCh8Gate
 
-        TempWA(0) = CbCh1Sync
-        TempWA(1) = CbCh2Sync
-        TempWA(2) = CbCh3Sync
-        TempWA(3) = CbCh4Sync
-        TempWA(4) = CbCh5Sync
-        TempWA(5) = CbCh6Sync
-        TempWA(6) = CbCh7Sync
-        TempWA(7) = CbCh8Sync
+        syncCombos(0) = CbCh1Sync
+        syncCombos(1) = CbCh2Sync
+        syncCombos(2) = CbCh3Sync
+        syncCombos(3) = CbCh4Sync
+        syncCombos(4) = CbCh5Sync
+        syncCombos(5) = CbCh6Sync
+        syncCombos(6) = CbCh7Sync
+        syncCombos(7) = CbCh8Sync
 
-        TempWO(0) = NumCh1TD
-        TempWO(1) = NumCh2TD
-        TempWO(2) = NumCh3TD
-        TempWO(3) = NumCh4TD
-        TempWO(4) = NumCh5TD
-        TempWO(5) = NumCh6TD
-        TempWO(6) = NumCh7TD
-        TempWO(7) = NumCh8TD
+        trainDelayBoxes(0) = NumCh1TD
+        trainDelayBoxes(1) = NumCh2TD
+        trainDelayBoxes(2) = NumCh3TD
+        trainDelayBoxes(3) = NumCh4TD
+        trainDelayBoxes(4) = NumCh5TD
+        trainDelayBoxes(5) = NumCh6TD
+        trainDelayBoxes(6) = NumCh7TD
+        trainDelayBoxes(7) = NumCh8TD
 
-        TempSO(0) = NumCh1TW
-        TempSO(1) = NumCh2TW
-        TempSO(2) = NumCh3TW
-        TempSO(3) = NumCh4TW
-        TempSO(4) = NumCh5TW
-        TempSO(5) = NumCh6TW
-        TempSO(6) = NumCh7TW
-        TempSO(7) = NumCh8TW
+        trainWidthBoxes(0) = NumCh1TW
+        trainWidthBoxes(1) = NumCh2TW
+        trainWidthBoxes(2) = NumCh3TW
+        trainWidthBoxes(3) = NumCh4TW
+        trainWidthBoxes(4) = NumCh5TW
+        trainWidthBoxes(5) = NumCh6TW
+        trainWidthBoxes(6) = NumCh7TW
+        trainWidthBoxes(7) = NumCh8TW
 
-        TempDO(0) = NumCh1TP
-        TempDO(1) = NumCh2TP
-        TempDO(2) = NumCh3TP
-        TempDO(3) = NumCh4TP
-        TempDO(4) = NumCh5TP
-        TempDO(5) = NumCh6TP
-        TempDO(6) = NumCh7TP
-        TempDO(7) = NumCh8TP
+        trainPeriodBoxes(0) = NumCh1TP
+        trainPeriodBoxes(1) = NumCh2TP
+        trainPeriodBoxes(2) = NumCh3TP
+        trainPeriodBoxes(3) = NumCh4TP
+        trainPeriodBoxes(4) = NumCh5TP
+        trainPeriodBoxes(5) = NumCh6TP
+        trainPeriodBoxes(6) = NumCh7TP
+        trainPeriodBoxes(7) = NumCh8TP
 
-        TempWI(0) = NumCh1PD
-        TempWI(1) = NumCh2PD
-        TempWI(2) = NumCh3PD
-        TempWI(3) = NumCh4PD
-        TempWI(4) = NumCh5PD
-        TempWI(5) = NumCh6PD
-        TempWI(6) = NumCh7PD
-        TempWI(7) = NumCh8PD
+        pulseDelayBoxes(0) = NumCh1PD
+        pulseDelayBoxes(1) = NumCh2PD
+        pulseDelayBoxes(2) = NumCh3PD
+        pulseDelayBoxes(3) = NumCh4PD
+        pulseDelayBoxes(4) = NumCh5PD
+        pulseDelayBoxes(5) = NumCh6PD
+        pulseDelayBoxes(6) = NumCh7PD
+        pulseDelayBoxes(7) = NumCh8PD
 
-        TempVW(0) = NumCh1PW
-        TempVW(1) = NumCh2PW
-        TempVW(2) = NumCh3PW
-        TempVW(3) = NumCh4PW
-        TempVW(4) = NumCh5PW
-        TempVW(5) = NumCh6PW
-        TempVW(6) = NumCh7PW
-        TempVW(7) = NumCh8PW
+        pulseWidthBoxes(0) = NumCh1PW
+        pulseWidthBoxes(1) = NumCh2PW
+        pulseWidthBoxes(2) = NumCh3PW
+        pulseWidthBoxes(3) = NumCh4PW
+        pulseWidthBoxes(4) = NumCh5PW
+        pulseWidthBoxes(5) = NumCh6PW
+        pulseWidthBoxes(6) = NumCh7PW
+        pulseWidthBoxes(7) = NumCh8PW
 
-        TempSM(0) = NumCh1PP
-        TempSM(1) = NumCh2PP
-        TempSM(2) = NumCh3PP
-        TempSM(3) = NumCh4PP
-        TempSM(4) = NumCh5PP
-        TempSM(5) = NumCh6PP
-        TempSM(6) = NumCh7PP
-        TempSM(7) = NumCh8PP
+        pulsePeriodBoxes(0) = NumCh1PP
+        pulsePeriodBoxes(1) = NumCh2PP
+        pulsePeriodBoxes(2) = NumCh3PP
+        pulsePeriodBoxes(3) = NumCh4PP
+        pulsePeriodBoxes(4) = NumCh5PP
+        pulsePeriodBoxes(5) = NumCh6PP
+        pulsePeriodBoxes(6) = NumCh7PP
+        pulsePeriodBoxes(7) = NumCh8PP
 
-        TempAV(0) = NumCh1PI
-        TempAV(1) = NumCh2PI
-        TempAV(2) = NumCh3PI
-        TempAV(3) = NumCh4PI
-        TempAV(4) = NumCh5PI
-        TempAV(5) = NumCh6PI
-        TempAV(6) = NumCh7PI
-        TempAV(7) = NumCh8PI
+        interphaseBoxes(0) = NumCh1PI
+        interphaseBoxes(1) = NumCh2PI
+        interphaseBoxes(2) = NumCh3PI
+        interphaseBoxes(3) = NumCh4PI
+        interphaseBoxes(4) = NumCh5PI
+        interphaseBoxes(5) = NumCh6PI
+        interphaseBoxes(6) = NumCh7PI
+        interphaseBoxes(7) = NumCh8PI
 
-        TempAO(0) = NumCh1ScS
-        TempAO(1) = NumCh2ScS
-        TempAO(2) = NumCh3ScS
-        TempAO(3) = NumCh4ScS
-        TempAO(4) = NumCh5ScS
-        TempAO(5) = NumCh6ScS
-        TempAO(6) = NumCh7ScS
-        TempAO(7) = NumCh8ScS
+        spacingStartBoxes(0) = NumCh1ScS
+        spacingStartBoxes(1) = NumCh2ScS
+        spacingStartBoxes(2) = NumCh3ScS
+        spacingStartBoxes(3) = NumCh4ScS
+        spacingStartBoxes(4) = NumCh5ScS
+        spacingStartBoxes(5) = NumCh6ScS
+        spacingStartBoxes(6) = NumCh7ScS
+        spacingStartBoxes(7) = NumCh8ScS
 
-        TempAN(0) = NumCh1ScC
-        TempAN(1) = NumCh2ScC
-        TempAN(2) = NumCh3ScC
-        TempAN(3) = NumCh4ScC
-        TempAN(4) = NumCh5ScC
-        TempAN(5) = NumCh6ScC
-        TempAN(6) = NumCh7ScC
-        TempAN(7) = NumCh8ScC
+        spacingChangeBoxes(0) = NumCh1ScC
+        spacingChangeBoxes(1) = NumCh2ScC
+        spacingChangeBoxes(2) = NumCh3ScC
+        spacingChangeBoxes(3) = NumCh4ScC
+        spacingChangeBoxes(4) = NumCh5ScC
+        spacingChangeBoxes(5) = NumCh6ScC
+        spacingChangeBoxes(6) = NumCh7ScC
+        spacingChangeBoxes(7) = NumCh8ScC
 
-        DAC56OUT(0) = NumCh1AO
-        DAC56OUT(1) = NumCh2AO
-        DAC56OUT(2) = NumCh3AO
-        DAC56OUT(3) = NumCh4AO
-        DAC56OUT(4) = NumCh5AO
-        DAC56OUT(5) = NumCh6AO
-        DAC56OUT(6) = NumCh7AO
-        DAC56OUT(7) = NumCh8AO
+        ampOffsetBoxes(0) = NumCh1AO
+        ampOffsetBoxes(1) = NumCh2AO
+        ampOffsetBoxes(2) = NumCh3AO
+        ampOffsetBoxes(3) = NumCh4AO
+        ampOffsetBoxes(4) = NumCh5AO
+        ampOffsetBoxes(5) = NumCh6AO
+        ampOffsetBoxes(6) = NumCh7AO
+        ampOffsetBoxes(7) = NumCh8AO
 
-        DAC810OUT(0) = NumCh1AP
-        DAC810OUT(1) = NumCh2AP
-        DAC810OUT(2) = NumCh3AP
-        DAC810OUT(3) = NumCh4AP
-        DAC810OUT(4) = NumCh5AP
-        DAC810OUT(5) = NumCh6AP
-        DAC810OUT(6) = NumCh7AP
-        DAC810OUT(7) = NumCh8AP
+        ampPositiveBoxes(0) = NumCh1AP
+        ampPositiveBoxes(1) = NumCh2AP
+        ampPositiveBoxes(2) = NumCh3AP
+        ampPositiveBoxes(3) = NumCh4AP
+        ampPositiveBoxes(4) = NumCh5AP
+        ampPositiveBoxes(5) = NumCh6AP
+        ampPositiveBoxes(6) = NumCh7AP
+        ampPositiveBoxes(7) = NumCh8AP
 
-        ADCCHIOFFS(0) = NumCh1AN
-        ADCCHIOFFS(1) = NumCh2AN
-        ADCCHIOFFS(2) = NumCh3AN
-        ADCCHIOFFS(3) = NumCh4AN
-        ADCCHIOFFS(4) = NumCh5AN
-        ADCCHIOFFS(5) = NumCh6AN
-        ADCCHIOFFS(6) = NumCh7AN
-        ADCCHIOFFS(7) = NumCh8AN
+        ampNegativeBoxes(0) = NumCh1AN
+        ampNegativeBoxes(1) = NumCh2AN
+        ampNegativeBoxes(2) = NumCh3AN
+        ampNegativeBoxes(3) = NumCh4AN
+        ampNegativeBoxes(4) = NumCh5AN
+        ampNegativeBoxes(5) = NumCh6AN
+        ampNegativeBoxes(6) = NumCh7AN
+        ampNegativeBoxes(7) = NumCh8AN
 
-        ADCCHICONT(0) = NumCh1AC
-        ADCCHICONT(1) = NumCh2AC
-        ADCCHICONT(2) = NumCh3AC
-        ADCCHICONT(3) = NumCh4AC
-        ADCCHICONT(4) = NumCh5AC
-        ADCCHICONT(5) = NumCh6AC
-        ADCCHICONT(6) = NumCh7AC
-        ADCCHICONT(7) = NumCh8AC
+        ampChangeBoxes(0) = NumCh1AC
+        ampChangeBoxes(1) = NumCh2AC
+        ampChangeBoxes(2) = NumCh3AC
+        ampChangeBoxes(3) = NumCh4AC
+        ampChangeBoxes(4) = NumCh5AC
+        ampChangeBoxes(5) = NumCh6AC
+        ampChangeBoxes(6) = NumCh7AC
+        ampChangeBoxes(7) = NumCh8AC
 
-        ADCCHSCAL(0) = NumCh1AS
-        ADCCHSCAL(1) = NumCh2AS
-        ADCCHSCAL(2) = NumCh3AS
-        ADCCHSCAL(3) = NumCh4AS
-        ADCCHSCAL(4) = NumCh5AS
-        ADCCHSCAL(5) = NumCh6AS
-        ADCCHSCAL(6) = NumCh7AS
-        ADCCHSCAL(7) = NumCh8AS
+        ampStartBoxes(0) = NumCh1AS
+        ampStartBoxes(1) = NumCh2AS
+        ampStartBoxes(2) = NumCh3AS
+        ampStartBoxes(3) = NumCh4AS
+        ampStartBoxes(4) = NumCh5AS
+        ampStartBoxes(5) = NumCh6AS
+        ampStartBoxes(6) = NumCh7AS
+        ampStartBoxes(7) = NumCh8AS
 
         ' Handlers are detached so that setting SelectedIndex, Value and Checked below does not
         ' fire them mid-load; they are attached again only after the derived updates at the end.
@@ -355,72 +354,72 @@ Partial Public Class frmPanel
         ' gate and 80 sync. STRINGData bases run 100 to 164 in steps of 8, and WORDData bases are
         ' 0, 8, 16, 24 and 32.
         For Ch = 0 To 7 Step 1
-            TempST(Ch).Checked = CBool(BYTEData(Ch))
+            statusChecks(Ch).Checked = CBool(BYTEData(Ch))
 
             ' The voltage units combo is reset to its first entry on every load, independent of
             ' the device data.
-            TempTUVC(Ch).SelectedIndex = 0
+            voltUnitCombos(Ch).SelectedIndex = 0
             ' The index is capped at 25; SelectedIndex throws unless the combo holds more items
             ' than the index.
-            TempMW(Ch).SelectedIndex = Math.Min(BYTEData(8 + Ch), 25)
+            triggerCombos(Ch).SelectedIndex = Math.Min(BYTEData(8 + Ch), 25)
             ' Capped at 100 so an out-of-range count cannot reach the control's setter unbounded.
-            TempTrZ(Ch).Value = Math.Min(BYTEData(16 + Ch), 100)
+            trainNumberBoxes(Ch).Value = Math.Min(BYTEData(16 + Ch), 100)
 
             ' Raw codes 0 and 1 both map to item 0, 2 and 3 to item 1, 4 to item 2, and 5 or more
             ' (by the Min) to item 3.
             Select Case Math.Min(BYTEData(32 + Ch), 5)
                 Case 0
-                    TempVO(Ch).SelectedIndex = 0
+                    waveCombos(Ch).SelectedIndex = 0
                 Case 1
-                    TempVO(Ch).SelectedIndex = 0
+                    waveCombos(Ch).SelectedIndex = 0
                 Case 2
-                    TempVO(Ch).SelectedIndex = 1
+                    waveCombos(Ch).SelectedIndex = 1
                 Case 3
-                    TempVO(Ch).SelectedIndex = 1
+                    waveCombos(Ch).SelectedIndex = 1
                 Case 4
-                    TempVO(Ch).SelectedIndex = 2
+                    waveCombos(Ch).SelectedIndex = 2
                 Case 5
-                    TempVO(Ch).SelectedIndex = 3
+                    waveCombos(Ch).SelectedIndex = 3
                 Case Else
-                    TempVO(Ch).SelectedIndex = 0
+                    waveCombos(Ch).SelectedIndex = 0
             End Select
 
             ' The two buttons always get opposite states: any nonzero slope byte selects Sdec,
             ' zero selects Sinc.
-            TempAP(Ch).Checked = CBool(Math.Min(BYTEData(48 + Ch), 1))
-            TempAM(Ch).Checked = Not CBool(Math.Min(BYTEData(48 + Ch), 1))
+            spacingDecRadios(Ch).Checked = CBool(Math.Min(BYTEData(48 + Ch), 1))
+            spacingIncRadios(Ch).Checked = Not CBool(Math.Min(BYTEData(48 + Ch), 1))
 
             ' Gate is capped at index 3 and sync (next line) at index 1.
-            TempTO(Ch).SelectedIndex = Math.Min(BYTEData(64 + Ch), 3)
-            TempWA(Ch).SelectedIndex = Math.Min(BYTEData(80 + Ch), 1)
+            gateCombos(Ch).SelectedIndex = Math.Min(BYTEData(64 + Ch), 3)
+            syncCombos(Ch).SelectedIndex = Math.Min(BYTEData(80 + Ch), 1)
 
             ' Value is passed ByRef, so it is copied out, filled by TryParse and written back
             ' through the setter. A string that fails to parse writes 0, and any written value
             ' outside the control's range throws.
-            Decimal.TryParse(STRINGData(100 + Ch), TempWO(Ch).Value)
-            Decimal.TryParse(STRINGData(108 + Ch), TempSO(Ch).Value)
-            Decimal.TryParse(STRINGData(116 + Ch), TempDO(Ch).Value)
-            Decimal.TryParse(STRINGData(124 + Ch), TempWI(Ch).Value)
-            Decimal.TryParse(STRINGData(132 + Ch), TempVW(Ch).Value)
-            Decimal.TryParse(STRINGData(140 + Ch), TempSM(Ch).Value)
-            Decimal.TryParse(STRINGData(148 + Ch), TempAV(Ch).Value)
-            Decimal.TryParse(STRINGData(156 + Ch), TempAO(Ch).Value)
-            Decimal.TryParse(STRINGData(164 + Ch), TempAN(Ch).Value)
+            Decimal.TryParse(STRINGData(100 + Ch), trainDelayBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(108 + Ch), trainWidthBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(116 + Ch), trainPeriodBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(124 + Ch), pulseDelayBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(132 + Ch), pulseWidthBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(140 + Ch), pulsePeriodBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(148 + Ch), interphaseBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(156 + Ch), spacingStartBoxes(Ch).Value)
+            Decimal.TryParse(STRINGData(164 + Ch), spacingChangeBoxes(Ch).Value)
 
             ' The raw word is offset by 32768 and scaled by 1/1000, e.g. 34268 gives 1.5 and 31768
             ' gives -1.0, then clamped to ±5. The Value setter throws if the result lies outside
             ' the control's Minimum and Maximum, so these clamp bounds must stay inside them.
-            DAC56OUT(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch) - 32768, 1000), 5), -5)
+            ampOffsetBoxes(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch) - 32768, 1000), 5), -5)
             ' Same scaling as above but clamped to ±10, e.g. 42768 gives 10.0 and 45000 is also
             ' held at 10.
-            DAC810OUT(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 8) - 32768, 1000), 10), -10)
-            ADCCHIOFFS(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 16) - 32768, 1000), 10), -10)
-            ADCCHICONT(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 24) - 32768, 1000), 10), -10)
-            ADCCHSCAL(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 32) - 32768, 1000), 10), -10)
+            ampPositiveBoxes(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 8) - 32768, 1000), 10), -10)
+            ampNegativeBoxes(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 16) - 32768, 1000), 10), -10)
+            ampChangeBoxes(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 24) - 32768, 1000), 10), -10)
+            ampStartBoxes(Ch).Value = Math.Max(Math.Min(Decimal.Divide(WORDData(Ch + 32) - 32768, 1000), 10), -10)
 
-            ResUnits(Ch) = TempUM(Ch).SelectedIndex
-            ResMul(Ch) = TempMuM(Ch).SelectedIndex
-            ResRes(Ch) = TempM(Ch).SelectedIndex
+            ResUnits(Ch) = timeUnitCombos(Ch).SelectedIndex
+            ResMul(Ch) = multiplierCombos(Ch).SelectedIndex
+            ResRes(Ch) = resolutionCombos(Ch).SelectedIndex
 
             'A Pain addressing conditionally, damn it
             'So just control array the sucker
