@@ -10,19 +10,19 @@ Public Class frmUnitsRes
     Private loading As Boolean = False
 
     Friend Sub LoadForm()
-        Dim TempUM() As ComboBox = {cbUnitsCh1, cbUnitsCh2, cbUnitsCh3, cbUnitsCh4, cbUnitsCh5, cbUnitsCh6, cbUnitsCh7, cbUnitsCh8}
-        Dim TempM() As ComboBox = {CbCh1Res, CbCh2Res, CbCh3Res, CbCh4Res, CbCh5Res, CbCh6Res, CbCh7Res, CbCh8Res}
-        Dim TempMuM() As ComboBox = {cbMulCh1, cbMulCh2, cbMulCh3, cbMulCh4, cbMulCh5, cbMulCh6, cbMulCh7, cbMulCh8}
+        Dim unitCombos() As ComboBox = {cbUnitsCh1, cbUnitsCh2, cbUnitsCh3, cbUnitsCh4, cbUnitsCh5, cbUnitsCh6, cbUnitsCh7, cbUnitsCh8}
+        Dim resolutionCombos() As ComboBox = {CbCh1Res, CbCh2Res, CbCh3Res, CbCh4Res, CbCh5Res, CbCh6Res, CbCh7Res, CbCh8Res}
+        Dim multiplierCombos() As ComboBox = {cbMulCh1, cbMulCh2, cbMulCh3, cbMulCh4, cbMulCh5, cbMulCh6, cbMulCh7, cbMulCh8}
 
         loading = True
         For Ch As Integer = 0 To 7
-            TempUM(Ch).SelectedIndex = ResUnits(Ch)
-            TempMuM(Ch).SelectedIndex = ResMul(Ch)
+            unitCombos(Ch).SelectedIndex = ResUnits(Ch)
+            multiplierCombos(Ch).SelectedIndex = ResMul(Ch)
             ' The resolution comes from the instrument's TimingResolution row, capped at the last
             ' item as frmPanel.LoadForm caps its combos, and is stored into ResRes as CheckByte
             ' stores it, so that the panel's load scales its times with it.
-            TempM(Ch).SelectedIndex = Math.Min(BYTEData(72 + Ch), 3)
-            ResRes(Ch) = TempM(Ch).SelectedIndex
+            resolutionCombos(Ch).SelectedIndex = Math.Min(BYTEData(72 + Ch), 3)
+            ResRes(Ch) = resolutionCombos(Ch).SelectedIndex
         Next
         loading = False
     End Sub
