@@ -41,9 +41,9 @@ Partial Public Class frmPanel
     ''' Panel8, so check for 999 before using the result as an index.
     ''' </summary>
     Friend Function GetResolution(ByVal TheControl As Control) As Integer
-        Dim Panel As String
-        Panel = TheControl.Parent.Name.ToString
-        Select Case Panel
+        Dim panelName As String
+        panelName = TheControl.Parent.Name.ToString
+        Select Case panelName
             Case "Panel1"
                 GetResolution = frmUnitsRes.CbCh1Res.SelectedIndex
             Case "Panel2"
@@ -70,9 +70,9 @@ Partial Public Class frmPanel
     ''' unknown parent.
     ''' </summary>
     Friend Function GetUnits(ByVal TheControl As Control) As Integer
-        Dim Panel As String
-        Panel = TheControl.Parent.Name.ToString
-        Select Case Panel
+        Dim panelName As String
+        panelName = TheControl.Parent.Name.ToString
+        Select Case panelName
             Case "Panel1"
                 GetUnits = frmUnitsRes.cbUnitsCh1.SelectedIndex
             Case "Panel2"
@@ -163,9 +163,9 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub ChangeTimeScaling(ByVal gain As Integer, ByVal TheControl As Control)
-        Dim Panel As String
-        Panel = TheControl.Parent.Name.ToString
-        Select Case Panel
+        Dim panelName As String
+        panelName = TheControl.Parent.Name.ToString
+        Select Case panelName
             Case "Panel1"
                 ' Step = incr(units index) * gain * power(resolution index). With incr 0.001, gain
                 ' 100 and power 1, the step is 0.1. The active control must be a NumericUpDown or
@@ -251,9 +251,9 @@ Partial Public Class frmPanel
 
     End Sub
     Private Sub ChangeVoltScaling(ByVal gain As Integer, ByVal TheControl As Control)
-        Dim Panel As String
-        Panel = TheControl.Parent.Name.ToString
-        Select Case Panel
+        Dim panelName As String
+        panelName = TheControl.Parent.Name.ToString
+        Select Case panelName
             Case "Panel1"
                 ' Volt steps index vi by this form's cbVUnitsChN, not by frmUnitsRes. With vi
                 ' 0.001 and gain 1000, the step is 1.
