@@ -446,7 +446,7 @@ Partial Class frmPanel
             WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
             ' Assigning Value raises none of the MouseUp, KeyUp or Leave events, so the volts
             ' handlers do not run again from here.
-            NumCh6AN.Value = CDec(WORDData(pos + 8) - 32768) / vf(cbVUnitsCh6.SelectedIndex)
+            NumCh6AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh6.SelectedIndex)
             comm.SendWord(pos + 8, WORDData(pos + 8))
             NumCh6AN.Enabled = False
         Else
@@ -472,7 +472,7 @@ Partial Class frmPanel
             comm.SendWord(pos, WORDData(pos))
             If ckCh6BiPulse.Checked = True And box Is NumCh6AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
-                NumCh6AN.Value = CDec(WORDData(pos + 8) - 32768) / vf(cbVUnitsCh6.SelectedIndex)
+                NumCh6AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh6.SelectedIndex)
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh6AN.Enabled = False
             ElseIf Not ckCh6BiPulse.Checked Then

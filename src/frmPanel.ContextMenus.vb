@@ -42,7 +42,7 @@ Partial Public Class frmPanel
     ''' </summary>
     Friend Function GetResolution(ByVal TheControl As Control) As Integer
         Dim panelName As String
-        panelName = TheControl.Parent.Name.ToString
+        panelName = TheControl.Parent.Name
         Select Case panelName
             Case "Panel1"
                 GetResolution = frmUnitsRes.CbCh1Res.SelectedIndex
@@ -71,7 +71,7 @@ Partial Public Class frmPanel
     ''' </summary>
     Friend Function GetUnits(ByVal TheControl As Control) As Integer
         Dim panelName As String
-        panelName = TheControl.Parent.Name.ToString
+        panelName = TheControl.Parent.Name
         Select Case panelName
             Case "Panel1"
                 GetUnits = frmUnitsRes.cbUnitsCh1.SelectedIndex
@@ -164,7 +164,7 @@ Partial Public Class frmPanel
 
     Private Sub ChangeTimeScaling(ByVal gain As Integer, ByVal TheControl As Control)
         Dim panelName As String
-        panelName = TheControl.Parent.Name.ToString
+        panelName = TheControl.Parent.Name
         Select Case panelName
             Case "Panel1"
                 ' Step = incr(units index) * gain * power(resolution index). With incr 0.001, gain
@@ -252,7 +252,7 @@ Partial Public Class frmPanel
     End Sub
     Private Sub ChangeVoltScaling(ByVal gain As Integer, ByVal TheControl As Control)
         Dim panelName As String
-        panelName = TheControl.Parent.Name.ToString
+        panelName = TheControl.Parent.Name
         Select Case panelName
             Case "Panel1"
                 ' Volt steps index vi by this form's cbVUnitsChN, not by frmUnitsRes. With vi
@@ -347,10 +347,10 @@ Partial Public Class frmPanel
             ' its parent's name. Otherwise the menu was opened on the panel itself. Only the last
             ' character is read, so "Panel3" gives 3. This needs single-digit channel numbers, and
             ' a name not ending in a digit throws FormatException.
-            channel_num = Convert.ToInt32(Strings.Right(TheControl.Parent.Name.ToString, 1))
+            channel_num = Convert.ToInt32(Strings.Right(TheControl.Parent.Name, 1))
         Else
 
-            channel_num = Convert.ToInt32(Strings.Right(TheControl.Name.ToString, 1))
+            channel_num = Convert.ToInt32(Strings.Right(TheControl.Name, 1))
         End If
         CopyPanelData(channel_num)
         PasteChannel.Enabled = True
@@ -426,10 +426,10 @@ Partial Public Class frmPanel
 
             ' Same rule as in CopyChannel_Click: the last character of the panel's name is the
             ' channel number.
-            channel_num = Convert.ToInt32(Strings.Right(TheControl.Parent.Name.ToString, 1))
+            channel_num = Convert.ToInt32(Strings.Right(TheControl.Parent.Name, 1))
         Else
 
-            channel_num = Convert.ToInt32(Strings.Right(TheControl.Name.ToString, 1))
+            channel_num = Convert.ToInt32(Strings.Right(TheControl.Name, 1))
         End If
 
         PasteItems(channel_num)
@@ -568,7 +568,7 @@ Partial Public Class frmPanel
         For Each ctrl In Me.Controls
 
             If ctrl.BackColor = System.Drawing.SystemColors.ControlDark Then
-                channel_num = Convert.ToInt32(Strings.Right(ctrl.Name.ToString, 1))
+                channel_num = Convert.ToInt32(Strings.Right(ctrl.Name, 1))
                 PasteItems(channel_num)
 
             End If
