@@ -147,7 +147,7 @@ Friend NotInheritable Class DeviceManagement
             Dim bytesReturned As Integer
             Dim SPDeviceInterfaceDetailData As IntPtr
             Dim deviceInfoSet As IntPtr
-            Dim mySearchMode As Boolean
+            Dim noMoreInterfaces As Boolean
             Dim success As Boolean
             Dim myDeviceInterfaceData As SP_DEVICE_INTERFACE_DATA
 
@@ -175,7 +175,7 @@ Friend NotInheritable Class DeviceManagement
                 ' each pass.
                 If success = False Then
                     ' No more devices in the device information set.
-                    mySearchMode = True
+                    noMoreInterfaces = True
 
                 Else
 
@@ -216,7 +216,7 @@ Friend NotInheritable Class DeviceManagement
 
                 MemberIndex = MemberIndex + 1
 
-            Loop Until mySearchMode
+            Loop Until noMoreInterfaces
 
             SetupDiDestroyDeviceInfoList(deviceInfoSet)
 

@@ -66,21 +66,21 @@ Public Class comm
 
     Friend Shared Sub SendString(ByVal pos As Integer, ByVal mystr As String)
         Dim Stream() As Byte
-        Dim myLength As Integer
+        Dim lastIndex As Integer
         Dim Temp() As Byte
         Dim ReadOK As Boolean = False
         If Connected And Not NoComms Then
             Stream = System.Text.Encoding.ASCII.GetBytes(mystr)
-            myLength = UBound(Stream)
+            lastIndex = UBound(Stream)
             ' The frame is opcode, 2 position characters, the text, then two 0 bytes. "1.25" gives
             ' 9 bytes. An empty string gives UBound -1 and a 5-byte frame.
-            ReDim Temp(myLength + 5)
+            ReDim Temp(lastIndex + 5)
             Temp(0) = &HD7
             Num2bytes(Temp, pos, 1)
-            Array.Copy(Stream, 0, Temp, 3, myLength + 1)
-            Temp(myLength + 4) = 0
-            Temp(myLength + 5) = 0
-            ReadOK = comm.SendRecLoop(Temp, myLength + 6)
+            Array.Copy(Stream, 0, Temp, 3, lastIndex + 1)
+            Temp(lastIndex + 4) = 0
+            Temp(lastIndex + 5) = 0
+            ReadOK = comm.SendRecLoop(Temp, lastIndex + 6)
         End If
     End Sub
 
@@ -496,70 +496,70 @@ Public Class comm
             Dim i As Integer = 0
             Dim len As Integer = 0
             Dim ok As Boolean
-            Dim pos As Integer
+            Dim valueKind As Integer
 
-            Dim myValue As Integer = Bytes2num(comByte, 1)
-            pos = 0
-            ' pos selects how the rest is decoded: 0 as a byte value, 1 as a word, 2 as text, 3 as
-            ' nothing. An unlisted first byte keeps pos 0.
+            Dim position As Integer = Bytes2num(comByte, 1)
+            valueKind = 0
+            ' valueKind selects how the rest is decoded: 0 as a byte value, 1 as a word, 2 as text, 3 as
+            ' nothing. An unlisted first byte keeps valueKind 0.
             Select Case comByte(0)
                 Case &HD0
                     myString = myString & "Get Byte " & Bytes2num(comByte, 1).ToString
-                    pos = 3
+                    valueKind = 3
                 Case &HD1
                     myString = myString & "Get Word " & Bytes2num(comByte, 1).ToString
-                    pos = 3
+                    valueKind = 3
                 Case &HD2
                     myString = myString & "Get String " & Bytes2num(comByte, 1).ToString
-                    pos = 3
+                    valueKind = 3
                 Case &HD8
                     myString = myString & "RPC Call " & Bytes2num(comByte, 1).ToString
-                    pos = 3
+                    valueKind = 3
                 Case &HD5
                     myString = myString & "Set Byte " & Bytes2num(comByte, 1).ToString & " TO "
-                    pos = 0
+                    valueKind = 0
                 Case &HD6
                     myString = myString & "Set Word " & Bytes2num(comByte, 1).ToString & " TO "
-                    pos = 1
+                    valueKind = 1
                 Case &HD7
                     myString = myString & "Set String " & Bytes2num(comByte, 1).ToString & " TO "
-                    pos = 2
+                    valueKind = 2
                 Case &HE0
                     myString = myString & "Byte " & Bytes2num(comByte, 1).ToString & " = "
-                    pos = 0
+                    valueKind = 0
                 Case &HE1
                     myString = myString & "Word " & Bytes2num(comByte, 1).ToString & " = "
-                    pos = 1
+                    valueKind = 1
                 Case &HE2
                     myString = myString & "String " & Bytes2num(comByte, 1).ToString & " = "
-                    pos = 2
+                    valueKind = 2
                 Case &HE5
                     myString = myString & "Byte " & Bytes2num(comByte, 1).ToString & " was set TO "
-                    pos = 0
+                    valueKind = 0
                 Case &HE6
                     myString = myString & "Word " & Bytes2num(comByte, 1).ToString & " was set TO "
-                    pos = 1
+                    valueKind = 1
                 Case &HE7
                     myString = myString & "String " & Bytes2num(comByte, 1).ToString & " was set TO "
-                    pos = 2
+                    valueKind = 2
                 Case &HE8
                     myString = myString & "RPC Received " & Bytes2num(comByte, 1).ToString
-                    pos = 3
+                    valueKind = 3
 
             End Select
 
-            If pos = 0 Then
+            If valueKind = 0 Then
                 myString = myString & Bytes2num(comByte, 3).ToString & " !"
             End If
 
-            If pos = 1 Then
+            If valueKind = 1 Then
                 Dim value As Double
                 ' Words are offset by 32768 and scaled by 1000, so "8FA0" (36768) shows as 4.
                 value = (Bytes2num(comByte, 3, 4) - 32768) / 1000
                 myString = myString & value.ToString & " !"
             End If
 
-            If pos = 2 Then
+            If valueKind = 2 Then
                 Dim ssstring() As Byte
 
                 If comByte.Length < 22 Then
@@ -576,7 +576,7 @@ Public Class comm
                     ' was copied, and that last element is 0, which fails both character tests.
                     ' Below position 172 only '.' and the digits 0-9 (48-57) pass; from 172 any
                     ' printable ASCII (32-126) passes.
-                    If myValue < 172 Then
+                    If position < 172 Then
                         valid = ssstring(k) = Asc(".") Or ssstring(k) > 47 And ssstring(k) < 58
                     Else
                         valid = ssstring(k) > 31 And ssstring(k) < 127
@@ -690,20 +690,20 @@ Public Class comm
         Dim validData As Boolean = False ' Indicates a valid data reply
         Dim i As Integer
         Dim j As Integer
-        Dim UsbTotal As Integer
+        Dim value As Integer
         Dim LenMsg As Integer
         Dim Tempstr As String
         Dim SSstring() As Byte
         Dim temparray() As Byte
-        Dim myValue As Integer
+        Dim position As Integer
         Dim pos As Integer
         Dim valid As Boolean
 
         ' Fewer than three bytes cannot hold a code and a position, so the result is False.
         If UBound(input) > 1 Then
-            myValue = Bytes2num(input, 1)
+            position = Bytes2num(input, 1)
 
-            If myValue = 99999 Then
+            If position = 99999 Then
                 Return False
             End If
 
@@ -717,13 +717,13 @@ Public Class comm
                     ' Two hex characters give at most 255. The range check is what rejects a 99999
                     ' from Bytes2num.
                     If LenMsg >= 0 And LenMsg < 256 Then
-                        BYTEData(myValue) = LenMsg
+                        BYTEData(position) = LenMsg
                         validData = True
                         ValidReply = True
 
                         ' Position 199 is the mode byte. Zero shows Enable, and stopLoading then
                         ' disables the control buttons.
-                        If myValue = CommandList.SendPWMData Then
+                        If position = CommandList.SendPWMData Then
                             If LenMsg = 0 Then
                                 frmMain.Disable.Visible = False
                                 frmMain.Enable.Visible = True
@@ -736,7 +736,7 @@ Public Class comm
                         ' Position 197 drives the connected display. A nonzero value also reads
                         ' the text strings 172-179. validData then holds the result of the last of
                         ' those reads.
-                        If myValue = CommandList.Reset Then
+                        If position = CommandList.Reset Then
                             If LenMsg = 0 Then
                                 frmMain.btConnected.Visible = False
                                 frmMain.btDisconnected.Visible = True
@@ -763,7 +763,7 @@ Public Class comm
                 Case &HE1
                     LenMsg = Bytes2num(input, 3, 4)
                     If LenMsg >= 0 And LenMsg < 65536 Then
-                        WORDData(myValue) = LenMsg
+                        WORDData(position) = LenMsg
                         ValidReply = True
                         validData = True
                     Else
@@ -779,7 +779,7 @@ Public Class comm
                     Array.Copy(input, 3, SSstring, 0, 19)
 
                     Do
-                        If myValue < 172 Then
+                        If position < 172 Then
                             valid = SSstring(j) = Asc(".") Or SSstring(j) > 47 And SSstring(j) < 58
                         Else
                             valid = SSstring(j) > 31 And SSstring(j) < 127
@@ -798,9 +798,9 @@ Public Class comm
                         ' Empty text gets a default: "0.001" below position 108, "0.0" from 108 to
                         ' 171, and an empty string from 172.
                         If i = 0 Then
-                            If myValue < 172 Then
+                            If position < 172 Then
                                 Tempstr = "0.0"
-                                If myValue < 108 Then
+                                If position < 108 Then
                                     Tempstr = "0.001"
                                 End If
                             Else
@@ -809,14 +809,14 @@ Public Class comm
                         Else
                             ' Positions below 108 never keep zero: a reply of "0.000" is stored as
                             ' "0.001".
-                            If myValue < 108 Then
+                            If position < 108 Then
                                 If Tempstr.CompareTo("0.000") = 0 Then
                                     Tempstr = "0.001"
                                 End If
                             End If
                         End If
 
-                        STRINGData(myValue) = Tempstr
+                        STRINGData(position) = Tempstr
                         ValidReply = True
                         validData = True
                     Catch ex As Exception
@@ -833,44 +833,44 @@ Public Class comm
                 Case &HDF 'find fast return 
                     LenMsg = UBound(input)
                     LenMsg = LenMsg - 2 'minus first byte and length
-                    pos = myValue
+                    pos = position
                     ' Byte values are 2 hex characters each, from index 3 up to UBound - 2, stored
-                    ' from BYTEData(myValue) on. With UBound 8, i takes 3 and 5, giving two
+                    ' from BYTEData(position) on. With UBound 8, i takes 3 and 5, giving two
                     ' values.
                     For i = 3 To LenMsg Step 2
-                        UsbTotal = Bytes2num(input, i, 2)
-                        BYTEData(pos) = UsbTotal
+                        value = Bytes2num(input, i, 2)
+                        BYTEData(pos) = value
                         pos = pos + 1
                     Next
                     ReDim Preserve temparray(5)
                     temparray(0) = &HEF
-                    Num2bytes(temparray, pos - myValue, 3)
+                    Num2bytes(temparray, pos - position, 3)
                     temparray(5) = 0
                     validData = True
                 Case &HF2 'fast return
                     LenMsg = UBound(input)
-                    pos = myValue
-                    i = (pos - myValue) * 4 + 3
+                    pos = position
+                    i = (pos - position) * 4 + 3
                     ' Words are packed as 4 hex characters each from index 3, up to the first 0
-                    ' byte. Each value goes to consecutive WORDData slots from myValue. With
-                    ' myValue 10 and "8000", "8FA0", 0, WORDData(10) = 32768 and WORDData(11) =
+                    ' byte. Each value goes to consecutive WORDData slots from position. With
+                    ' position 10 and "8000", "8FA0", 0, WORDData(10) = 32768 and WORDData(11) =
                     ' 36768. A reply without a 0 after the last word runs past the array and
                     ' throws.
                     While (input(i) <> 0)
-                        UsbTotal = Bytes2num(input, i, 4)
+                        value = Bytes2num(input, i, 4)
                         ' Values outside 22768-42768 (32768 plus or minus 10000) are stored as the
                         ' midpoint 32768.
-                        If UsbTotal < 22768 Or UsbTotal > 42768 Then
-                            UsbTotal = 32768
+                        If value < 22768 Or value > 42768 Then
+                            value = 32768
                         End If
-                        WORDData(pos) = UsbTotal
+                        WORDData(pos) = value
                         pos = pos + 1
-                        i = (pos - myValue) * 4 + 3
+                        i = (pos - position) * 4 + 3
                     End While
                     temparray = New Byte(5) {}
-                    Num2bytes(temparray, myValue, 1)
+                    Num2bytes(temparray, position, 1)
                     temparray(0) = &HF3
-                    Num2bytes(temparray, pos - myValue + 2, 3)
+                    Num2bytes(temparray, pos - position + 2, 3)
                     temparray(5) = 0
 
                     validData = True
@@ -881,7 +881,7 @@ Public Class comm
                     ' A string echo is stored as-is, from index 3 up to but not including the last
                     ' byte, with none of the character filtering used for &HE2.
                     Array.Copy(input, 3, SSstring, 0, LenMsg - 3)
-                    STRINGData(myValue) = System.Text.Encoding.ASCII.GetString(SSstring)
+                    STRINGData(position) = System.Text.Encoding.ASCII.GetString(SSstring)
                     validData = True
 
                 Case Else

@@ -16,7 +16,7 @@ Public Class frmComm
     ''' Sends the hex typed in txtSend and then reads one reply of up to 64 bytes from the bulk
     ''' pipe.
     ''' </summary>
-    Private Sub cmdSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
+    Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
         ' 64 bytes (indices 0 to 63), matching the 64UI length passed to the read.
         Dim bReceiveBuffer() As Byte = New Byte(63) {}
 
@@ -48,7 +48,7 @@ Public Class frmComm
     ''' Runs on Disposed rather than FormClosing, so the menu check and the open flag are cleared
     ''' however the form goes away.
     ''' </summary>
-    Private Sub frmComm_Close(sender As System.Object, e As System.EventArgs) Handles Me.Disposed
+    Private Sub frmComm_Disposed(sender As System.Object, e As System.EventArgs) Handles Me.Disposed
         frmMain.MonitorCommsToolStripMenuItem.Checked = False
         controlload = False
     End Sub

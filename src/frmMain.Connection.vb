@@ -229,10 +229,10 @@ Partial Public Class frmMain
 
     Private Sub bkgDACcal_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bkgDACcal.DoWork
         Dim SendData(3) As Byte
-        Dim jj As Integer = 0
-        Dim bRtn As Boolean
+        Dim attempts As Integer = 0
+        Dim readOK As Boolean
 
-        bRtn = False
+        readOK = False
 
         ' When not connected, nothing is sent and e.Result is left unset.
         If connected Then
@@ -248,13 +248,13 @@ Partial Public Class frmMain
             myUSB.SetTimeout(myPipeTimeout)
 
             If SendDataViaInterruptTransfer(SendData) Then
-                ' Makes up to 20 read attempts (jj 1..20), each limited by the long timeout; the
+                ' Makes up to 20 read attempts (attempts 1..20), each limited by the long timeout; the
                 ' first successful read ends the loop.
                 Do
-                    bRtn = ReadDataViaBulkTransfer(FullBuffer, 64)
-                    jj = jj + 1
-                Loop Until bRtn Or jj > 19
-                If bRtn Then
+                    readOK = ReadDataViaBulkTransfer(FullBuffer, 64)
+                    attempts = attempts + 1
+                Loop Until readOK Or attempts > 19
+                If readOK Then
                     e.Result = "Calibration Done"
                 Else
                     e.Result = "Read Failure in Calibration"
@@ -435,17 +435,17 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub statUSB_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles statUSB.DoubleClick
-        Dim kk As Boolean = False
+        Dim found As Boolean = False
 
         endLoad = False
         ' Clearing myDeviceDetected forces FindMyDevice to search again instead of only logging
         ' the current device.
         If Not connected Then
             myDeviceDetected = False
-            kk = Find3800()
+            found = Find3800()
             comm.wait(50)
             ' Settings are read only if the new search reaches the instrument.
-            If kk Then comm.GetAllData()
+            If found Then comm.GetAllData()
         Else
             comm.GetAllData()
         End If
@@ -489,11 +489,11 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' txtColor sets both the log colour and the connection state. "Red", "Orange" and "Find" clear
+    ''' status sets both the log colour and the connection state. "Red", "Orange" and "Find" clear
     ''' connected, "Blue" sets it, "Green" only logs, and "SendOK" only re-arms Send. Any other
     ''' value does nothing.
     ''' </summary>
-    Friend Sub AccessForm(ByVal txtColor As String, ByVal formText As String)
+    Friend Sub AccessForm(ByVal status As String, ByVal formText As String)
         Try
             ' Once the log exceeds 1,000,000 characters, all of it is discarded before the new
             ' line is appended.
@@ -501,7 +501,7 @@ Partial Public Class frmMain
                 frmComm.rtbDisplay.Clear()
             End If
 
-            Select Case txtColor
+            Select Case status
                 Case "Red"
                     connected = False
                     mnuDisable()

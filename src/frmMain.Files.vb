@@ -14,60 +14,60 @@ Partial Public Class frmMain
     ''' range below return 0.
     ''' </summary>
     Friend Function CheckByte(ByVal i As Integer, ByVal teststring As String) As Byte
-        Dim teststr As Byte
+        Dim value As Byte
         Try
-            teststr = Convert.ToByte(teststring)
+            value = Convert.ToByte(teststring)
             ' Positions 0 to 7, 48 to 55 and 80 to 87 are flags and take only 0 or 1.
             If i < 8 Or (i > 47 And i < 56) Or (i > 79 And i < 96) Then
-                If (teststr = 0 Or teststr = 1) Then
-                    Return teststr
+                If (value = 0 Or value = 1) Then
+                    Return value
                 Else
                     Throw New Exception("Bad byte range for status, sync, or siu. POS:" + i.ToString)
                 End If
             ElseIf i > 7 And i < 16 Then
-                If teststr >= 0 And teststr < 26 Then
-                    Return teststr
+                If value >= 0 And value < 26 Then
+                    Return value
                 Else
                     Throw New Exception("Bad byte range trigger. POS:" + i.ToString)
                 End If
             ElseIf i > 15 And i < 24 Then
-                If teststr >= 0 And teststr < 101 Then
-                    Return teststr
+                If value >= 0 And value < 101 Then
+                    Return value
                 Else
                     Throw New Exception("Bad byte range train number. POS:" + i.ToString)
                 End If
             ElseIf i > 23 And i < 32 Then
-                If teststr >= 0 And teststr < 8 Then
-                    Return teststr
+                If value >= 0 And value < 8 Then
+                    Return value
                 Else
                     Throw New Exception("Bad byte range siu scaling. POS:" + i.ToString)
                 End If
             ElseIf i > 31 And i < 40 Then
-                If teststr >= 0 And teststr < 6 Then
-                    Return teststr
+                If value >= 0 And value < 6 Then
+                    Return value
                 Else
                     Throw New Exception("Bad byte range waveform. POS:" + i.ToString)
                 End If
             ElseIf (i > 39 And i < 48) Or (i > 63 And i < 72) Then
-                If teststr >= 0 And teststr < 4 Then
-                    Return teststr
+                If value >= 0 And value < 4 Then
+                    Return value
                 Else
                     Throw New Exception("Bad byte range for ac, or gate. POS:" + i.ToString)
                 End If
             ElseIf i > 71 And i < 80 Then
-                If teststr >= 0 And teststr < 4 Then
+                If value >= 0 And value < 4 Then
                     ' Besides validating, this copies the resolution into ResRes for its channel,
                     ' so position 72 goes to ResRes(0).
-                    ResRes(i - 72) = teststr
-                    Return teststr
+                    ResRes(i - 72) = value
+                    Return value
                 Else
                     Throw New Exception("Bad byte range for resolution. POS:" + i.ToString)
                 End If
             ElseIf i > 55 And i < 64 Then
                 ' Any byte passes here, so this check cannot fail once Convert.ToByte has
                 ' succeeded.
-                If teststr >= 0 And teststr < 256 Then
-                    Return teststr
+                If value >= 0 And value < 256 Then
+                    Return value
                 Else
                     Throw New Exception("Bad byte range combination. POS:" + i.ToString)
                 End If
@@ -86,29 +86,29 @@ Partial Public Class frmMain
         Dim teststr As String
         ' Time positions run from 100 to 171, eight per row, so this gives the channel 0 to 7. For
         ' example, position 117 is channel 1.
-        Dim limitTA As Integer = (i - 100) Mod 8
-        Dim m As Double
+        Dim channel As Integer = (i - 100) Mod 8
+        Dim maxValue As Double
         ' The limit depends on this channel's resolution byte in BYTEData(72..79), so the
         ' resolution row must be loaded before any time row. OpenFile's field order guarantees
         ' this. Resolution 0 allows values under 900000.001, and each step up multiplies the limit
         ' by ten.
-        Select Case BYTEData(72 + limitTA)
+        Select Case BYTEData(72 + channel)
             Case 0
-                m = 900000.001
+                maxValue = 900000.001
             Case 1
-                m = 9000000.001
+                maxValue = 9000000.001
             Case 2
-                m = 90000000.0001
+                maxValue = 90000000.0001
             Case 3
-                m = 900000000.00001
+                maxValue = 900000000.00001
             Case Else
-                m = 900000.001
+                maxValue = 900000.001
         End Select
         Try
             Dim d As Decimal
             Dim [dO] As Decimal
             If Decimal.TryParse(teststring, d) Then
-                If (d >= 0) And (d < m) Then
+                If (d >= 0) And (d < maxValue) Then
                     ' Decimal rounding defaults to banker's rounding, so 1.0005 becomes 1.000 and
                     ' 1.0015 becomes 1.002.
                     [dO] = Math.Round(d, 3)
@@ -140,23 +140,23 @@ Partial Public Class frmMain
     ''' any range error.
     ''' </summary>
     Friend Function CheckWord(ByVal i As Integer, ByVal teststring As String) As Integer
-        Dim teststr As Integer
+        Dim value As Integer
         Try
             Dim dTest As Double = Convert.ToDouble(teststring)
             Dim dfac As Double = dTest * 1000
             Dim df As Double = dfac + 32768
-            teststr = Convert.ToUInt16(df)
+            value = Convert.ToUInt16(df)
             ' Positions 0 to 7 accept 27768 to 37768, which is -5.000 to 5.000 in the file. All
             ' later positions accept -10.000 to 10.000.
             If i < 8 Then
-                If teststr > 27767 And teststr < 37769 Then
-                    Return teststr
+                If value > 27767 And value < 37769 Then
+                    Return value
                 Else
                     Throw New Exception("Bad Offset value in File. Pos:" + i.ToString + " Value: " + teststring + " !!")
                 End If
             Else
-                If teststr > 22767 And teststr < 42769 Then
-                    Return teststr
+                If value > 22767 And value < 42769 Then
+                    Return value
                 Else
                     Throw New Exception("Bad Amplitude value in File. Pos:" + i.ToString + " Value: " + teststring + " !!")
                 End If
@@ -292,18 +292,18 @@ Partial Public Class frmMain
     Private Sub CutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         CopyToolStripMenuItem_Click(sender, e)
         If Me.ActiveMdiChild Is Nothing Then Exit Sub
-        Dim croActive As Control = Me.ActiveMdiChild.ActiveControl
+        Dim focusedControl As Control = Me.ActiveMdiChild.ActiveControl
         ' Mono's NumericUpDown writes its value back into any text it is given, so its edit box is emptied.
-        If TypeOf croActive Is UpDownBase Then croActive = croActive.Controls.OfType(Of TextBox)().Single()
-        croActive.Text = ""
+        If TypeOf focusedControl Is UpDownBase Then focusedControl = focusedControl.Controls.OfType(Of TextBox)().Single()
+        focusedControl.Text = ""
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         Dim activeChild As Form = Me.ActiveMdiChild
         If activeChild Is Nothing Then Exit Sub
-        Dim croActive As Control = activeChild.ActiveControl
-        If croActive.Text IsNot "" Then
-            Clipboard.SetDataObject(croActive.Text)
+        Dim focusedControl As Control = activeChild.ActiveControl
+        If focusedControl.Text IsNot "" Then
+            Clipboard.SetDataObject(focusedControl.Text)
         End If
     End Sub
 
@@ -311,10 +311,10 @@ Partial Public Class frmMain
         Dim iData As IDataObject = Clipboard.GetDataObject()
         Dim activeChild As Form = Me.ActiveMdiChild
         If activeChild Is Nothing Then Exit Sub
-        Dim croActive As Control = activeChild.ActiveControl
+        Dim focusedControl As Control = activeChild.ActiveControl
         If iData IsNot Nothing AndAlso iData.GetDataPresent(DataFormats.Text) Then
             ' Replaces the whole text of the active control rather than inserting at the caret.
-            croActive.Text = CType(iData.GetData(DataFormats.Text), String)
+            focusedControl.Text = CType(iData.GetData(DataFormats.Text), String)
         Else
             MsgBox("Could not retrieve data off the clipboard.")
         End If
