@@ -2,12 +2,6 @@ Public Class comm
 
     Friend Shared Function SendRecLoop(ByRef Stream() As Byte, Optional ByVal bytesToRead As Int32 = 64) As Boolean
         Dim ReadOK As Boolean = False
-        Dim bytesWritten As Int32 = 0
-        Dim UsbTotal As Int32
-        Dim MinCmdLength As Int32
-
-        UsbTotal = 0
-        MinCmdLength = 0
 
         'Send Stream()
         
@@ -40,13 +34,12 @@ Public Class comm
         ' Frame: &HD5, position as 2 hex characters, value as 2 hex characters, 0. Sendbyte(199,
         ' 0) sends D5 'C' '7' '0' '0' 00. The reply is 6 bytes long.
         Dim Stream(5) As Byte
-        Dim ReadOK As Boolean = False
         If Connected And Not NoComms Then
             Stream(0) = &HD5
             Num2bytes(Stream, pos, 1)
             Num2bytes(Stream, val, 3)
             Stream(5) = 0
-            ReadOK = comm.SendRecLoop(Stream, 6)
+            comm.SendRecLoop(Stream, 6)
         End If
     End Sub
 
@@ -55,12 +48,11 @@ Public Class comm
             ' Same layout as Sendbyte, but the value takes 4 hex characters: 32768 is sent as
             ' "8000".
             Dim Stream(7) As Byte
-            Dim ReadOK As Boolean = False
             Stream(0) = &HD6
             Num2bytes(Stream, pos, 1)
             Num2bytes(Stream, val, 3, 4)
             Stream(7) = 0
-            ReadOK = comm.SendRecLoop(Stream, 8)
+            comm.SendRecLoop(Stream, 8)
         End If
     End Sub
 
@@ -68,7 +60,6 @@ Public Class comm
         Dim Stream() As Byte
         Dim lastIndex As Integer
         Dim Temp() As Byte
-        Dim ReadOK As Boolean = False
         If Connected And Not NoComms Then
             Stream = System.Text.Encoding.ASCII.GetBytes(mystr)
             lastIndex = UBound(Stream)
@@ -80,7 +71,7 @@ Public Class comm
             Array.Copy(Stream, 0, Temp, 3, lastIndex + 1)
             Temp(lastIndex + 4) = 0
             Temp(lastIndex + 5) = 0
-            ReadOK = comm.SendRecLoop(Temp, lastIndex + 6)
+            comm.SendRecLoop(Temp, lastIndex + 6)
         End If
     End Sub
 
@@ -491,11 +482,8 @@ Public Class comm
             myString = builder.ToString().ToUpper()
             'Returns a string representation of the byte array in Hex
 
-            Dim myLength As Integer = 0
             Dim j As Integer = 0
-            Dim i As Integer = 0
             Dim len As Integer = 0
-            Dim ok As Boolean
             Dim valueKind As Integer
 
             Dim position As Integer = Bytes2num(comByte, 1)

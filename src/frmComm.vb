@@ -1,7 +1,5 @@
 Public Class frmComm
 
-    Dim transType As String = String.Empty
-
     ''' <summary>
     ''' Marks the monitor as open; the Disposed handler clears the same flag.
     ''' </summary>

@@ -102,7 +102,7 @@ Partial Public Class frmMain
                     ' Only checkboxes whose names end in "Stat" are restyled. A checked box shows
                     ' the pause image and an unchecked one the play image. Names shorter than the
                     ' suffix are compared whole.
-                    If StrComp(Microsoft.VisualBasic.Right(onecheck.Name.ToString, 4), "Stat") = 0 Then
+                    If StrComp(Microsoft.VisualBasic.Right(onecheck.Name, 4), "Stat") = 0 Then
                         If onecheck.Checked Then
                             onecheck.Image = My.Resources.pause_30
                         Else
@@ -113,7 +113,7 @@ Partial Public Class frmMain
 
                 If TypeOf onectrl Is Button Then
                     onebutton = onectrl
-                    If StrComp(Microsoft.VisualBasic.Right(onebutton.Name.ToString, 5), "Mtrig") = 0 Then
+                    If StrComp(Microsoft.VisualBasic.Right(onebutton.Name, 5), "Mtrig") = 0 Then
                         onebutton.Image = My.Resources.go2_30
                     End If
                 End If
@@ -144,7 +144,7 @@ Partial Public Class frmMain
             For Each onectrl In chPanel.Controls
                 If TypeOf onectrl Is CheckBox Then
                     onecheck = onectrl
-                    If StrComp(Microsoft.VisualBasic.Right(onecheck.Name.ToString, 4), "Stat") = 0 Then
+                    If StrComp(Microsoft.VisualBasic.Right(onecheck.Name, 4), "Stat") = 0 Then
                         If onecheck.Checked Then
                             onecheck.Image = My.Resources.pause_gray_30
                         Else
@@ -155,7 +155,7 @@ Partial Public Class frmMain
 
                 If TypeOf onectrl Is Button Then
                     onebutton = onectrl
-                    If StrComp(Microsoft.VisualBasic.Right(onebutton.Name.ToString, 5), "Mtrig") = 0 Then
+                    If StrComp(Microsoft.VisualBasic.Right(onebutton.Name, 5), "Mtrig") = 0 Then
                         onebutton.Image = My.Resources.go2_gray_30
                     End If
                 End If
@@ -306,8 +306,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ReConnectToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim kk As Boolean = False
-
         endLoad = False
 
         frmReConnect.StartPosition = FormStartPosition.CenterParent
@@ -608,7 +606,7 @@ Partial Public Class frmMain
                 If deviceFound Then
                     returnValue = myUSB.GetDeviceHandle(DevicePathName)
                     If returnValue Then
-                        AccessForm("Orange", "Device detected:  " + Chr(13) + Chr(10) + DevicePathName.ToString() + Chr(13) + Chr(10))
+                        AccessForm("Orange", "Device detected:  " + Chr(13) + Chr(10) + DevicePathName + Chr(13) + Chr(10))
                         myDeviceDetected = True
                         myDevicePathName = DevicePathName
                     Else
@@ -665,16 +663,13 @@ Partial Public Class frmMain
     End Function
 
     Friend Function Test3800connection() As Boolean
-        Dim somerror As Boolean
-
         Try
             If myDeviceDetected Then
                 statUSB.ForeColor = Color.Orange
                 statUSB.Text = "USB Connected - No Instrument Communication"
                 ' The result of GetFirmData is returned directly as the connection state. The
                 ' status line stays orange whatever the result.
-                somerror = comm.GetFirmData(0, CommandList.Reset)
-                Test3800connection = somerror
+                Test3800connection = comm.GetFirmData(0, CommandList.Reset)
             Else
                 Test3800connection = False
             End If

@@ -106,13 +106,11 @@ Partial Public Class frmMain
         End Select
         Try
             Dim d As Decimal
-            Dim [dO] As Decimal
             If Decimal.TryParse(teststring, d) Then
                 If (d >= 0) And (d < maxValue) Then
                     ' Decimal rounding defaults to banker's rounding, so 1.0005 becomes 1.000 and
                     ' 1.0015 becomes 1.002.
-                    [dO] = Math.Round(d, 3)
-                    teststr = [dO].ToString("0.000")
+                    teststr = Math.Round(d, 3).ToString("0.000")
                     ' Only the first time row, positions 100 to 107, has a floor. Anything below
                     ' 0.001, zero included, is stored as "0.001", and the test uses the unrounded
                     ' value.
@@ -142,10 +140,8 @@ Partial Public Class frmMain
     Friend Function CheckWord(ByVal i As Integer, ByVal teststring As String) As Integer
         Dim value As Integer
         Try
-            Dim dTest As Double = Convert.ToDouble(teststring)
-            Dim dfac As Double = dTest * 1000
-            Dim df As Double = dfac + 32768
-            value = Convert.ToUInt16(df)
+            Dim dfac As Double = Convert.ToDouble(teststring) * 1000
+            value = Convert.ToUInt16(dfac + 32768)
             ' Positions 0 to 7 accept 27768 to 37768, which is -5.000 to 5.000 in the file. All
             ' later positions accept -10.000 to 10.000.
             If i < 8 Then
@@ -194,7 +190,7 @@ Partial Public Class frmMain
                 ' fails, so Save does not write over the rejected file.
                 lastPath = Path.GetDirectoryName(filenm)
                 lastFile = filenm
-                Me.Text = "Northwind Labs Model 3800 MultiStim -- " + lastFile.ToString
+                Me.Text = "Northwind Labs Model 3800 MultiStim -- " + lastFile
                 statOther.ForeColor = Color.DarkRed
                 statOther.Text = ""
 
@@ -434,7 +430,7 @@ Partial Public Class frmMain
         If saveDialog.ShowDialog(Me) = DialogResult.OK Then
             Dim filenm As String = saveDialog.FileName
             lastFile = filenm
-            Me.Text = "Northwind Labs Model 3800 MultiStim -- " + lastFile.ToString
+            Me.Text = "Northwind Labs Model 3800 MultiStim -- " + lastFile
             Dim newfile As New StreamWriter(filenm, False)
 
             ' Same layout as SaveFile; the two must change together.

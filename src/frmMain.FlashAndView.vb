@@ -132,7 +132,6 @@ Partial Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Cntr As Integer
-        Dim exc As Exception
 
         ' Force en-US for this thread before Startup runs, so numbers are formatted and parsed
         ' with a '.' decimal separator whatever the machine's regional settings are.
@@ -145,8 +144,7 @@ Partial Public Class frmMain
             Startup()
 
         Catch ex As Exception
-            exc = ex
-            MsgBox(exc.ToString)
+            MsgBox(ex.ToString)
         End Try
 
         Me.Show()
@@ -225,9 +223,7 @@ Partial Public Class frmMain
 
 
         Catch ex As Exception
-            Dim exc As Exception
-            exc = ex
-            MsgBox(exc.ToString)
+            MsgBox(ex.ToString)
         End Try
 
     End Sub

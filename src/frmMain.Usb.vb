@@ -218,7 +218,7 @@ Partial Public Class frmMain
             If pnlChan.BackColor = SystemColors.ControlDark Then
                 ' Only the last character of the panel name gives the channel, e.g. "Chan3" gives
                 ' 3. A name ending in a non-digit throws FormatException.
-                nChan = Convert.ToInt32(Microsoft.VisualBasic.Right(pnlChan.Name.ToString, 1))
+                nChan = Convert.ToInt32(Microsoft.VisualBasic.Right(pnlChan.Name, 1))
                 frmPanel.CopyPanelData(nChan)
                 ' The paste items stay disabled until something has been copied.
                 MnuPasteAllChan.Enabled = True
@@ -375,7 +375,7 @@ Partial Public Class frmMain
     Private Function helpfilepath() As String
         Dim s As String
         ' The help file is expected in the application startup folder.
-        s = Application.StartupPath.ToString + "\Model3800.chm"
+        s = Application.StartupPath + "\Model3800.chm"
 
         Return s
     End Function
