@@ -425,7 +425,7 @@ Partial Public Class frmPanel
             ' Setting Value does not raise the MouseUp, KeyUp or Leave handlers, so the mirrored
             ' word is sent explicitly on the next line. The result must lie within AN's
             ' Minimum..Maximum or the assignment throws.
-            NumCh3AN.Value = CDec(WORDData(pos + 8) - 32768) / vf(cbVUnitsCh3.SelectedIndex) ' AN
+            NumCh3AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh3.SelectedIndex) ' AN
             comm.SendWord(pos + 8, WORDData(pos + 8))
             NumCh3AN.Enabled = False
         Else
@@ -445,7 +445,7 @@ Partial Public Class frmPanel
             comm.SendWord(pos, WORDData(pos))
             If (ckCh3BiPulse.Checked = True) And Temp2 Is NumCh3AP Then
                 WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
-                NumCh3AN.Value = CDec(WORDData(pos + 8) - 32768) / vf(cbVUnitsCh3.SelectedIndex) ' AN
+                NumCh3AN.Value = (WORDData(pos + 8) - 32768) / vf(cbVUnitsCh3.SelectedIndex) ' AN
                 comm.SendWord(pos + 8, WORDData(pos + 8))
                 NumCh3AN.Enabled = False
             ElseIf Not ckCh3BiPulse.Checked Then

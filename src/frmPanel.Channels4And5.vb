@@ -142,7 +142,7 @@ Partial Public Class frmPanel
         If ckCh4BiPulse.Checked = True Then
             ' need to send both aP and aN values if we have check
             WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
-            NumCh4AN.Value = (CDec(WORDData(pos + 8) - 32768)) / vf(Me.cbVUnitsCh4.SelectedIndex)
+            NumCh4AN.Value = (WORDData(pos + 8) - 32768) / vf(Me.cbVUnitsCh4.SelectedIndex)
             comm.SendWord(pos + 8, WORDData(pos + 8))
             NumCh4AN.Enabled = False
         Else
@@ -172,7 +172,7 @@ Partial Public Class frmPanel
         If ckCh4BiPulse.Checked = True And upd Is NumCh4AP Then
             ' need to send both aP and aN values if we have check
             WORDData(pos + 8) = 32768 - (WORDData(pos) - 32768)
-            NumCh4AN.Value = (CDec(WORDData(pos + 8) - 32768)) / vf(Me.cbVUnitsCh4.SelectedIndex)
+            NumCh4AN.Value = (WORDData(pos + 8) - 32768) / vf(Me.cbVUnitsCh4.SelectedIndex)
             comm.SendWord(pos + 8, WORDData(pos + 8))
             ' While mirroring is on, NumCh4AN only shows the derived value.
             NumCh4AN.Enabled = False
@@ -391,7 +391,7 @@ Partial Public Class frmPanel
         NumCh5AO.Maximum = 99999D
         NumCh5AO.Minimum = -99999D
         ' Words to display units: for example, 33768 with vf = 100 gives 10.
-        NumCh5AO.Value = (CDec(WORDData(0 + pos) - 32768)) / vf(Me.cbVUnitsCh5.SelectedIndex)
+        NumCh5AO.Value = (WORDData(0 + pos) - 32768) / vf(Me.cbVUnitsCh5.SelectedIndex)
         ' Only AO uses the vmxo/vmno limits; the other four use vmx/vmn.
         NumCh5AO.Maximum = vmxo(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AO.Minimum = vmno(Me.cbVUnitsCh5.SelectedIndex)
@@ -400,7 +400,7 @@ Partial Public Class frmPanel
 
         NumCh5AP.Maximum = 99999D
         NumCh5AP.Minimum = -99999D
-        NumCh5AP.Value = (CDec(WORDData(8 + pos) - 32768)) / vf(Me.cbVUnitsCh5.SelectedIndex)
+        NumCh5AP.Value = (WORDData(8 + pos) - 32768) / vf(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AP.Maximum = vmx(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AP.Minimum = vmn(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AP.DecimalPlaces = vp(Me.cbVUnitsCh5.SelectedIndex)
@@ -408,7 +408,7 @@ Partial Public Class frmPanel
 
         NumCh5AN.Maximum = 99999D
         NumCh5AN.Minimum = -99999D
-        NumCh5AN.Value = (CDec(WORDData(16 + pos) - 32768)) / vf(Me.cbVUnitsCh5.SelectedIndex)
+        NumCh5AN.Value = (WORDData(16 + pos) - 32768) / vf(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AN.DecimalPlaces = vp(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AN.Increment = vi(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AN.Maximum = vmx(Me.cbVUnitsCh5.SelectedIndex)
@@ -416,7 +416,7 @@ Partial Public Class frmPanel
 
         NumCh5AC.Maximum = 99999D
         NumCh5AC.Minimum = -99999D
-        NumCh5AC.Value = (CDec(WORDData(24 + pos) - 32768)) / vf(Me.cbVUnitsCh5.SelectedIndex)
+        NumCh5AC.Value = (WORDData(24 + pos) - 32768) / vf(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AC.DecimalPlaces = vp(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AC.Increment = vi(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AC.Maximum = vmx(Me.cbVUnitsCh5.SelectedIndex)
@@ -424,7 +424,7 @@ Partial Public Class frmPanel
 
         NumCh5AS.Maximum = 99999D
         NumCh5AS.Minimum = -99999D
-        NumCh5AS.Value = (CDec(WORDData(32 + pos) - 32768)) / vf(Me.cbVUnitsCh5.SelectedIndex)
+        NumCh5AS.Value = (WORDData(32 + pos) - 32768) / vf(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AS.DecimalPlaces = vp(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AS.Increment = vi(Me.cbVUnitsCh5.SelectedIndex)
         NumCh5AS.Maximum = vmx(Me.cbVUnitsCh5.SelectedIndex)
